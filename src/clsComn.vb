@@ -1,0 +1,310 @@
+Imports System
+Imports System.IO
+Imports System.Data.OleDb
+Imports System.Drawing.Color
+Imports System.Text.RegularExpressions
+Imports System.Windows.Forms.DataGridView
+Public Class clsComn
+    Dim sql As String
+    Dim path As String
+
+    Dim dt As New DataTable
+
+#Region "Connection..."
+    Public Function Conn() As String
+        path = "Provider = Microsoft.ACE.OLEDB.12.0; Data Source =" & (Application.StartupPath) & "\Trader.accdb; Jet OLEDB:Database Password=YOUR_DB_PASSWORD;"
+        Return path
+    End Function
+
+    Public Function Connect() As String
+        path = "Provider = Microsoft.ACE.OLEDB.12.0; Data Source =" & (Application.StartupPath) & "\NACash.accdb ; Jet OLEDB:Database Password=YOUR_DB_PASSWORD;"
+        Return path
+    End Function
+#End Region
+
+#Region "Display Set..."
+    Public Sub Blank(ByVal frm As System.Windows.Forms.GroupBox)
+        Dim c As Control
+        For Each c In frm.Controls
+            If TypeOf c Is TextBox _
+            OrElse TypeOf c Is ComboBox _
+            OrElse TypeOf c Is DateTimePicker Then
+                c.Text = ""
+            End If
+        Next c
+    End Sub
+    Public Sub forecolor(ByVal frm As System.Windows.Forms.GroupBox)
+        Dim c As Control
+        For Each c In frm.Controls
+            If TypeOf c Is Label Then
+                c.ForeColor = White
+            End If
+        Next c
+    End Sub
+    Public Sub Enble(ByVal frm As System.Windows.Forms.Form)
+        Dim c As Control
+        For Each c In frm.Controls
+            If TypeOf c Is TextBox _
+            OrElse TypeOf c Is ComboBox _
+            OrElse TypeOf c Is Label _
+            OrElse TypeOf c Is DateTimePicker _
+            OrElse TypeOf c Is DataGridView _
+            OrElse TypeOf c Is RadioButton Then
+                c.Enabled = True
+            Else
+                c.Enabled = False
+            End If
+        Next c
+    End Sub
+    Public Sub Disble(ByVal frm As System.Windows.Forms.Form)
+        Dim c As Control
+        For Each c In frm.Controls
+            If TypeOf c Is TextBox _
+            OrElse TypeOf c Is ComboBox _
+            OrElse TypeOf c Is DateTimePicker _
+            OrElse TypeOf c Is DataGridView _
+            OrElse TypeOf c Is RadioButton Then
+                c.Enabled = False
+            Else
+                c.Enabled = True
+            End If
+        Next c
+    End Sub
+#End Region
+
+#Region "Date Set..."
+    Public Function DtStr(ByVal dtpick As DateTimePicker) As Integer
+        DtStr = Convert.ToInt32(dtpick.Text.Substring(6, 4) & dtpick.Text.Substring(3, 2) & dtpick.Text.Substring(0, 2))
+    End Function
+    Public Function StrDt(ByVal dt As String) As String
+        StrDt = dt.Substring(6, 2) & "/" & dt.Substring(4, 2) & "/" & dt.Substring(0, 4)
+    End Function
+#End Region
+
+#Region "Auto Code Get..."
+    Public Sub AutoCode(ByVal txt As TextBox, ByVal fld As String, ByVal tbl As String, ByVal cond As String)
+        Try
+            sql = "select max(" & fld & ") from " & tbl & " " & cond
+            Dim command As OleDbDataAdapter = New OleDbDataAdapter(sql, Conn)
+            dt.Clear()
+            command.Fill(dt)
+            If dt.Rows.Count > 0 AndAlso Not dt.Rows(0).IsNull(0) Then
+                txt.Tag = dt.Rows(0)(0)
+                txt.Tag = Val(txt.Tag) + 1
+            Else
+                txt.Tag = Val(1)
+            End If
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "Trader")
+        End Try
+    End Sub
+#End Region
+
+#Region "Common Property Set..."
+    Public Sub Common(ByVal GridShow As DataGridView, ByVal cmb As ComboBox, ByVal frm As System.Windows.Forms.Form)
+        frm.MaximizeBox = False
+        frm.MinimizeBox = False
+        frm.FormBorderStyle = FormBorderStyle.FixedToolWindow
+        frm.KeyPreview = True
+        frm.BackColor = LightSeaGreen
+        frm.StartPosition = FormStartPosition.CenterScreen
+
+        cmb.AutoCompleteMode = AutoCompleteMode.SuggestAppend
+        cmb.AutoCompleteSource = AutoCompleteSource.ListItems
+        cmb.FlatStyle = FlatStyle.Popup
+
+        GridShow.RowHeadersVisible = False
+        GridShow.AutoResizeColumns()
+        GridShow.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
+        GridShow.AllowUserToAddRows = False
+        GridShow.AllowUserToDeleteRows = False
+        GridShow.AllowUserToResizeRows = False
+        GridShow.BorderStyle = BorderStyle.None
+        GridShow.BackgroundColor = PaleTurquoise
+        GridShow.Cursor = Cursors.Hand
+
+        Dim c As Control
+        For Each c In frm.Controls
+            If TypeOf c Is TextBox _
+             OrElse TypeOf c Is ComboBox _
+             OrElse TypeOf c Is DateTimePicker _
+             OrElse TypeOf c Is DataGridView Then
+                c.BackColor = White
+            End If
+        Next c
+    End Sub
+#End Region
+
+#Region "DataGrid Set..."
+    Public Sub GetGridData(ByVal fld As String, ByVal tbl As String, ByVal cond As String, ByVal grd As DataGridView)
+        Try
+
+            grd.SelectionMode = DataGridViewSelectionMode.FullRowSelect
+
+            Dim bs As New BindingSource
+
+            grd.DataSource = bs
+
+            sql = "select " & fld & " from " & tbl & " " & cond
+
+            Dim con As String = Conn()
+
+            Dim con1 As New OleDbConnection(con)
+            Dim ds As New DataSet
+            Dim Da As New OleDbDataAdapter(sql, con1)
+            Da.Fill(ds, tbl)
+
+            bs.DataSource = ds
+            bs.DataMember = tbl
+
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "Trader")
+        End Try
+    End Sub
+#End Region
+
+#Region "ComboBox Set..."
+    Public Sub GetComboData(ByVal fld As String, ByVal tbl As String, ByVal cond As String, ByVal cmb As ComboBox)
+        Try
+
+            Dim bs As New BindingSource
+
+            cmb.DataSource = bs
+
+            sql = "select " & fld & " from " & tbl & " " & cond
+
+            Dim con As String = Conn()
+
+            Dim con1 As New OleDbConnection(con)
+            Dim ds As New DataSet
+            Dim Da As New OleDbDataAdapter(sql, con1)
+
+            Da.Fill(ds, tbl)
+
+            bs.DataSource = ds
+            bs.DataMember = tbl
+
+            cmb.DisplayMember = fld
+
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "Trader")
+        End Try
+    End Sub
+#End Region
+
+#Region "Number Only Allow..."
+    Function onlynumber(ByVal frm As System.Windows.Forms.Form, ByVal tx As System.Windows.Forms.TextBox, ByVal pstrchar As String) As Boolean
+        If (Convert.ToString(pstrchar) = "." And InStr(tx.Text, ".")) Then
+            Return True
+        End If
+        onlynumber = (Convert.ToString(pstrchar) <> ".") And (pstrchar <> Chr(8)) _
+                         AndAlso CBool(IIf(IsNumeric(pstrchar), False, True))
+    End Function
+
+#End Region
+
+#Region "Email Validation..."
+    Public Function isEmail(ByVal semail As String) As Boolean
+        Dim expr As String = "^[-a-zA-Z0-9][-.a-zA-Z0-9]*@[-.a-zA-Z0-9]+(\.[-.a-zA-Z0-9]+)*\.(com|edu|info|gov|int|mil|net|org|biz|name|museum|coop|aero|pro|tv|[a-zA-Z]{2})$"
+        Dim reg As New Regex(expr, RegexOptions.IgnorePatternWhitespace)
+        Dim flagEmail As Boolean = False
+        If String.IsNullOrEmpty(semail) Then
+            flagEmail = False
+        Else
+            flagEmail = reg.IsMatch(semail)
+        End If
+        Return flagEmail
+    End Function
+#End Region
+
+#Region "Load Combo..."
+    Public Sub load_combo(ByVal sql As String, ByVal cmb As ComboBox, ByVal datafld As String, ByVal valuefld As String)
+        Dim connobj As New clsDB
+        Dim dataAdapter As OleDbDataAdapter
+        Dim Connection As OleDbConnection
+        Connection = New OleDbConnection(connobj.GetConnection)
+        Dim data As New DataTable
+        Dim str As String = sql
+        dataAdapter = New OleDbDataAdapter(str, Connection)
+        cmb.DataSource = Nothing
+
+        Try
+            data.Clear()
+            dataAdapter.Fill(data)
+            cmb.DataSource = data
+            cmb.ValueMember = valuefld
+            cmb.DisplayMember = datafld
+        Catch ex As Exception
+            MsgBox(ex.ToString)
+        End Try
+        cmb.AutoCompleteSource = AutoCompleteSource.ListItems
+        cmb.AutoCompleteMode = AutoCompleteMode.SuggestAppend
+        cmb.DropDownStyle = ComboBoxStyle.DropDownList
+
+    End Sub
+    Public Sub load_comboAll(ByVal sql As String, ByVal cmb As ComboBox, ByVal datafld As String, ByVal valuefld As String)
+        Dim connobj As New clsDB
+        Dim dataAdapter As OleDbDataAdapter
+        Dim Connection As OleDbConnection
+        Connection = New OleDbConnection(connobj.GetConnection)
+        Dim data As New DataTable
+        Dim str As String = sql
+        dataAdapter = New OleDbDataAdapter(str, Connection)
+        cmb.DataSource = Nothing
+
+        Try
+            data.Clear()
+            dataAdapter.Fill(data)
+            Dim dr As DataRow = data.NewRow
+            dr(datafld) = "All"
+            data.Rows.InsertAt(dr, 0)
+            cmb.DataSource = data
+            cmb.ValueMember = valuefld
+            cmb.DisplayMember = datafld
+        Catch ex As Exception
+            MsgBox(ex.ToString)
+        End Try
+        cmb.AutoCompleteSource = AutoCompleteSource.ListItems
+        cmb.AutoCompleteMode = AutoCompleteMode.SuggestAppend
+        cmb.DropDownStyle = ComboBoxStyle.DropDown
+
+    End Sub
+#End Region
+
+#Region "Load DataTable..."
+    Public Function load_datatable(ByVal sql As String) As DataTable
+        Dim connobj As New clsDB
+        Dim DataA As OleDbDataAdapter
+        Dim Conn As OleDbConnection
+        Conn = New OleDbConnection(connobj.GetConnection)
+        Dim data As New DataTable
+        Dim str As String = sql
+        DataA = New OleDbDataAdapter(str, Conn)
+        Try
+            data.Clear()
+            DataA.Fill(data)
+        Catch ex As Exception
+            MsgBox(ex.Message.ToString)
+        End Try
+        Return data
+    End Function
+
+    Public Function load_NACashdatatable(ByVal sql As String) As DataTable
+        Dim connobj As New clsDB
+        Dim DataA As OleDbDataAdapter
+        Dim Conn As OleDbConnection
+        Conn = New OleDbConnection(connobj.GetIMP_EXP_Connection)
+        Dim data As New DataTable
+        Dim str As String = sql
+        DataA = New OleDbDataAdapter(str, Conn)
+        Try
+            data.Clear()
+            DataA.Fill(data)
+        Catch ex As Exception
+            MsgBox(ex.Message.ToString)
+        End Try
+        Return data
+    End Function
+#End Region
+
+End Class
