@@ -36,11 +36,11 @@ Partial Public Class PurchaseEntryAdd
     End Property
     Private Sub PurchaseEntryAdd_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         chk = 1
-        Me.Text = getheader()
+        Me.Text = db.getheader()
         Moduleid = 11
         ' Any one of permission levels 1 to 4 returning -1 opens the form. txtUsrId must already
         ' be set through PassedText, because this check reads it.
-        If GetPermission(txtUsrId.Text, Moduleid, 1) = -1 Or GetPermission(txtUsrId.Text, Moduleid, 2) = -1 Or GetPermission(txtUsrId.Text, Moduleid, 3) = -1 Or GetPermission(txtUsrId.Text, Moduleid, 4) = -1 Then
+        If db.GetPermission(txtUsrId.Text, Moduleid, 1) = -1 Or db.GetPermission(txtUsrId.Text, Moduleid, 2) = -1 Or db.GetPermission(txtUsrId.Text, Moduleid, 3) = -1 Or db.GetPermission(txtUsrId.Text, Moduleid, 4) = -1 Then
             loadcombo()
             getorderno()
         Else
@@ -64,8 +64,8 @@ Partial Public Class PurchaseEntryAdd
     End Sub
     Private Sub clearall()
         clearitmadd()
-        Blank(GroupBox1)
-        Blank(GroupBox2)
+        cmn.Blank(GroupBox1)
+        cmn.Blank(GroupBox2)
         ' The invoice date goes back to the system date for the next entry.
         dtinvdate.Text = dtsystemdate.Text
         DataGridView.Rows.Clear()
@@ -98,7 +98,7 @@ Partial Public Class PurchaseEntryAdd
     Private Sub loadcombo()
         Dim dt As DataTable
         Dim pdt As DataTable
-        pdt = load_datatable("Select PurchasePartyID, PartyName from PurchasePartyMaster where CompanyID =" & Val(txtofficeid.Text) & " order by PartyName")
+        pdt = cmn.load_datatable("Select PurchasePartyID, PartyName from PurchasePartyMaster where CompanyID =" & Val(txtofficeid.Text) & " order by PartyName")
         cmbpartyid.DataSource = pdt
         cmbpartyid.DisplayMember = "PartyName"
         cmbpartyid.ValueMember = "PurchasePartyID"
@@ -113,20 +113,20 @@ Partial Public Class PurchaseEntryAdd
         sqlstring2 = sqlstring2 & " WHERE YNActive = -1 "
         sqlstring2 = sqlstring2 & " ORDER BY (ProductName +"" - ""+ ItemName +"" - ""+ ProductCompanyName +"" - ""+ GroupName)"
 
-        pdet = load_datatable(sqlstring2)
+        pdet = cmn.load_datatable(sqlstring2)
         cmbprodname.DataSource = pdet
         cmbprodname.DisplayMember = "Prodname"
         cmbprodname.ValueMember = "MainProductID"
         cmbprodname.Text = ""
 
-        dt = load_datatable("Select GodownID, GodownName from GodownMaster order by GodownName")
+        dt = cmn.load_datatable("Select GodownID, GodownName from GodownMaster order by GodownName")
         cmbgodownid.DataSource = dt
         cmbgodownid.DisplayMember = "GodownName"
         cmbgodownid.ValueMember = "Godownid"
 
         Dim sqlstring As String
         sqlstring = "Select IGSTTaxPerc, IGSTTaxID from IGSTMASTER where Active=-1 order by IGSTTaxID"
-        cmbigstid.DataSource = load_datatable(sqlstring)
+        cmbigstid.DataSource = cmn.load_datatable(sqlstring)
         cmbigstid.DisplayMember = "IGSTTaxPerc"
         cmbigstid.ValueMember = "IGSTTaxID"
 
@@ -134,7 +134,7 @@ Partial Public Class PurchaseEntryAdd
     End Sub
     Private Sub getorderno()
         Dim billnum As Integer
-        billnum = getBillnumber(2)
+        billnum = db.getBillnumber(2)
         Dim invyear As Integer
         Dim fromyear As Integer
         ' Financial year starts in April: months 4–12 of year Y give Y, months 1–3 give Y-1, so a
@@ -148,15 +148,15 @@ Partial Public Class PurchaseEntryAdd
         End If
         ' "0000" pads the bill number to at least four digits: bill 7 gives "Y/<prefix>/0007".
         ' Numbers above 9999 print in full.
-        txtcashmemno.Text = CStr(invyear) + "/" + getprefix(2) + "/" + Format(Val(billnum), "0000")
+        txtcashmemno.Text = CStr(invyear) + "/" + db.getprefix(2) + "/" + Format(Val(billnum), "0000")
 
     End Sub
     Private Sub cmbpartyid_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbpartyid.LostFocus
         Dim dt As DataTable
         ' Details are filled only when the typed name matches a party in the master. Quotes are
         ' doubled so the name stays inside the SQL literal.
-        If cmbpartyid.Text <> "" And SelectData("Select count(PurchasePartyID) from PurchasePartyMaster where Partyname ='" & cmbpartyid.Text.Replace("'", "''") & "'") > 0 Then
-            dt = load_datatable("Select * from PurchasePartyMaster where Partyname ='" & cmbpartyid.Text.Replace("'", "''") & "'")
+        If cmbpartyid.Text <> "" And db.SelectData("Select count(PurchasePartyID) from PurchasePartyMaster where Partyname ='" & cmbpartyid.Text.Replace("'", "''") & "'") > 0 Then
+            dt = cmn.load_datatable("Select * from PurchasePartyMaster where Partyname ='" & cmbpartyid.Text.Replace("'", "''") & "'")
             ' Sets the bound ID from the matched row, so a typed name resolves to its
             ' PurchasePartyID.
             cmbpartyid.SelectedValue = dt.Rows(0)("PurchasePartyID").ToString()
@@ -173,7 +173,7 @@ Partial Public Class PurchaseEntryAdd
         If Val(cmbigstid.Text) > 0 Then
             ' Str(Val(...)) turns the typed text into a plain number with a '.' decimal before it
             ' goes into the query.
-            If SelectData("Select count(IGSTTaxPerc) from igstmaster where IGSTTaxPerc=" & Str(Val(cmbigstid.Text)) & " and Active=-1") > 0 Then
+            If db.SelectData("Select count(IGSTTaxPerc) from igstmaster where IGSTTaxPerc=" & Str(Val(cmbigstid.Text)) & " and Active=-1") > 0 Then
                 chkYNIGST.Checked = True
             Else
                 MsgBox("This IGST Does not exist in Master")

@@ -97,18 +97,6 @@ Partial Public Class PurchaseEntryAdd
         Return (chk)
     End Function
 
-    ''' <summary>
-    ''' This handles both KeyDown and TextChanged, so the line amounts follow every keystroke and
-    ''' edit.
-    ''' </summary>
-    Private Sub txtunitprice_TextChanged(sender As Object, e As EventArgs) Handles txtunitprice.KeyDown, txtunitprice.TextChanged
-        If txtunitprice.Text <> "" Then
-
-            itemcalc()
-        Else
-        End If
-    End Sub
-
     Private Sub btnAdd_Click(sender As Object, e As EventArgs) Handles btnAdd.Click
 
         If verify() = 0 Then

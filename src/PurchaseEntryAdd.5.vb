@@ -2,12 +2,15 @@ Partial Public Class PurchaseEntryAdd
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Wired to both KeyDown and TextChanged; TextChanged passes plain EventArgs, so the TryCast
-    ''' gives Nothing and only key presses get past this check.
+    ''' Wired to both KeyDown and TextChanged: every change recalculates the line amounts, and
+    ''' Tab or Enter also adds the line.
     ''' </summary>
     Private Sub txtunitprice_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtunitprice.KeyDown, txtunitprice.TextChanged
         Dim keyArgs As System.Windows.Forms.KeyEventArgs = TryCast(e, System.Windows.Forms.KeyEventArgs)
-        If keyArgs Is Nothing Then Exit Sub
+        If keyArgs Is Nothing Then
+            If txtunitprice.Text <> "" Then itemcalc()
+            Exit Sub
+        End If
         Select Case keyArgs.KeyCode
             Case Windows.Forms.Keys.Tab, Windows.Forms.Keys.Enter
                 If txtunitprice.Text <> "" Then

@@ -1,0 +1,3 @@
+Public Class Loginfrm
+
+End Class
