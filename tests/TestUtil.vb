@@ -1,0 +1,60 @@
+Imports System.Reflection
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+' Opens forms as MainFrm does and answers the modal boxes they raise: a timer running inside the
+' modal loop records each box (its message, or the dialog's type name) and closes it.
+Public Module TestUtil
+    Public ReadOnly Boxes As New List(Of String)
+    Private ReadOnly replies As New Queue(Of DialogResult)
+    Private timer As Timer
+
+    ' The program keeps its database beside the running exe (under dotnet test, the test host's), and
+    ' makes it from Trader.sql there when it is missing.
+    Public Sub FreshDb()
+        Application.OpenForms.Cast(Of Form).ToList().ForEach(Sub(f) f.Dispose())
+        For Each ext As String In {"", "-wal", "-shm"}
+            IO.File.Delete(IO.Path.Combine(Application.StartupPath, "Trader.accdb" & ext))
+        Next
+        IO.File.Copy(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Trader.sql"), IO.Path.Combine(Application.StartupPath, "Trader.sql"), True)
+        Boxes.Clear()
+        replies.Clear()
+        If timer Is Nothing Then
+            timer = New Timer With {.Interval = 20}
+            AddHandler timer.Tick, AddressOf CloseModal
+            timer.Start()
+        End If
+    End Sub
+
+    Public Sub Answer(ParamArray answers() As DialogResult)
+        Array.ForEach(answers, AddressOf replies.Enqueue)
+    End Sub
+
+    Public Function Open(Of F As {Form, New})() As F
+        Dim frm As New F()
+        CallByName(frm, "PassedText", CallType.Let, "1")
+        CallByName(frm, "PassedcompText", CallType.Let, "1")
+        frm.Show()
+        Application.DoEvents()
+        Return frm
+    End Function
+
+    Public Function Rows(ByVal sql As String) As DataTable
+        Return New clsComn().load_datatable(sql)
+    End Function
+
+    Private Sub CloseModal(sender As Object, e As EventArgs)
+        For Each frm As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If Not frm.Modal OrElse Not frm.Visible Then Continue For
+            Dim text As FieldInfo = frm.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+            If text Is Nothing Then
+                Boxes.Add(frm.GetType().Name)
+                frm.Close()
+            Else
+                Boxes.Add(CStr(text.GetValue(frm)))
+                Dim yesNo As Boolean = frm.Controls.OfType(Of Button).Any(Function(b) b.Text.Contains("Yes"))
+                frm.DialogResult = If(replies.Count > 0, replies.Dequeue(), If(yesNo, DialogResult.Yes, DialogResult.OK))
+            End If
+        Next
+    End Sub
+End Module
