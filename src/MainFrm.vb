@@ -68,7 +68,7 @@ Public Class MainFrm
         ' Writes the current user's short date pattern so the Substring reordering below finds
         ' day, month and year at fixed positions. The change stays in that user's settings after
         ' the program exits.
-        regKey = Registry.CurrentUser.OpenSubKey("Control Panel\International", True)
+        regKey = Registry.CurrentUser.CreateSubKey("Control Panel\International")
         regKey.SetValue("sShortDate", "dd-MM-yyyy")
 
         ' Docking fills the client area, so the stretched background image covers the whole window
