@@ -407,9 +407,9 @@ Partial Public Class PurchaseEntryAdd
     Private Sub deletetrans(Maxid As Double)
         ' Detail and payment rows are removed before the main row, so none are left pointing at a
         ' deleted purchase.
-        db.SelectData("delete from PurchaseDetail where PurchaseID =" & Maxid)
+        db.SelectData("delete from PurchaseTableDetail where PurchaseID =" & Maxid)
         db.SelectData("Delete from PaymentTable where PurchaseID =" & Maxid)
-        db.SelectData("Delete from PurchaseMain where PurchaseID =" & Maxid)
+        db.SelectData("Delete from PurchaseTableMain where PurchaseID =" & Maxid)
 
 
     End Sub
