@@ -74,6 +74,13 @@ Public Class ChallanCancel
         MainFrm.PassedcompText = txtofficeid.Text
         MainFrm.Show()
     End Sub
+    Private Sub CLOSEALTCToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CLOSEALTCToolStripMenuItem.Click
+        btnclose_Click(Nothing, e)
+    End Sub
+
+    Private Sub SUBMITCRTLSToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SUBMITCRTLSToolStripMenuItem.Click
+        btnsubmit_Click(Nothing, e)
+    End Sub
     ''' <summary>
     ''' Only challans with YNSaleCreated=0 are listed, so billed challans cannot be picked.
     ''' </summary>

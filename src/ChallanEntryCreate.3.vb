@@ -235,7 +235,7 @@ Partial Public Class ChallanEntryCreate
     End Sub
 
     Private Sub DataGridView_CellContentClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView.CellClick
-        If DataGridView.CurrentRow.Cells(8).Selected Then
+        If DataGridView.CurrentRow.Cells(9).Selected Then
             If MsgBox("Do You want to edit this selected Record ?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Trader") = MsgBoxResult.Yes Then
                 dblclick = -1
                 btnAdd.Text = "Update"
@@ -251,15 +251,14 @@ Partial Public Class ChallanEntryCreate
                 cmbgodownid.SelectedValue = DataGridView.CurrentRow.Cells(12).Value
                 cmbgodownid.Text = db.getGodown(DataGridView.CurrentRow.Cells(12).Value)
             End If
-            If DataGridView.CurrentRow.Cells(9).Selected Then
-                If DataGridView.CurrentRow.Cells(1).Style.BackColor = Color.Red Then
-                    DataGridView.CurrentRow.Cells(1).Style.BackColor = Color.White
-                Else
-                    DataGridView.CurrentRow.Cells(1).Style.BackColor = Color.Red
-                End If
+        End If
+        If DataGridView.CurrentRow.Cells(10).Selected Then
+            If DataGridView.CurrentRow.Cells(1).Style.BackColor = Color.Red Then
+                DataGridView.CurrentRow.Cells(1).Style.BackColor = Color.White
+            Else
+                DataGridView.CurrentRow.Cells(1).Style.BackColor = Color.Red
             End If
         End If
-        clearitmadd()
 
         Dim total As Integer
         Dim i As Integer
@@ -267,7 +266,7 @@ Partial Public Class ChallanEntryCreate
         For i = 0 To DataGridView.Rows.Count - 1
             total = total + Val(DataGridView.Rows(i).Cells(2).Value)
         Next
-
+        txttotqty.Text = total
     End Sub
 
     Private Function fullverify()
@@ -302,16 +301,6 @@ Partial Public Class ChallanEntryCreate
         clearitmadd()
     End Sub
 
-
-    Private Sub DataGridView_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView.CellClick
-
-        If DataGridView.CurrentRow.Cells(14).Selected Then
-            If MsgBox("Do You want to edit this selected Record ?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Trader") = MsgBoxResult.Yes Then
-                dblclick = -1
-                btnAdd.Text = "Update"
-            End If
-        End If
-    End Sub
 
     Private Sub CLOSEALTCToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CLOSEALTCToolStripMenuItem.Click
         btnclose_Click(Nothing, e)

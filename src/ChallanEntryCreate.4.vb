@@ -94,10 +94,10 @@ GoToLine:
                     MsgBox("Challan Entry Saved Successfully")
                 End If
 
+            Else
+                MsgBox("You Do Not Have the Requisite Permission", MsgBoxStyle.Information, "Trader")
+                btnclose_Click(Nothing, e)
             End If
-        Else
-            MsgBox("You Do Not Have the Requisite Permission", MsgBoxStyle.Information, "Trader")
-            btnclose_Click(Nothing, e)
         End If
         ' Runs on every path, including after a failed save.
         btncancel_Click(Nothing, e)

@@ -105,8 +105,9 @@ Partial Public Class SaleEntryAdd
         End Select
     End Sub
 
-    Private Sub txtqty_TextChanged(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles txtqty.TextChanged, txtqty.KeyDown
-        Select Case e.KeyCode
+    Private Sub txtqty_TextChanged(sender As System.Object, e As System.EventArgs) Handles txtqty.TextChanged, txtqty.KeyDown
+        If TypeOf e IsNot KeyEventArgs Then Exit Sub
+        Select Case CType(e, KeyEventArgs).KeyCode
             Case Keys.Tab, Keys.Enter
                 If txtqty.Text <> "" And IsNumeric(txtqty.Text) Then
                     itemcalc()
@@ -117,7 +118,7 @@ Partial Public Class SaleEntryAdd
         End Select
     End Sub
 
-    Private Sub cmbigstid_Keydown(sender As System.Object, e As System.EventArgs) Handles cmbigstid.KeyDown
+    Private Sub cmbigstid_Keydown(sender As System.Object, e As System.EventArgs) Handles cmbigstid.LostFocus
         Dim igstPerc As Double
         ' A blank or zero rate clears the IGST flag without a lookup.
         If Val(cmbigstid.Text) > 0 Then
@@ -304,13 +305,6 @@ Partial Public Class SaleEntryAdd
             End If
             txtcashmemno.Text = CStr(Yr) + "/" + db.getprefix(7) + "/" + Format(Val(Billnumber), "0000")
         End If
-    End Sub
-
-    ''' <summary>
-    ''' Leaving the GST number box for any reason sends focus to the godown combo.
-    ''' </summary>
-    Private Sub txtgstno_TextChanged(sender As System.Object, e As System.EventArgs) Handles txtgstno.LostFocus
-        cmbgodownid.Focus()
     End Sub
 
     Private Sub cmbpartyid_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles cmbpartyid.LostFocus

@@ -222,7 +222,7 @@ Partial Public Class SaleEntryAdd
 
         Sqlq1 = "SELECT CashMemoNumb, Format(CashMemoDate,""dd/MM/yyyy"") as CashMemoDate1, SellerPartyID, TotalSaleAmount, DiscountType, Discountfigure, DiscountAmount, "
         Sqlq1 = Sqlq1 & " GrandtotalAmount, PaidAmount, BalanceAmount, SaleTableMain.CompanyID, GodownID, GroupID, ProductCompanyID, ProductID, ProductItemID, Quantity, UnitPrice,"
-        Sqlq1 = Sqlq1 & " TotalSalePrice, HSNCode, SGSTPerc, SGSTAmt, CGSTPerc, CGSTAmt"
+        Sqlq1 = Sqlq1 & " TotalSalePrice, HSNCode, SGSTPerc, SGSTAmt, CGSTPerc, CGSTAmt, PregstRate, BillValue"
         Sqlq1 = Sqlq1 & " FROM SaleTableMain INNER JOIN SaleTableDetail ON SaleTableMain.SaleID = SaleTableDetail.SaleID"
         Sqlq1 = Sqlq1 & " where SellerPartyID=" & partyid & " and CashMemoNumb='" & Replace(cshmemo, "'", "''") & "'"
         Sqlq1 = Sqlq1 & " Order by SLno"
@@ -249,16 +249,23 @@ Partial Public Class SaleEntryAdd
             nrows = dtPrintsale.Rows.Count - 1
             p1 = 0
             z = 0
+            ' The bill prints 11 cells per line: SL, name, HSN, qty, rate, value, SGST % and amount,
+            ' CGST % and amount, line total.
+            PrintSalegrid.ColumnCount = 11
             For i = 0 To dtPrintsale.Rows.Count - 1
-                ' Only the first six cells of this array are filled.
-                Dim row As String() = New String(20) {}
+                Dim row As String() = New String(10) {}
                 z = z + 1
                 row(0) = z
                 row(1) = db.getProductName(CInt(dtPrintsale.Rows(i)("GroupID").ToString), CInt(dtPrintsale.Rows(i)("ProductCompanyID").ToString), CInt(dtPrintsale.Rows(i)("ProductID").ToString), CInt(dtPrintsale.Rows(i)("ProductItemID").ToString))
-                row(2) = dtPrintsale.Rows(i)("Quantity").ToString
-                row(3) = dtPrintsale.Rows(i)("UnitPrice").ToString
-                row(4) = Val(dtPrintsale.Rows(i)("TotalSalePrice").ToString)
-                row(5) = dtPrintsale.Rows(i)("CompanyID").ToString
+                row(2) = dtPrintsale.Rows(i)("HSNCode").ToString
+                row(3) = dtPrintsale.Rows(i)("Quantity").ToString
+                row(4) = dtPrintsale.Rows(i)("PregstRate").ToString
+                row(5) = dtPrintsale.Rows(i)("BillValue").ToString
+                row(6) = dtPrintsale.Rows(i)("SGSTPerc").ToString
+                row(7) = dtPrintsale.Rows(i)("SGSTAmt").ToString
+                row(8) = dtPrintsale.Rows(i)("CGSTPerc").ToString
+                row(9) = dtPrintsale.Rows(i)("CGSTAmt").ToString
+                row(10) = Val(dtPrintsale.Rows(i)("TotalSalePrice").ToString)
                 PrintSalegrid.Rows.Add(row)
             Next
 

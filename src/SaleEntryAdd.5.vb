@@ -117,7 +117,7 @@ Partial Public Class SaleEntryAdd
         Return res
     End Function
 
-    Private Sub BTNPRINT_Click(sender As Object, e As EventArgs)
+    Private Sub BTNPRINT_Click(sender As Object, e As EventArgs) Handles btnPrint.Click
         Dim p As New PrintDialog
         p.Document = Pdcreport
         dlgPreview.Document = Pdcreport
