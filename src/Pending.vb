@@ -13,8 +13,3 @@ Partial Public Class CreateSale_Challan
     Private Sub InitializeComponent()
     End Sub
 End Class
-Public Class rtoW
-    Public Shared Function RupeesToWord1(ByVal s As String) As String
-        Return ""
-    End Function
-End Class
