@@ -10,6 +10,7 @@ Namespace Global.System.Data.OleDb
     Public Class OleDbConnection
         Friend ReadOnly DbPath As String
         Friend Sqlite As SqliteConnection
+        Friend ReadOnly Pending As New List(Of IDisposable)
 
         Public Sub New(ByVal connectionString As String)
             Dim m = Text.RegularExpressions.Regex.Match(connectionString, "Data Source\s*=\s*([^;]+)", Text.RegularExpressions.RegexOptions.IgnoreCase)
@@ -33,7 +34,10 @@ Namespace Global.System.Data.OleDb
             End If
         End Sub
 
+        ' SQLite keeps its locks while a reader or command is left open, so they go before the connection.
         Public Sub Close()
+            Pending.ForEach(Sub(p) p.Dispose())
+            Pending.Clear()
             If Sqlite IsNot Nothing Then Sqlite.Close()
             Sqlite = Nothing
         End Sub
@@ -63,6 +67,7 @@ Namespace Global.System.Data.OleDb
 
         Friend Function ToSqlite() As SqliteCommand
             Dim cmd As New SqliteCommand(AccessSql.Translate(CommandText), Connection.Sqlite)
+            Connection.Pending.Add(cmd)
             For Each v As Object In Parameters.Values
                 cmd.Parameters.Add(New SqliteParameter With {.Value = AccessSql.ParamValue(v)})
             Next
@@ -70,7 +75,9 @@ Namespace Global.System.Data.OleDb
         End Function
 
         Public Function ExecuteReader() As OleDbDataReader
-            Return New OleDbDataReader(ToSqlite().ExecuteReader())
+            Dim r As SqliteDataReader = ToSqlite().ExecuteReader()
+            Connection.Pending.Insert(0, r)
+            Return New OleDbDataReader(r)
         End Function
 
         Public Function ExecuteNonQuery() As Integer
