@@ -52,7 +52,11 @@ Public Class Loginfrm
             Dim main As MainFrm = MainFrm
             main.PassedText = usr.Rows(0)("Loginid").ToString
             main.PassedcompText = IIf(Val(usr.Rows(0)("CompanyID").ToString) > 0, usr.Rows(0)("CompanyID").ToString, "1")
-            main.Show()
+            Try
+                main.Show()
+            Catch ex As ObjectDisposedException
+                ' Under Mono a form that its Load closes is disposed before Show returns.
+            End Try
             If Not Me.Visible AndAlso main.IsDisposed Then Me.Close()
         End If
     End Sub

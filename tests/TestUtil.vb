@@ -48,8 +48,10 @@ Public Module TestUtil
             If Not frm.Modal OrElse Not frm.Visible Then Continue For
             Dim text As FieldInfo = frm.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
             If text Is Nothing Then
+                ' A form opened with ShowDialog leaves through its own Close button, as a user leaves it.
                 Boxes.Add(frm.GetType().Name)
-                frm.Close()
+                Dim btnclose As Button = frm.Controls.Find("btnclose", True).OfType(Of Button).FirstOrDefault()
+                If btnclose IsNot Nothing Then btnclose.PerformClick() Else frm.Close()
             Else
                 Boxes.Add(CStr(text.GetValue(frm)))
                 Dim yesNo As Boolean = frm.Controls.OfType(Of Button).Any(Function(b) b.Text.Contains("Yes"))
