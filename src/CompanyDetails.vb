@@ -196,7 +196,7 @@ Public Class CompanyDetails
                 End If
             ElseIf chk = 2 Then
                 If db.GetPermission(txtUsrId.Text, Moduleid, 2) = -1 Then
-                    ' Name and licence are required here but are not written by the update.
+                    ' The licence is required here but is not written by the update.
                     If txtcompname.Text <> "" And txtprodlicno.Text <> "" And txtcompid.Text <> "" Then
                         rd = 0
                         Dim companyId As Long
@@ -204,7 +204,7 @@ Public Class CompanyDetails
                         ' A non-numeric id sends no query and reports the error. The invariant
                         ' format keeps group separators out of the SQL.
                         If Long.TryParse(txtcompid.Text, companyId) Then
-                        q = "Update CompanyMaster set CompanyAddress='" & SqlText(txtcompaddress.Text) & "'," _
+                        q = "Update CompanyMaster set CompanyName='" & SqlText(txtcompname.Text) & "', CompanyAddress='" & SqlText(txtcompaddress.Text) & "'," _
         & " CompanyPh='" & SqlText(txtcompphone.Text) & "'," _
         & " Email='" & SqlText(txtcompemail.Text) & "'," _
         & " CompVAT='" & SqlText(txtcompvat.Text) & "'," _

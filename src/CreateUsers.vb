@@ -4,6 +4,7 @@ Public Class CreateUsers
     Dim chk As Integer
     Dim cmb As New ComboBox
     Dim Moduleid As Integer = 0
+    Dim editid As Integer
 
     Private _PassedCompText As String
     Private _passedText As String
@@ -170,6 +171,7 @@ Public Class CreateUsers
             'Security code start here
             'Below if statement is to check admin user as this cannot be modified
             If CInt(DataGridView.CurrentRow.Cells(5).Value.ToString) <> 1 Then
+                editid = DataGridView.CurrentRow.Cells(5).Value
                 txtloginname.Text = DataGridView.CurrentRow.Cells(1).Value.ToString
                 txtpasswrd.Text = DataGridView.CurrentRow.Cells(2).Value.ToString
                 txtemplname.Text = DataGridView.CurrentRow.Cells(3).Value.ToString
@@ -179,7 +181,7 @@ Public Class CreateUsers
                     chkactive.Checked = False
                 End If
                 cmbcompid.Text = DataGridView.CurrentRow.Cells(7).Value
-                cmbcompid.SelectedValue = DataGridView.CurrentRow.Cells(8).Value
+                cmbcompid.SelectedValue = CInt(DataGridView.CurrentRow.Cells(8).Value)
                 btnadd.Text = "Update"
             Else
                 MsgBox("Admin User Cannot be Modified", MsgBoxStyle.Information, "Trader")
@@ -195,7 +197,7 @@ Public Class CreateUsers
     Private Sub clear()
         cmn.Blank(GroupBox1)
         chkactive.Checked = True
-
+        btnadd.Text = "Add"
         chk = 1
     End Sub
 
@@ -269,7 +271,7 @@ Public Class CreateUsers
 
                     'FOR UPDATION LOGIC 'start here
 
-                    db.updtUsr(DataGridView.CurrentRow.Cells(5).Value, txtloginname.Text, txtpasswrd.Text, txtemplname.Text, IIf(chkactive.Checked = True, -1, 0), cmbcompid.SelectedValue)
+                    db.updtUsr(editid, txtloginname.Text, txtpasswrd.Text, txtemplname.Text, IIf(chkactive.Checked = True, -1, 0), cmbcompid.SelectedValue)
                     MsgBox("Login Updated Successfully", MsgBoxStyle.Information, "Trader")
                 Else
                     MsgBox("You Do Not Have the Requisite Permission", MsgBoxStyle.Information, "Trader")

@@ -9,6 +9,7 @@ Public Class ProductMaster
     Dim chk As Integer
     Dim cmb As New ComboBox
     Dim Moduleid As Integer = 0
+    Dim editid As Integer
 
     '----Bypass The ALT + F4 ( To Avoid Ending the App ) - start
     Protected Overrides ReadOnly Property CreateParams() As System.Windows.Forms.CreateParams
@@ -226,7 +227,7 @@ Public Class ProductMaster
         End If
     End Sub
     ''' <summary>
-    ''' This handles LostFocus despite its name, and it runs in edit mode as well. It narrows the
+    ''' This handles LostFocus despite its name. In edit mode it only upper-cases. It narrows the
     ''' company list to the typed group. HSN and GST are taken from the group's first existing row.
     ''' A group with no rows leaves both boxes and their ReadOnly state as they were.
     ''' </summary>
@@ -235,6 +236,7 @@ Public Class ProductMaster
             ' Names are upper-cased before they are used in the WHERE clauses and saved, so they
             ' are compared in the same case as they are stored.
             cmbgroupid.Text = cmbgroupid.Text.ToUpper
+            If chk = 2 Then Exit Sub
 
             '(2)
             Dim dttableCOMP As DataTable
@@ -346,6 +348,7 @@ Public Class ProductMaster
     Private Sub cmbcompid_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbcompid.LostFocus
         If cmbcompid.Text <> "" Then
             cmbcompid.Text = cmbcompid.Text.ToUpper
+            If chk = 2 Then Exit Sub
 
             '(2)
             Dim dttableCOMP As DataTable
@@ -391,6 +394,7 @@ Public Class ProductMaster
     Private Sub cmbprodid_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbprodid.LostFocus
         If cmbprodid.Text <> "" Then
             cmbprodid.Text = cmbprodid.Text.ToUpper
+            If chk = 2 Then Exit Sub
 
             '(3)
             Dim dttableITM As DataTable
@@ -645,11 +649,10 @@ Public Class ProductMaster
                 If db.GetPermission(txtUsrId.Text, Moduleid, 2) = -1 Then
                     varRes = 0
 
-                    ' Updates are keyed by MainProductID from hidden cell 11 of the grid's current
-                    ' row. The current row must still be the row picked for edit in
+                    ' Updates are keyed by the MainProductID of the row picked for edit in
                     ' DataGridView_CellClick. The ids stay as they are and the four names are
                     ' written again.
-                    varRes = db.UpdtProduct(DataGridView.CurrentRow.Cells(11).Value, cmbgroupid.Text, cmbcompid.Text, cmbprodid.Text, cmbitemid.Text, CInt(txtbenchmark.Text), IIf(chkynactive.Checked, -1, 0), txtUsrId.Text, dttransdate.Text, txthsncode.Text, txtgstperc.Text)
+                    varRes = db.UpdtProduct(editid, cmbgroupid.Text, cmbcompid.Text, cmbprodid.Text, cmbitemid.Text, CInt(txtbenchmark.Text), IIf(chkynactive.Checked, -1, 0), txtUsrId.Text, dttransdate.Text, txthsncode.Text, txtgstperc.Text)
                     If varRes = 0 Then
                         MsgBox("Product Update Successfully", MsgBoxStyle.Information)
                     Else
@@ -689,6 +692,7 @@ Public Class ProductMaster
         If DataGridView.CurrentRow.Cells(14).Selected Then
             If MsgBox("Do you want to Edit this record", MsgBoxStyle.YesNo, "Trader") = MsgBoxResult.Yes Then
                 chk = 2
+                editid = DataGridView.CurrentRow.Cells(11).Value
                 Call loadcombo_foredit()
 
                 MsgBox("Only Benchmark, Name of Product and YNActive can be changed", MsgBoxStyle.Information)
@@ -723,7 +727,7 @@ Public Class ProductMaster
                 Me.cmbcompid.DataSource = dttableCOMP
                 Me.cmbcompid.ValueMember = "ProductCompanyID"
                 Me.cmbcompid.DisplayMember = "ProductCompanyName"
-                Me.cmbcompid.SelectedValue = DataGridView.CurrentRow.Cells(8).Value
+                Me.cmbcompid.SelectedValue = CInt(DataGridView.CurrentRow.Cells(8).Value)
 
                 '(3)
                 Dim dttablePROD As DataTable
@@ -733,7 +737,7 @@ Public Class ProductMaster
                 Me.cmbprodid.DataSource = dttablePROD
                 Me.cmbprodid.ValueMember = "ProductID"
                 Me.cmbprodid.DisplayMember = "ProductName"
-                Me.cmbprodid.SelectedValue = DataGridView.CurrentRow.Cells(9).Value
+                Me.cmbprodid.SelectedValue = CInt(DataGridView.CurrentRow.Cells(9).Value)
 
                 Dim dttableITM As DataTable
                 strSQL = "Select distinct ProductItemID, ItemName from ProductMaster "
@@ -743,7 +747,7 @@ Public Class ProductMaster
                 Me.cmbitemid.DataSource = dttableITM
                 Me.cmbitemid.ValueMember = "ProductItemID"
                 Me.cmbitemid.DisplayMember = "ItemName"
-                Me.cmbitemid.SelectedValue = DataGridView.CurrentRow.Cells(10).Value
+                Me.cmbitemid.SelectedValue = CInt(DataGridView.CurrentRow.Cells(10).Value)
 
                 Me.btnAdd.Text = "Update"
 
