@@ -189,16 +189,17 @@ Public Class SaleLedgerFrm
 
 
                 If CInt(txtUsrId.Text) = 1 Then
-                    query = "SELECT sum(GrandtotalAmount) as SumGrandtotalAmount, Sum(PaidAmount) AS SumOfPaidAmount, Sum(DiscountAmt) AS SumOfDiscountAmt, CashMemoNumb, "
+                    query = "SELECT Max(GrandtotalAmount) as SumGrandtotalAmount, Sum(PaidAmount) AS SumOfPaidAmount, Sum(DiscountAmt) AS SumOfDiscountAmt, CashMemoNumb, "
                     query = query & " format(CashMemoDate,""dd/MM/yyyy"") as CashMemoDate1, SellerPartyid, CompanyID"
                     query = query & " FROM ReceiptTable "
                     query = query & " Where ReceiptDate >=#" & fromdate & "# and ReceiptDate <=#" & Todate & "#"
-                    ' All receipts of one cash memo within the range collapse into one row with
-                    ' summed amounts. The range filter is on ReceiptDate, not on the memo date.
+                    ' All receipts of one cash memo within the range collapse into one row: the bill
+                    ' once, paid and discount summed. The range filter is on ReceiptDate, not on the
+                    ' memo date.
                     query = query & " GROUP BY CashMemoNumb, CashMemoDate, SellerPartyid, CompanyID"
                     query = query & " ORDER BY CompanyID, CashMemoNumb, CashMemoDate, SellerPartyid;"
                 Else
-                    query = "SELECT sum(GrandtotalAmount) as SumGrandtotalAmount, Sum(PaidAmount) AS SumOfPaidAmount, Sum(DiscountAmt) AS SumOfDiscountAmt, CashMemoNumb, "
+                    query = "SELECT Max(GrandtotalAmount) as SumGrandtotalAmount, Sum(PaidAmount) AS SumOfPaidAmount, Sum(DiscountAmt) AS SumOfDiscountAmt, CashMemoNumb, "
                     query = query & " format(CashMemoDate,""dd/MM/yyyy"") as CashMemoDate1, SellerPartyid, CompanyID"
                     query = query & " FROM ReceiptTable "
                     query = query & " Where CompanyID =" & Val(txtofficeid.Text) & " and ReceiptDate >=#" & fromdate & "# and ReceiptDate <=#" & Todate & "#"
@@ -209,14 +210,14 @@ Public Class SaleLedgerFrm
             End If
             If rdbtnparticular.Checked = True Then
                 If CInt(txtUsrId.Text) = 1 Then
-                    query = "SELECT sum(GrandtotalAmount) as SumGrandtotalAmount, Sum(PaidAmount) AS SumOfPaidAmount, Sum(DiscountAmt) AS SumOfDiscountAmt, CashMemoNumb, "
+                    query = "SELECT Max(GrandtotalAmount) as SumGrandtotalAmount, Sum(PaidAmount) AS SumOfPaidAmount, Sum(DiscountAmt) AS SumOfDiscountAmt, CashMemoNumb, "
                     query = query & " format(CashMemoDate,""dd/MM/yyyy"") as CashMemoDate1, SellerPartyid, CompanyID"
                     query = query & " FROM ReceiptTable "
                     query = query & " Where SellerPartyid = " & Val(cmbpartyid.SelectedValue) & " and ReceiptDate >=#" & fromdate & "# and ReceiptDate <=#" & Todate & "#"
                     query = query & " GROUP BY CashMemoNumb, CashMemoDate, SellerPartyid, CompanyID"
                     query = query & " ORDER BY CompanyID, CashMemoNumb, CashMemoDate, SellerPartyid;"
                 Else
-                    query = "SELECT sum(GrandtotalAmount) as SumGrandtotalAmount, Sum(PaidAmount) AS SumOfPaidAmount, Sum(DiscountAmt) AS SumOfDiscountAmt, CashMemoNumb, "
+                    query = "SELECT Max(GrandtotalAmount) as SumGrandtotalAmount, Sum(PaidAmount) AS SumOfPaidAmount, Sum(DiscountAmt) AS SumOfDiscountAmt, CashMemoNumb, "
                     query = query & " format(CashMemoDate,""dd/MM/yyyy"") as CashMemoDate1, SellerPartyid, CompanyID"
                     query = query & " FROM ReceiptTable "
                     query = query & " Where CompanyID =" & Val(txtofficeid.Text) & " and SellerPartyid = " & Val(cmbpartyid.SelectedValue) & " and ReceiptDate >=#" & fromdate & "# and ReceiptDate <=#" & Todate & "#"
@@ -383,10 +384,10 @@ Public Class SaleLedgerFrm
                         End If
                     End If
                 Next
-                ' This must run before the totals below. It blanks a bill amount that repeats in
-                ' consecutive rows, so a cash memo whose bill shows on every receipt counts once:
-                ' two receipts of a 500 bill give "500" and "" and add up to 500, not 1000. Moving
-                ' this after the totals would count the bill once per receipt.
+                ' This must run before the totals below. It blanks the bill amount on every receipt
+                ' after a cash memo's first, so the bill counts once per memo: two receipts of a
+                ' 500 bill give "500" and "" and add up to 500, not 1000. Moving this after the
+                ' totals would count the bill once per receipt.
                 GenerateUniqueData()
 
                 tot1 = 0
@@ -411,8 +412,8 @@ Public Class SaleLedgerFrm
     End Sub
 
     ''' <summary>
-    ''' Blanks a cell when it equals the cell above, so repeated office, memo, date and bill values
-    ''' show once per run. This depends on the ORDER BY keeping equal values in adjacent rows. With
+    ''' Blanks a cell when it equals the cell above, so repeated office, memo and date values show
+    ''' once per run, and each memo's bill shows once. This depends on the ORDER BY keeping equal values in adjacent rows. With
     ''' no rows it does nothing.
     ''' </summary>
     Private Sub GenerateUniqueData()
@@ -448,11 +449,11 @@ Public Class SaleLedgerFrm
                     chk = Detailgrid.Rows(j).Cells(4).Value
                 End If
             Next
-            ' Bill amount column. Blanking it is what makes the detail bill total count each run
-            ' once.
+            ' Bill amount column, blanked where the memo number was blanked above. That is what
+            ' makes the detail bill total count each memo once.
             chk = Detailgrid.Rows(0).Cells(6).Value
             For q = 1 To Detailgrid.Rows.Count - 1
-                If Detailgrid.Rows(q).Cells(6).Value = chk Then
+                If Detailgrid.Rows(q).Cells(3).Value = String.Empty Then
                     Detailgrid.Rows(q).Cells(6).Value = String.Empty
                 Else
                     chk = Detailgrid.Rows(q).Cells(6).Value

@@ -286,7 +286,7 @@ Public Class SaleReport
                     If CInt(txtUsrId.Text) = 1 Then
                         str = "SELECT SaleTableMain.SaleID, CashMemoNumb, format(CashMemoDate,""dd/MM/yyyy"") as CashMemoDate1, PartyName, TotalSaleAmount, DiscountAmount,  " _
                         + " OfferDiscountAmount, BillVatAmount, GrandtotalAmount, PaidAmount, BalanceAmount" _
-                        + " FROM (SaleTableMain INNER JOIN SellerPartyMaster ON SaleTableMain.SellerPartyID = SellerPartyMaster.SellerPartyID) INNER JOIN SaleTableDetail ON SaleTableMain.SaleID = SaleTableDetail.SaleID"
+                        + " FROM SaleTableMain INNER JOIN SellerPartyMaster ON SaleTableMain.SellerPartyID = SellerPartyMaster.SellerPartyID"
 
                         ' With a particular party selected, the date range is not applied. A cash
                         ' memo narrows the result only when a party is also chosen, and with party

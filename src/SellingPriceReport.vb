@@ -141,35 +141,35 @@ Public Class SellingPriceReport
             Dim dt As DataTable, Show As String
             If rdbtnAll.Checked = True Then
                 If CInt(txtUsrId.Text) = 1 Then
-                    Show = "SELECT GroupID, ProductCompanyID, ProductID, ProductItemID, SellerPartyID, UnitPrice, format(CashMemoDate,""dd/MM/yyyy"") as CashMemoDate1, CompanyID"
+                    Show = "SELECT GroupID, ProductCompanyID, ProductID, ProductItemID, SellerPartyID, UnitPrice, format(CashMemoDate,""dd/MM/yyyy"") as CashMemoDate1, SaleTableMain.CompanyID"
                     Show = Show + " FROM SaleTableMain INNER JOIN SaleTableDetail ON SaleTableMain.SaleID = SaleTableDetail.SaleID"
                     Show = Show + " WHERE CashMemoDate >=#" & sDate & "# and CashMemoDate <=#" & eDate & "#  and Description <>""ZZZZZ"""
-                    Show = Show + " GROUP BY CompanyID, GroupID, ProductCompanyID, ProductID, ProductItemID, SellerPartyID, UnitPrice, CashMemoDate"
+                    Show = Show + " GROUP BY SaleTableMain.CompanyID, GroupID, ProductCompanyID, ProductID, ProductItemID, SellerPartyID, UnitPrice, CashMemoDate"
                     Show = Show + " ORDER BY GroupID, ProductCompanyID, ProductID, ProductItemID;"
                 Else
-                    Show = "SELECT GroupID, ProductCompanyID, ProductID, ProductItemID, SellerPartyID, UnitPrice, format(CashMemoDate,""dd/MM/yyyy"") as CashMemoDate1, CompanyID"
+                    Show = "SELECT GroupID, ProductCompanyID, ProductID, ProductItemID, SellerPartyID, UnitPrice, format(CashMemoDate,""dd/MM/yyyy"") as CashMemoDate1, SaleTableMain.CompanyID"
                     Show = Show + " FROM SaleTableMain INNER JOIN SaleTableDetail ON SaleTableMain.SaleID = SaleTableDetail.SaleID"
-                    Show = Show + " WHERE CompanyID=" & txtofficeid.Text & " and CashMemoDate >=#" & sDate & "# and CashMemoDate <=#" & eDate & "#  and Description <>""ZZZZZ"""
-                    Show = Show + " GROUP BY CompanyID, GroupID, ProductCompanyID, ProductID, ProductItemID, SellerPartyID, UnitPrice, CashMemoDate"
+                    Show = Show + " WHERE SaleTableMain.CompanyID=" & txtofficeid.Text & " and CashMemoDate >=#" & sDate & "# and CashMemoDate <=#" & eDate & "#  and Description <>""ZZZZZ"""
+                    Show = Show + " GROUP BY SaleTableMain.CompanyID, GroupID, ProductCompanyID, ProductID, ProductItemID, SellerPartyID, UnitPrice, CashMemoDate"
                     Show = Show + " ORDER BY GroupID, ProductCompanyID, ProductID, ProductItemID;"
                 End If
             End If
             If rdbtnparticular.Checked = True Then
                 If CInt(txtUsrId.Text) = 1 Then
-                    Show = "SELECT GroupID, ProductCompanyID, ProductID, ProductItemID, SellerPartyID, UnitPrice, format(CashMemoDate,""dd/MM/yyyy"") as CashMemoDate1, CompanyID"
+                    Show = "SELECT GroupID, ProductCompanyID, ProductID, ProductItemID, SellerPartyID, UnitPrice, format(CashMemoDate,""dd/MM/yyyy"") as CashMemoDate1, SaleTableMain.CompanyID"
                     Show = Show + " FROM SaleTableMain INNER JOIN SaleTableDetail ON SaleTableMain.SaleID = SaleTableDetail.SaleID"
                     Show = Show + " WHERE CashMemoDate >=#" & sDate & "# and CashMemoDate <=#" & eDate & "# and Description <>""ZZZZZ"""
                     Show = Show + " AND (GroupID=" & txtgroupid.Text & " and ProductCompanyID=" & txtcompid.Text & " and ProductID=" & txtproductid.Text & " and ProductItemID=" & txtproditmid.Text & ")"
-                    Show = Show + " GROUP BY CompanyID, GroupID, ProductCompanyID, ProductID, ProductItemID, SellerPartyID, UnitPrice, CashMemoDate"
-                    Show = Show + " ORDER BY CompanyID, GroupID, ProductCompanyID, ProductID, ProductItemID;"
+                    Show = Show + " GROUP BY SaleTableMain.CompanyID, GroupID, ProductCompanyID, ProductID, ProductItemID, SellerPartyID, UnitPrice, CashMemoDate"
+                    Show = Show + " ORDER BY SaleTableMain.CompanyID, GroupID, ProductCompanyID, ProductID, ProductItemID;"
                 Else
-                    Show = "SELECT GroupID, ProductCompanyID, ProductID, ProductItemID, SellerPartyID, UnitPrice, format(CashMemoDate,""dd/MM/yyyy"") as CashMemoDate1, CompanyID"
+                    Show = "SELECT GroupID, ProductCompanyID, ProductID, ProductItemID, SellerPartyID, UnitPrice, format(CashMemoDate,""dd/MM/yyyy"") as CashMemoDate1, SaleTableMain.CompanyID"
                     Show = Show + " FROM SaleTableMain INNER JOIN SaleTableDetail ON SaleTableMain.SaleID = SaleTableDetail.SaleID"
                     Show = Show + " WHERE CashMemoDate >=#" & sDate & "# and CashMemoDate <=#" & eDate & "# and Description <>""ZZZZZ"""
-                    Show = Show + " AND CompanyID=" & txtofficeid.Text
+                    Show = Show + " AND SaleTableMain.CompanyID=" & txtofficeid.Text
                     Show = Show + " and (GroupID=" & txtgroupid.Text & " and ProductCompanyID=" & txtcompid.Text & " and ProductID=" & txtproductid.Text & " and ProductItemID=" & txtproditmid.Text & ")"
-                    Show = Show + " GROUP BY CompanyID, GroupID, ProductCompanyID, ProductID, ProductItemID, SellerPartyID, UnitPrice, CashMemoDate"
-                    Show = Show + " ORDER BY CompanyID, GroupID, ProductCompanyID, ProductID, ProductItemID;"
+                    Show = Show + " GROUP BY SaleTableMain.CompanyID, GroupID, ProductCompanyID, ProductID, ProductItemID, SellerPartyID, UnitPrice, CashMemoDate"
+                    Show = Show + " ORDER BY SaleTableMain.CompanyID, GroupID, ProductCompanyID, ProductID, ProductItemID;"
                 End If
             End If
             dt = cmn.load_datatable(Show)
@@ -177,7 +177,7 @@ Public Class SellingPriceReport
                 Dim j As String = 0
                 For i As Integer = 0 To dt.Rows.Count - 1
                     j = j + 1
-                    Dim row As String() = New String() {j, db.getcompname(dt.Rows(i).Item("CompanyID").ToString()), db.getProductName(dt.Rows(i).Item("GroupID").ToString(), dt.Rows(i).Item("ProductCompanyID").ToString(), dt.Rows(i).Item("ProductID").ToString(), dt.Rows(i).Item("ProductItemID").ToString()), db.getPartyName(dt.Rows(i).Item("SellerPartyID").ToString(), 2), dt.Rows(i).Item("CashMemoDate1").ToString(), dt.Rows(i).Item("UnitPrice").ToString(), Nothing, Nothing, Nothing, Nothing, Nothing}
+                    Dim row As String() = New String() {j, db.getcompname(dt.Rows(i).Item("CompanyID").ToString()), db.getProductName(dt.Rows(i).Item("GroupID").ToString(), dt.Rows(i).Item("ProductCompanyID").ToString(), dt.Rows(i).Item("ProductID").ToString(), dt.Rows(i).Item("ProductItemID").ToString()), db.getPartyName(dt.Rows(i).Item("SellerPartyID").ToString(), 1), dt.Rows(i).Item("CashMemoDate1").ToString(), dt.Rows(i).Item("UnitPrice").ToString(), Nothing, Nothing, Nothing, Nothing, Nothing}
                     DataGridView.Rows.Add(row)
                 Next
                 GenerateUniqueData()

@@ -111,4 +111,126 @@ Public Class MastersReportsTests
         Assert.Equal({"1|CEILING DLX|48 INCH|12", "2|TABLE|16 INCH|18"}, TestUtil.Rows("Select MainProductID, ProductName, ItemName, GSTPerc from ProductMaster order by MainProductID").Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray)))
         Assert.Equal({"HSN Code Cannot be Blank", "Product Created Successfully", "Product Created Successfully", "Do you want to Edit this record", "Only Benchmark, Name of Product and YNActive can be changed", "Product Update Successfully"}, TestUtil.Boxes)
     End Sub
+
+    ' Report data as the entry forms write it, through clsDB's own inserts: two products of one group
+    ' (two companies, so both are ProductID 1), two purchases, two sales (the first with both items),
+    ' their receipts and one cancelled sale.
+    Private Sub Entries()
+        db.insrtProduct(1, 1, 1, 1, 1, "FAN", "USHA", "CEILING", "48 INCH", 0, -1, 1, "01-04-2026", "8414", 18)
+        db.insrtProduct(2, 1, 2, 1, 1, "FAN", "BAJAJ", "TABLE", "16 INCH", 0, -1, 1, "01-04-2026", "8414", 18)
+        db.insrtpurparty(1, 1, "Usha Distributors", "Howrah", "033-1", "98301", "", "19AAB")
+        db.insrtsellerparty(1, 1, "Ram Stores", "Kolkata", "033-2", "19AAC", "West Bengal", "19")
+        db.insrtsellerparty(2, 1, "Shyam Agencies", "Siliguri", "0353-3", "19AAD", "West Bengal", "19")
+        db.insrtpurchmain(1, "PR/1", "05-04-2026", 1, "INV-11", "05-04-2026", "05-04-2026", 1180, 1, "05-04-2026")
+        db.insrtpurchdetail(1, 1, 1, 1, 1, 1, 1, 1, 1, 10, 150, 100, "8414", 9, 90, 9, 90, 0, 0, 1180)
+        db.insrtpurchmain(2, "PR/2", "20-04-2026", 1, "INV-12", "20-04-2026", "20-04-2026", 944, 1, "20-04-2026")
+        db.insrtpurchdetail(2, 2, 1, 1, 1, 1, 2, 1, 1, 10, 120, 80, "8414", 9, 72, 9, 72, 0, 0, 944)
+        db.insrtsalemain(1, "SL/1", "10-04-2026", 1, 1, 1416, 1, 0, 0, 1416, 1000, 416, 1, "10-04-2026")
+        db.insrtsaledetail(1, 1, 1, 1, 1, 1, 1, 1, 2, 590, 500, 1000, 1180, "8414", 9, 90, 9, 90, 0, 0, "")
+        db.insrtsaledetail(2, 1, 2, 1, 1, 2, 1, 1, 1, 236, 200, 200, 236, "8414", 9, 18, 9, 18, 0, 0, "")
+        db.insrtReceiptTable(1, 1, "SL/1", "10-04-2026", "10-04-2026", 1, 1, 1416, 1000, 0, 416, 0, 1, "10-04-2026")
+        db.insrtsalemain(2, "SL/2", "25-04-2026", 1, 2, 590, 1, 0, 0, 590, 590, 0, 1, "25-04-2026")
+        db.insrtsaledetail(3, 2, 1, 1, 1, 1, 1, 1, 1, 590, 500, 500, 590, "8414", 9, 45, 9, 45, 0, 0, "")
+        db.insrtReceiptTable(2, 2, "SL/2", "25-04-2026", "25-04-2026", 1, 2, 590, 590, 0, 0, -1, 1, "25-04-2026")
+        db.insrtcancelRecords(1, 2, "Sale", "28-04-2026", 1, "SL/3 1", "27-04-2026", 500, 200, 300, "Wrong party", 1, "28-04-2026")
+    End Sub
+
+    Private Function Cells(ByVal g As DataGridView, ByVal ParamArray cols() As Integer) As String()
+        Return g.Rows.Cast(Of DataGridViewRow).Select(Function(r) String.Join("|", cols.Select(Function(c) CStr(r.Cells(c).Value)))).ToArray()
+    End Function
+
+    Private Sub Range(ByVal fromPicker As DateTimePicker, ByVal toPicker As DateTimePicker, ByVal d1 As Integer, ByVal d2 As Integer)
+        fromPicker.Value = New Date(2026, 4, d1)
+        toPicker.Value = New Date(2026, 4, d2)
+    End Sub
+
+    <Fact>
+    Public Sub SaleReportShowsEachSaleOnceWithTotalsByDateAndParty()
+        Entries()
+        Dim f As SaleReport = TestUtil.Open(Of SaleReport)()
+        Range(f.dtfromdate, f.dttodate, 10, 25)
+        f.btnshow.PerformClick()
+        Assert.Equal({"1|XYZ Company|Ram Stores|SL/1|10/04/2026|1416.00|1000.00|416.00", "2||Shyam Agencies|SL/2|25/04/2026|590.00|590.00|0.00"}, Cells(f.SummaryGrid, 0, 1, 2, 3, 4, 9, 10, 11))
+        Assert.Equal({"2006.00", "1590.00", "416.00"}, {f.txttotamt.Text, f.txtpaidamt.Text, f.txtbalamt.Text})
+        f.rdbtnparticular.Checked = True
+        Type(f.cmbwholesaleid, "Ram Stores")
+        f.btnshow.PerformClick()
+        Assert.Equal({"1|SL/1|1416.00"}, Cells(f.SummaryGrid, 0, 3, 9))
+        Assert.Equal("1416.00", f.txttotamt.Text)
+        f.rdbtndetail.Checked = True
+        f.btnshow.PerformClick()
+        Assert.Equal({"SL/1|CEILING - 48 INCH|2|590.00|1180.00", "|TABLE - 16 INCH|1|236.00|236.00"}, Cells(f.Detailgrid, 2, 5, 6, 7, 11))
+        Assert.Equal("1416.00", f.txtunittotal.Text)
+        Assert.Empty(TestUtil.Boxes)
+    End Sub
+
+    <Fact>
+    Public Sub CostPriceReportListsPurchasePricesByDateAndProduct()
+        Entries()
+        Dim f As CostPriceReport = TestUtil.Open(Of CostPriceReport)()
+        Range(f.dtfromdate, f.dttodate, 5, 20)
+        f.btnshow.PerformClick()
+        Assert.Equal({"1|XYZ Company|CEILING - 48 INCH|Usha Distributors|INV-11|05/04/2026|100", "2||TABLE - 16 INCH|Usha Distributors|INV-12|20/04/2026|80"}, Cells(f.DataGridView, 0, 1, 2, 3, 4, 5, 6))
+        f.rdbtnparticular.Checked = True
+        Type(f.cmbproductid, "")
+        f.btnshow.PerformClick()
+        Type(f.cmbproductid, "FAN - BAJAJ - TABLE - 16 INCH")
+        Raise(f.cmbproductid, "OnLostFocus", EventArgs.Empty)
+        f.btnshow.PerformClick()
+        Assert.Equal({"TABLE - 16 INCH|80"}, Cells(f.DataGridView, 2, 6))
+        Assert.Equal({"Select Product"}, TestUtil.Boxes)
+    End Sub
+
+    <Fact>
+    Public Sub SellingPriceReportListsSalePricesByDateAndProduct()
+        Entries()
+        Dim f As SellingPriceReport = TestUtil.Open(Of SellingPriceReport)()
+        Range(f.dtfromdate, f.dttodate, 10, 25)
+        f.btnshow.PerformClick()
+        Assert.Equal({"1|XYZ Company|CEILING - 48 INCH|Ram Stores|10/04/2026|590", "2|||Shyam Agencies|25/04/2026|590", "3||TABLE - 16 INCH|Ram Stores|10/04/2026|236"}, Cells(f.DataGridView, 0, 1, 2, 3, 4, 5))
+        f.rdbtnparticular.Checked = True
+        Type(f.cmbproductid, "FAN - USHA - CEILING - 48 INCH")
+        Raise(f.cmbproductid, "OnLostFocus", EventArgs.Empty)
+        f.btnshow.PerformClick()
+        Assert.Equal({"CEILING - 48 INCH|Ram Stores|590", "|Shyam Agencies|590"}, Cells(f.DataGridView, 2, 3, 5))
+        Assert.Empty(TestUtil.Boxes)
+    End Sub
+
+    <Fact>
+    Public Sub SaleLedgerTotalsReceiptsPerMemoByDateAndParty()
+        Entries()
+        db.insrtReceiptTable(3, 1, "SL/1", "10-04-2026", "20-04-2026", 1, 1, 1416, 416, 0, 0, -1, 1, "20-04-2026")
+        db.insrtReceiptTable(4, 4, "SL/4", "26-04-2026", "26-04-2026", 1, 2, 590, 90, 0, 500, 0, 1, "26-04-2026")
+        Dim f As SaleLedgerFrm = TestUtil.Open(Of SaleLedgerFrm)()
+        Range(f.dtfromdate, f.dttodate, 10, 25)
+        f.btnshow.PerformClick()
+        Assert.Equal({"XYZ Company|Ram Stores|SL/1|1416|1416|0", "|Shyam Agencies|SL/2|590|590|0"}, Cells(f.SummaryGrid, 1, 2, 3, 5, 7, 8))
+        Assert.Equal({"2006.00", "2006.00", "00.00"}, {f.txtsumbill.Text, f.txtsumpaid.Text, f.txtsumdue.Text})
+        f.rdbtnparticular.Checked = True
+        Type(f.cmbpartyid, "Shyam Agencies")
+        Range(f.dtfromdate, f.dttodate, 11, 26)
+        f.btnshow.PerformClick()
+        Assert.Equal({"SL/2|590|590|0", "SL/4|590|90|500"}, Cells(f.SummaryGrid, 3, 5, 7, 8))
+        Assert.Equal({"1180.00", "680.00", "500.00"}, {f.txtsumbill.Text, f.txtsumpaid.Text, f.txtsumdue.Text})
+        f.rdbtnAll.Checked = True
+        f.rdbtndetail.Checked = True
+        f.btnshow.PerformClick()
+        Assert.Equal({"SL/1|10/04/2026|1416|1000", "|20/04/2026||416", "SL/2|25/04/2026|590|590", "SL/4|26/04/2026|590|90"}, Cells(f.Detailgrid, 3, 5, 6, 8))
+        Assert.Equal({"2596.00", "2096.00"}, {f.txtsumbill1.Text, f.txtsumpaid1.Text})
+    End Sub
+
+    <Fact>
+    Public Sub CancelledReportListsCancellationsInItsDateRange()
+        Entries()
+        Dim f As CancelledReport = TestUtil.Open(Of CancelledReport)()
+        Range(f.dtfromdate, f.dttodate, 28, 28)
+        f.rdbtnsale.Checked = True
+        f.btnshow.PerformClick()
+        Assert.Equal({"1|XYZ Company|SL/3 1|27/04/2026|500.00|200.00|300.00|28/04/2026|Wrong party|admin"}, Cells(f.DataGridView, 0, 1, 2, 3, 4, 5, 6, 7, 8, 9))
+        Assert.Equal({"500.00", "200.00", "300.00"}, {f.txttotbillamt.Text, f.txttotpdamt.Text, f.txtbalamt.Text})
+        f.rdbtnchallan.Checked = True
+        f.btnshow.PerformClick()
+        Assert.Equal({"No records Found for this Period"}, TestUtil.Boxes)
+        Assert.Equal("0.00", f.txttotbillamt.Text)
+    End Sub
 End Class
