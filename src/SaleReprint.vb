@@ -227,7 +227,7 @@ Public Class SaleReprint
             Dim sqry As String
             ' The date comes back as dd/MM/yyyy text and is later assigned to dtinvoicedate.Text,
             ' whose custom format is the same.
-            sqry = "select SaleTableMain.SaleID, CashMemoNumb, format(CashMemoDate,""dd/MM/yyyy"") as CashMemoDate1, SellerPartyID, TotalSaleAmount, Groupid, Productid, ProductItemID, PregstRate,"
+            sqry = "select SaleTableMain.SaleID, CashMemoNumb, format(CashMemoDate,""dd/MM/yyyy"") as CashMemoDate1, SellerPartyID, TotalSaleAmount, Groupid, ProductCompanyID, Productid, ProductItemID, PregstRate,"
             sqry = sqry & " Quantity, UnitPrice, BillValue, TotalSalePrice, TotalSaleAmount, GrandtotalAmount, SGSTPERC, SGSTAMT, CGSTPERC, CGSTAMT, HSNCODE, IGSTPerc, IGSTAmt, PaidAmount, BalanceAmount, DiscountAmount, YNChallanAttached"
             sqry = sqry & " from SaleTableMain inner join SaleTableDetail on SaleTableDetail.SaleID= SaleTableMain.SaleID"
             ' Quotes in the memo number are doubled so the value stays inside the SQL string
@@ -278,7 +278,7 @@ Public Class SaleReprint
                     ' (serial), 1 (name), 4 (quantity), 5 (rate), 6 (BillValue) and 15 (HSNCODE).
                     ' Rate is PregstRate rounded to 3 places, and the Nothing slots fill hidden
                     ' columns.
-                    Dim row As String() = New String() {slno, db.getProdShow(dtshow.Rows(a)("GroupID").ToString, dtshow.Rows(a)("ProductID").ToString, dtshow.Rows(a)("ProductItemID").ToString, 1, 2) & " " & db.getProdShow(dtshow.Rows(a)("GroupID").ToString, dtshow.Rows(a)("ProductID").ToString, dtshow.Rows(a)("ProductItemID").ToString, 1, 3), Nothing, Nothing, dtshow.Rows(a)("Quantity").ToString, Math.Round((Val(dtshow.Rows(a)("PregstRate").ToString)), 3), dtshow.Rows(a)("BillValue").ToString, dtshow.Rows(a)("TotalSalePrice").ToString, dtshow.Rows(a)("SGSTPERC").ToString, dtshow.Rows(a)("SGSTAMT").ToString, dtshow.Rows(a)("CGSTPERC").ToString, dtshow.Rows(a)("CGSTAMT").ToString, Nothing, dtshow.Rows(a)("IGSTPerc").ToString, dtshow.Rows(a)("IGSTAmt").ToString, dtshow.Rows(a)("HSNCODE").ToString, Nothing, Nothing, Nothing, Nothing, Nothing}
+                    Dim row As String() = New String() {slno, db.getProduct(dtshow.Rows(a)("GroupID").ToString, dtshow.Rows(a)("ProductCompanyID").ToString, dtshow.Rows(a)("ProductID").ToString) & " " & db.getItem(dtshow.Rows(a)("GroupID").ToString, dtshow.Rows(a)("ProductCompanyID").ToString, dtshow.Rows(a)("ProductID").ToString, dtshow.Rows(a)("ProductItemID").ToString), Nothing, Nothing, dtshow.Rows(a)("Quantity").ToString, Math.Round((Val(dtshow.Rows(a)("PregstRate").ToString)), 3), dtshow.Rows(a)("BillValue").ToString, dtshow.Rows(a)("TotalSalePrice").ToString, dtshow.Rows(a)("SGSTPERC").ToString, dtshow.Rows(a)("SGSTAMT").ToString, dtshow.Rows(a)("CGSTPERC").ToString, dtshow.Rows(a)("CGSTAMT").ToString, Nothing, dtshow.Rows(a)("IGSTPerc").ToString, dtshow.Rows(a)("IGSTAmt").ToString, dtshow.Rows(a)("HSNCODE").ToString, Nothing, Nothing, Nothing, Nothing, Nothing}
                     PrintINVGrid.Rows.Add(row)
                     ' CDbl throws on the empty string a null column gives, so a null BillValue or
                     ' tax amount stops the load. Val, used for the taxable value below, reads the

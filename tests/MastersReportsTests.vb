@@ -10,7 +10,7 @@ Public Class MastersReportsTests
     End Sub
 
     ' A click on a grid cell, or the user leaving a box, as the control itself raises it.
-    Private Sub Raise(ByVal c As Control, ByVal name As String, ByVal e As EventArgs)
+    Private Sub Raise(ByVal c As Object, ByVal name As String, ByVal e As EventArgs)
         c.GetType().GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {e.GetType()}, Nothing).Invoke(c, {e})
     End Sub
 
@@ -24,6 +24,47 @@ Public Class MastersReportsTests
         g.CurrentCell = g.Rows(row).Cells(col)
         Raise(g, how, New DataGridViewCellEventArgs(col, row))
     End Sub
+
+    Private Sub OnEvent(ByVal source As Object, ByVal name As String, ByVal handler As EventHandler)
+        Dim ev As EventInfo = source.GetType().GetEvent(name)
+        ev.AddEventHandler(source, [Delegate].CreateDelegate(ev.EventHandlerType, handler.Target, handler.Method))
+    End Sub
+
+    ' Print: OK in the print dialog opens the preview. With no printer installed here, Mono's preview
+    ' draws no page (it says "No printers are installed."), so the page is then drawn as the preview
+    ' would draw it, onto a picture of the paper Printbill sets (850 x 1000, margins 30/25; Mono reads
+    ' no page setting without a printer). Returns the pages drawn.
+    Private Function PrintToPreview(ByVal print As Button, ByVal doc As Object) As Integer
+        Dim pages As Integer = 0
+        OnEvent(doc, "PrintPage", Sub(s, e) pages += 1)
+        Dim util As Timer = GetType(TestUtil).GetField("timer", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing)
+        Dim t As New Timer With {.Interval = 20}
+        AddHandler t.Tick, Sub()
+                               For Each d As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal AndAlso x.Visible).ToList()
+                                   If d.GetType().Name = "DialogForm" Then
+                                       d.DialogResult = DialogResult.OK
+                                   Else
+                                       util.Start()
+                                   End If
+                               Next
+                           End Sub
+        util.Stop()
+        t.Start()
+        print.PerformClick()
+        t.Stop()
+        util.Start()
+        Dim drawing As Assembly = doc.GetType().Assembly
+        Dim g As Object = drawing.GetType("System.Drawing.Graphics").GetMethod("FromImage").Invoke(Nothing, {Activator.CreateInstance(drawing.GetType("System.Drawing.Bitmap"), 850, 1000)})
+        Dim page As Object = Activator.CreateInstance(drawing.GetType("System.Drawing.Rectangle"), 0, 0, 850, 1000)
+        Dim margins As Object = Activator.CreateInstance(drawing.GetType("System.Drawing.Rectangle"), 30, 25, 790, 950)
+        Dim more As Boolean = True
+        While more
+            Dim e As Object = Activator.CreateInstance(drawing.GetType("System.Drawing.Printing.PrintPageEventArgs"), g, margins, page, doc.DefaultPageSettings)
+            Raise(doc, "OnPrintPage", e)
+            more = e.HasMorePages
+        End While
+        Return pages
+    End Function
 
     <Fact>
     Public Sub CompanyDetailsSavesTheEditedNameAddressGstAndState()
@@ -232,5 +273,25 @@ Public Class MastersReportsTests
         f.btnshow.PerformClick()
         Assert.Equal({"No records Found for this Period"}, TestUtil.Boxes)
         Assert.Equal("0.00", f.txttotbillamt.Text)
+    End Sub
+
+    <Fact>
+    Public Sub SaleReprintShowsTheSaleAgainAndPrintsItToPreview()
+        Entries()
+        Dim f As SaleReprint = TestUtil.Open(Of SaleReprint)()
+        f.btnshow.PerformClick()
+        Type(f.cmbpartyid, "Ram Stores")
+        Raise(f.cmbpartyid, "OnLostFocus", EventArgs.Empty)
+        f.btnshow.PerformClick()
+        Assert.Equal({"1|CEILING 48 INCH|2|500|1000|8414", "2|TABLE 16 INCH|1|200|200|8414"}, Cells(f.PrintINVGrid, 0, 1, 4, 5, 6, 15))
+        Assert.Equal({"1416", "1200", "108", "108"}, {f.txtorderamt.Text, f.txtbillvall.Text, f.txttotsgstamt.Text, f.txttotcgstamt.Text})
+        Assert.Equal(1, PrintToPreview(f.btnPrint, f.Pdcreport))
+        Assert.Equal({"Cash Memo Cannot be blank", "PrintPreviewDialog"}, TestUtil.Boxes.Take(2))
+    End Sub
+
+    <Fact>
+    Public Sub RupeesToWordSaysAmountsInIndianNumbering()
+        Assert.Equal({"Zero", "Zero and Seventy Five Paise", "One Thousand Four Hundred Sixteen and Fifty Paise", "One Lakh Twenty Three Thousand Four Hundred Fifty Six", "One Crore", "Twelve Crore Five Lakh Seven"},
+                     {"", "0.75", "1416.5", "123456", "10000000", "120500007"}.Select(AddressOf rtoW.RupeesToWord1))
     End Sub
 End Class
