@@ -205,7 +205,7 @@ Public Class ChallanReprintGST
                         ' cells 0, 1 and 4.
                         Dim row(20) As String
                         row(0) = slno
-                        row(1) = db.getProdShow(CInt(dt.Rows(i)("GroupID").ToString), CInt(dt.Rows(i)("ProductID").ToString), CInt(dt.Rows(i)("ProductItemID").ToString), 1, 2) & " " & db.getProdShow(CInt(dt.Rows(i)("GroupID").ToString), CInt(dt.Rows(i)("ProductID").ToString), CInt(dt.Rows(i)("ProductItemID").ToString), 1, 3)
+                        row(1) = db.getProduct(CInt(dt.Rows(i)("GroupID").ToString), CInt(dt.Rows(i)("ProductCompanyID").ToString), CInt(dt.Rows(i)("ProductID").ToString)) & " " & db.getItem(CInt(dt.Rows(i)("GroupID").ToString), CInt(dt.Rows(i)("ProductCompanyID").ToString), CInt(dt.Rows(i)("ProductID").ToString), CInt(dt.Rows(i)("ProductItemID").ToString))
                         row(4) = dt.Rows(i)("Quantity").ToString
                         PrintINVGrid.Rows.Add(row)
 

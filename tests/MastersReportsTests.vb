@@ -294,4 +294,101 @@ Public Class MastersReportsTests
         Assert.Equal({"Zero", "Zero and Seventy Five Paise", "One Thousand Four Hundred Sixteen and Fifty Paise", "One Lakh Twenty Three Thousand Four Hundred Fifty Six", "One Crore", "Twelve Crore Five Lakh Seven"},
                      {"", "0.75", "1416.5", "123456", "10000000", "120500007"}.Select(AddressOf rtoW.RupeesToWord1))
     End Sub
+
+    Private Sub HiddenEntries()
+        db.insrtledger(1, "Rent", 1)
+        db.insrtledger(2, "Counter Sales", 1)
+        db.insertCashTrans(1, 1, "2026/CV/0001", "10-04-2026", 1, 1, 2, 5000, "April rent", 1, "10-04-2026")
+        db.insertCashTrans(2, 1, "2026/CV/0002", "10-04-2026", 1, 2, 1, 3000, "Counter", 1, "10-04-2026")
+        db.insertCashTrans(3, 2, "2026/CV/0003", "22-04-2026", 1, 2, 1, 1200, "Counter", 1, "22-04-2026")
+        db.insrtChallanmain(1, "CH/1", "12-04-2026", 1, 1, 0, 1, "12-04-2026")
+        db.insrtChallandetail(1, 1, 1, 1, 1, 1, 1, 1, 3, "")
+        db.insrtChallandetail(2, 1, 2, 1, 1, 2, 1, 1, 1, "")
+        db.insrtChallanConsignor(1, 1, "ORD-5", "11-04-2026", "Truck", "12-04-2026", "Ravi", "", "")
+        db.insrtReceiptDetailsTable(1, 1, 1, "SL/1", "10-04-2026", "10-04-2026", 1, 1, 2, "123456", "10-04-2026", "SBI", "", "01/01/1900", "", 1, "10-04-2026")
+        db.insrtPaymentTable(1, 1, "INV-11", "05-04-2026", "05-04-2026", 1, 1, 1180, 1180, 0, 0, 1, "05-04-2026")
+        db.insrtPaymentDetailsTable(1, 1, 1, "INV-11", "05-04-2026", "05-04-2026", 1, 1, 3, "", "01/01/1900", "", "UTR99", "05-04-2026", "", 1, "05-04-2026")
+    End Sub
+
+    Private Function Rows(ByVal g As DataGridView, ByVal ParamArray cols() As Integer) As String
+        Return String.Join(" ; ", Cells(g, cols))
+    End Function
+
+    <Fact>
+    Public Sub UpdtReportgroupMovesTheClickedReportToTheOtherCategory()
+        Dim f As UpdtReportgroup = TestUtil.Open(Of UpdtReportgroup)()
+        Dim row As Integer = f.DataGridView.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(1).Value) = "Sale Reports").Index
+        ClickCell(f.DataGridView, row, 4)
+        Assert.True(f.rdbtngeneral.Checked)
+        f.rdbtngeneral.Checked = False
+        f.btnadd.PerformClick()
+        Assert.Equal("Reports General", db.SelectData("Select ReportType from ReportNames where ReportName='Sale Reports'"))
+        ClickCell(f.DataGridView, row, 4)
+        f.rdbtnspecific.Checked = True
+        f.btnadd.PerformClick()
+        Assert.Equal("Reports Specific", db.SelectData("Select ReportType from ReportNames where ReportName='Sale Reports'"))
+        Assert.Equal("Sale Reports|Reports Specific", Cells(f.DataGridView, 1, 2)(row))
+    End Sub
+
+    <Fact>
+    Public Sub ChallanReprintShowsTheChallanAndPrintsIt()
+        Entries()
+        HiddenEntries()
+        Dim f As ChallanReprintGST = TestUtil.Open(Of ChallanReprintGST)()
+        f.cmbchallnid.Text = ""
+        f.btnpull.PerformClick()
+        Type(f.cmbchallnid, "CH/1")
+        f.btnpull.PerformClick()
+        Assert.Equal("1|CEILING 48 INCH|3 ; 2|TABLE 16 INCH|1", Rows(f.PrintINVGrid, 0, 1, 4))
+        Assert.Equal({"Ram Stores", "ORD-5", "Truck"}, {f.cmbpartyid.Text, f.txtorderno.Text, f.txtdespatchedthru.Text})
+        Assert.Equal(1, PrintToPreview(f.btnPrint, f.Pdcreport))
+        Assert.Equal({"Memo Number Cannot be Blank", "PrintPreviewDialog"}, TestUtil.Boxes.Take(2))
+    End Sub
+
+    <Fact>
+    Public Sub ChallanReportShowsChallansAndTheirItems()
+        Entries()
+        HiddenEntries()
+        Dim f As ChallanReport = TestUtil.Open(Of ChallanReport)()
+        Range(f.dtfromdate, f.dttodate, 12, 12)
+        f.btnshow.PerformClick()
+        Assert.Equal("XYZ Company|Ram Stores|CH/1|12/04/2026", Rows(f.SummaryGrid, 1, 2, 3, 4))
+        f.rdbtndetail.Checked = True
+        f.btnshow.PerformClick()
+        Assert.Equal("CH/1|CEILING - 48 INCH|3 ; |TABLE - 16 INCH|1", Rows(f.Detailgrid, 2, 5, 6))
+        f.rdbtnsummary.Checked = True
+        Range(f.dtfromdate, f.dttodate, 13, 30)
+        f.btnshow.PerformClick()
+        Assert.Equal({"No Sale Records Found"}, TestUtil.Boxes)
+    End Sub
+
+    <Fact>
+    Public Sub CashBookLedgersTotalsDebitsAndCreditsByLedgerAndPrints()
+        HiddenEntries()
+        Dim f As CashBookLedgers = TestUtil.Open(Of CashBookLedgers)()
+        Range(f.dtfordate, f.dttodate, 1, 15)
+        f.btnshow.PerformClick()
+        f.rdbtnsummary.Checked = True
+        f.btnshow.PerformClick()
+        Assert.Equal("XYZ Company|Counter Sales|3000.00|00.00 ; XYZ Company|Rent|00.00|5000.00", Rows(f.DataGridView, 0, 1, 4, 5))
+        Assert.Equal({"3000.00", "5000.00"}, {f.txtdbttotal.Text, f.txtcrdtotal.Text})
+        f.rdbtndetail.Checked = True
+        Range(f.dtfordate, f.dttodate, 1, 30)
+        f.btnshow.PerformClick()
+        Assert.Equal({"4200.00", "5000.00"}, {f.txtdbttotal.Text, f.txtcrdtotal.Text})
+        Assert.Equal(1, PrintToPreview(f.btnprint, f.Pdcreport))
+        Assert.Equal("Please select Any one option to show", TestUtil.Boxes(0))
+    End Sub
+
+    <Fact>
+    Public Sub ReceiptPaymentDetailsListsPaymentsAndReceipts()
+        Entries()
+        HiddenEntries()
+        Dim f As ReceiptPaymentDetails = TestUtil.Open(Of ReceiptPaymentDetails)()
+        f.btnshow.PerformClick()
+        Assert.Equal("Usha Distributors|INV-11|RTGS/NEFT|1180|UTR99", Rows(f.DataGridView, 1, 2, 4, 5, 9))
+        f.rdbtnreceipts.Checked = True
+        f.btnshow.PerformClick()
+        Assert.Equal("Ram Stores|SL/1|Cheque|1000|123456|SBI", Rows(f.DataGridView, 1, 2, 4, 5, 6, 8))
+    End Sub
 End Class
