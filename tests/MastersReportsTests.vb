@@ -194,6 +194,8 @@ Public Class MastersReportsTests
         Assert.Equal({"1|XYZ Company|Ram Stores|SL/1|10/04/2026|1416.00|1000.00|416.00", "2||Shyam Agencies|SL/2|25/04/2026|590.00|590.00|0.00"}, Cells(f.SummaryGrid, 0, 1, 2, 3, 4, 9, 10, 11))
         Assert.Equal({"2006.00", "1590.00", "416.00"}, {f.txttotamt.Text, f.txtpaidamt.Text, f.txtbalamt.Text})
         f.rdbtnparticular.Checked = True
+        Type(f.cmbwholesaleid, "")
+        f.btnshow.PerformClick()
         Type(f.cmbwholesaleid, "Ram Stores")
         f.btnshow.PerformClick()
         Assert.Equal({"1|SL/1|1416.00"}, Cells(f.SummaryGrid, 0, 3, 9))
@@ -202,7 +204,7 @@ Public Class MastersReportsTests
         f.btnshow.PerformClick()
         Assert.Equal({"SL/1|CEILING - 48 INCH|2|590.00|1180.00", "|TABLE - 16 INCH|1|236.00|236.00"}, Cells(f.Detailgrid, 2, 5, 6, 7, 11))
         Assert.Equal("1416.00", f.txtunittotal.Text)
-        Assert.Empty(TestUtil.Boxes)
+        Assert.Equal({"Select Party"}, TestUtil.Boxes)
     End Sub
 
     <Fact>
@@ -230,11 +232,13 @@ Public Class MastersReportsTests
         f.btnshow.PerformClick()
         Assert.Equal({"1|XYZ Company|CEILING - 48 INCH|Ram Stores|10/04/2026|590", "2|||Shyam Agencies|25/04/2026|590", "3||TABLE - 16 INCH|Ram Stores|10/04/2026|236"}, Cells(f.DataGridView, 0, 1, 2, 3, 4, 5))
         f.rdbtnparticular.Checked = True
+        Type(f.cmbproductid, "")
+        f.btnshow.PerformClick()
         Type(f.cmbproductid, "FAN - USHA - CEILING - 48 INCH")
         Raise(f.cmbproductid, "OnLostFocus", EventArgs.Empty)
         f.btnshow.PerformClick()
         Assert.Equal({"CEILING - 48 INCH|Ram Stores|590", "|Shyam Agencies|590"}, Cells(f.DataGridView, 2, 3, 5))
-        Assert.Empty(TestUtil.Boxes)
+        Assert.Equal({"Select Product"}, TestUtil.Boxes)
     End Sub
 
     <Fact>
@@ -248,6 +252,8 @@ Public Class MastersReportsTests
         Assert.Equal({"XYZ Company|Ram Stores|SL/1|1416|1416|0", "|Shyam Agencies|SL/2|590|590|0"}, Cells(f.SummaryGrid, 1, 2, 3, 5, 7, 8))
         Assert.Equal({"2006.00", "2006.00", "00.00"}, {f.txtsumbill.Text, f.txtsumpaid.Text, f.txtsumdue.Text})
         f.rdbtnparticular.Checked = True
+        Type(f.cmbpartyid, "")
+        f.btnshow.PerformClick()
         Type(f.cmbpartyid, "Shyam Agencies")
         Range(f.dtfromdate, f.dttodate, 11, 26)
         f.btnshow.PerformClick()
@@ -258,6 +264,7 @@ Public Class MastersReportsTests
         f.btnshow.PerformClick()
         Assert.Equal({"SL/1|10/04/2026|1416|1000", "|20/04/2026||416", "SL/2|25/04/2026|590|590", "SL/4|26/04/2026|590|90"}, Cells(f.Detailgrid, 3, 5, 6, 8))
         Assert.Equal({"2596.00", "2096.00"}, {f.txtsumbill1.Text, f.txtsumpaid1.Text})
+        Assert.Equal({"Select Party"}, TestUtil.Boxes)
     End Sub
 
     <Fact>
