@@ -199,6 +199,7 @@ Public Class CashBookEntry
         cmbledgerid.Focus()
         loaddata()
         btnadd.Text = "Add"
+        chk = 1
     End Sub
     Private Sub btnclose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnclose.Click
         Me.Close()

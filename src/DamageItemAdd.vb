@@ -379,6 +379,7 @@ Public Class DamageItemAdd
                                             MsgBox("Error ")
                                             GoTo errend
                                         End If
+                                        ret = db.Updatestockmain_whenCorrect(DataGridView.Rows(i).Cells(11).Value, DataGridView.Rows(i).Cells(4).Value, DataGridView.Rows(i).Cells(5).Value, DataGridView.Rows(i).Cells(6).Value, DataGridView.Rows(i).Cells(7).Value, DataGridView.Rows(i).Cells(8).Value, dtdmgentrydate.Text, tmpclosinstck)
                                     Else
                                         'delete records from detail table
                                         db.SelectData("delete from DamageTableDetail where DamageID =" & tmpdamgid)

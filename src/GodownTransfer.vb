@@ -318,7 +318,7 @@ Public Class GodownTransfer
         If finalverify() = 0 Then
             ' Opening the screen needs any of rights 1 to 4, but booking needs right 1.
             If db.GetPermission(CInt(txtUsrId.Text), Moduleid, 1) = -1 Then
-
+                successall = 0
                 For ij = 0 To DataGridView.Rows.Count - 1
                     ' An untouched checkbox cell holds Nothing, which does not equal True, so only
                     ' ticked rows are booked.
@@ -434,7 +434,7 @@ Public Class GodownTransfer
                                                                 Movementcode)
                                 ' A failed insert ends the loop without a message.
                                 If result = 0 Then
-
+                                    result = db.Updatestockmain_whenCorrect(CInt(DataGridView.Rows(ij).Cells(5).Value), CInt(DataGridView.Rows(ij).Cells(6).Value), CInt(DataGridView.Rows(ij).Cells(8).Value), CInt(DataGridView.Rows(ij).Cells(9).Value), CInt(DataGridView.Rows(ij).Cells(10).Value), CInt(DataGridView.Rows(ij).Cells(11).Value), dtsaledate.Text, electclosingstock)
                                 Else
                                     Exit For
                                 End If
@@ -484,7 +484,7 @@ Public Class GodownTransfer
                                                                CInt(DataGridView.Rows(ij).Cells(10).Value), CInt(DataGridView.Rows(ij).Cells(11).Value), dtsaledate.Text, openingstock, prevqty, electclosingstock, Movementcode)
 
                                 If result = 0 Then
-
+                                    result = db.Updatestockmain_whenCorrect(CInt(DataGridView.Rows(ij).Cells(5).Value), CInt(DataGridView.Rows(ij).Cells(7).Value), CInt(DataGridView.Rows(ij).Cells(8).Value), CInt(DataGridView.Rows(ij).Cells(9).Value), CInt(DataGridView.Rows(ij).Cells(10).Value), CInt(DataGridView.Rows(ij).Cells(11).Value), dtsaledate.Text, electclosingstock)
                                 Else
                                     Exit For
 
@@ -516,9 +516,9 @@ Public Class GodownTransfer
                     End If
                 Next
 
-                ' successall is a form field. Every row whose memo line is written sets it to -1,
-                ' and only a failed memo line sets it back to 0. The bill counter moves once per
-                ' submit, not once per row, so all rows of a submit share one memo number.
+                ' Every row whose memo line is written sets successall to -1, and a failed memo line
+                ' sets it back to 0. The bill counter moves once per submit, not once per row, so
+                ' all rows of a submit share one memo number.
                 If successall = -1 Then
                     Dim climessno As Integer = 0
                     climessno = db.getBillnumber(10) 'returns the billnumber of previous bill

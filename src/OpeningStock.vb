@@ -254,7 +254,7 @@ Public Class OpeningStock
             If DataGridView.Rows(i).Cells(12).Value = "" Then
                 MsgBox("No Op. Stock Entered for Sl. No. " + DataGridView.Rows(i).Cells(0).Value)
                 If MsgBox("Initiate Op. Stock to Zero?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
-                    DataGridView.Rows(i).Cells(12).Value = 0
+                    DataGridView.Rows(i).Cells(12).Value = "0"
                 Else
                     MsgBox("Fill Op. Stock for Sl. No. " + DataGridView.Rows(i).Cells(0).Value)
                     verify = -1

@@ -119,7 +119,7 @@ Partial Public Class PurchaseEntryAdd
                 cell(8) = txtcgstperc.Text
                 cell(9) = txtcgstamt.Text
                 cell(10) = cmbigstid.SelectedValue
-                cell(11) = cmbigstid.Text
+                cell(11) = IIf(chkYNIGST.Checked, cmbigstid.Text, "0")
                 cell(12) = txtigstamt.Text
                 cell(13) = txtitmtotal.Text
                 cell(14) = txtgodownid.Text
@@ -143,7 +143,7 @@ Partial Public Class PurchaseEntryAdd
                 DataGridView.CurrentRow.Cells(8).Value = txtcgstperc.Text
                 DataGridView.CurrentRow.Cells(9).Value = txtcgstamt.Text
                 DataGridView.CurrentRow.Cells(10).Value = cmbigstid.SelectedValue
-                DataGridView.CurrentRow.Cells(11).Value = cmbigstid.Text
+                DataGridView.CurrentRow.Cells(11).Value = IIf(chkYNIGST.Checked, cmbigstid.Text, "0")
                 DataGridView.CurrentRow.Cells(12).Value = txtigstamt.Text
                 DataGridView.CurrentRow.Cells(13).Value = txtitmtotal.Text
                 DataGridView.CurrentRow.Cells(14).Value = txtgodownid.Text
@@ -407,9 +407,9 @@ Partial Public Class PurchaseEntryAdd
     Private Sub deletetrans(Maxid As Double)
         ' Detail and payment rows are removed before the main row, so none are left pointing at a
         ' deleted purchase.
-        db.SelectData("delete from PurchaseDetail where PurchaseID =" & Maxid)
+        db.SelectData("delete from PurchaseTableDetail where PurchaseID =" & Maxid)
         db.SelectData("Delete from PaymentTable where PurchaseID =" & Maxid)
-        db.SelectData("Delete from PurchaseMain where PurchaseID =" & Maxid)
+        db.SelectData("Delete from PurchaseTableMain where PurchaseID =" & Maxid)
 
 
     End Sub
