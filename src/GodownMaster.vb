@@ -1,21 +1,124 @@
 Public Class GodownMaster
+    Dim cmn As New clsComn
+    Dim db As New clsDB
+    Dim chk As Integer
+    Dim Moduleid As Integer = 0
+
+    Private _PassedCompText As String
+    Private _passedText As String
+
+    Protected Overrides ReadOnly Property CreateParams() As System.Windows.Forms.CreateParams
+        Get
+            Dim cp As CreateParams = MyBase.CreateParams
+            cp.ClassStyle = cp.ClassStyle Or &H200
+            Return cp
+        End Get
+    End Property
 
     Public Property PassedText() As String
-        Set(ByVal value As String)
-            txtUsrId.Text = value
-        End Set
         Get
-            Return txtUsrId.Text
+            Return _passedText
         End Get
+        Set(ByVal value As String)
+            _passedText = value
+            txtUsrId.Text = _passedText
+        End Set
     End Property
-
     Public Property PassedcompText() As String
-        Set(ByVal value As String)
-            txtofficeid.Text = value
-        End Set
         Get
-            Return txtofficeid.Text
+            Return _PassedCompText
         End Get
+        Set(ByVal value As String)
+            _PassedCompText = value
+            txtofficeid.Text = _PassedCompText
+        End Set
     End Property
 
+    Private Sub GodownMaster_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        chk = 1
+        Moduleid = 3 'Godown Master
+        Me.Text = db.getheader
+        If db.GetPermission(Me.txtUsrId.Text, Moduleid, 1) = -1 Or db.GetPermission(Me.txtUsrId.Text, Moduleid, 2) = -1 Or db.GetPermission(Me.txtUsrId.Text, Moduleid, 3) = -1 Or db.GetPermission(Me.txtUsrId.Text, Moduleid, 4) = -1 Then
+            Call loaddata()
+        Else
+            MsgBox("You Do Not Have the Requisite Permission", MsgBoxStyle.Information, "Trader")
+            btnclose_Click(Nothing, e)
+            Exit Sub
+        End If
+    End Sub
+
+    Private Function Verify()
+        Verify = 0
+        If txtgodownname.Text = "" Then
+            MsgBox("Godown Name Cannot be blank", MsgBoxStyle.Information, "Trader")
+            Verify = -1
+        ElseIf db.SelectData("Select count(*) from GodownMaster where GodownName='" & Replace(txtgodownname.Text, "'", "''") & "'" & IIf(chk = 2, " and GodownID<>" & Val(txtgodownid.Text), "")) > 0 Then
+            MsgBox("Godown Name Already Exists", MsgBoxStyle.Information, "Trader")
+            Verify = -1
+        End If
+    End Function
+
+    Sub loaddata()
+        Dim dt As DataTable
+        Dim r As Integer
+        DataGridView.Rows.Clear()
+        If db.GetPermission(Me.txtUsrId.Text, Moduleid, 4) = -1 Then
+            dt = cmn.load_datatable("Select GodownID, GodownName, GodownAddress, GodownPhoneNo from GodownMaster order by GodownName")
+            For r = 0 To dt.Rows.Count - 1
+                DataGridView.Rows.Add(r + 1, dt.Rows(r).Item("GodownName").ToString, dt.Rows(r).Item("GodownAddress").ToString, dt.Rows(r).Item("GodownPhoneNo").ToString, dt.Rows(r).Item("GodownID").ToString)
+            Next
+        End If
+    End Sub
+
+    Private Sub DataGridView_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView.CellDoubleClick
+        If e.RowIndex >= 0 Then
+            If MsgBox("Do You want to Edit selected Record ?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "Trader") = MsgBoxResult.Yes Then
+                chk = 2
+                txtgodownname.Text = DataGridView.Rows(e.RowIndex).Cells(1).Value.ToString
+                txtgodownaddress.Text = DataGridView.Rows(e.RowIndex).Cells(2).Value.ToString
+                txtgodownphone.Text = DataGridView.Rows(e.RowIndex).Cells(3).Value.ToString
+                txtgodownid.Text = DataGridView.Rows(e.RowIndex).Cells(4).Value.ToString
+                btnadd.Text = "Update"
+            End If
+            txtgodownname.Focus()
+        End If
+    End Sub
+
+    Private Sub btncancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btncancel.Click
+        cmn.Blank(GroupBox1)
+        btnadd.Text = "Add"
+        chk = 1
+    End Sub
+
+    Private Sub btnclose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnclose.Click
+        Me.Close()
+        MainFrm.PassedText = Me.txtUsrId.Text
+        MainFrm.PassedcompText = txtofficeid.Text
+        MainFrm.Show()
+    End Sub
+
+    Private Sub btnadd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnadd.Click
+        If Verify() = 0 Then
+            If db.GetPermission(Me.txtUsrId.Text, Moduleid, chk) = -1 Then
+                If chk = 1 Then
+                    Dim MaxID As Integer = 0
+                    If db.SelectData("Select count(*) from GodownMaster") = 0 Then
+                        MaxID = 1
+                    Else
+                        MaxID = db.SelectData("Select max(GodownID) as mid from GodownMaster") + 1
+                    End If
+                    db.insrtGodown(MaxID, txtgodownname.Text, txtgodownaddress.Text, txtgodownphone.Text)
+                    MsgBox("Godown Saved Successfully", MsgBoxStyle.Information, "Trader")
+                Else
+                    db.updtgodown(txtgodownid.Text, txtgodownname.Text, txtgodownaddress.Text, txtgodownphone.Text)
+                    MsgBox("Godown Updated Successfully", MsgBoxStyle.Information, "Trader")
+                End If
+            Else
+                MsgBox("You Do Not Have the Requisite Permission", MsgBoxStyle.Information, "Trader")
+                Exit Sub
+            End If
+            Call btncancel_Click(Nothing, e)
+            loaddata()
+        End If
+    End Sub
 End Class

@@ -402,7 +402,7 @@ Public Class clsDB
     End Function
 
     Sub updtSellerCredit(ByVal maxid As Integer, ByVal sellerid As Integer, ByVal crdamt As Double, ByVal crddays As Integer)
-        sql = "update SellerCreditLimit set CreditAmount=" & crdamt
+        sql = "update SellerCreditLimit set CreditAmount=" & crdamt & ", CreditDays=" & crddays
         sql = sql & " where SellerCreditID =" & maxid & " and SellerPartyID=" & sellerid
         Insertall(sql)
 
