@@ -159,7 +159,7 @@ Partial Public Class PurchaseEntryAdd
             dt = cmn.load_datatable("Select * from PurchasePartyMaster where Partyname ='" & cmbpartyid.Text.Replace("'", "''") & "'")
             ' Sets the bound ID from the matched row, so a typed name resolves to its
             ' PurchasePartyID.
-            cmbpartyid.SelectedValue = dt.Rows(0)("PurchasePartyID").ToString()
+            cmbpartyid.SelectedValue = dt.Rows(0)("PurchasePartyID")
             txtpartyaddress.Text = dt.Rows(0)("PartyAddress").ToString()
             txtcontactno.Text = dt.Rows(0)("PartyContactNo").ToString()
             txtmobileno.Text = dt.Rows(0)("PartyMobileNo").ToString()

@@ -269,7 +269,7 @@ Partial Public Class PurchaseEntryAdd
                 ' name keeps whatever was typed, and insrtprtyrec inserts it on submit.
                 If cmbpartyid.Text <> "" And db.SelectData("Select count(PurchasePartyID) from PurchasePartyMaster where Partyname ='" & Replace(cmbpartyid.Text, "'", "''") & "'") > 0 Then
                     ydt = cmn.load_datatable("Select * from PurchasePartyMaster where Partyname ='" & Replace(cmbpartyid.Text, "'", "''") & "'")
-                    cmbpartyid.SelectedValue = ydt.Rows(0).Item("PurchasePartyID").ToString
+                    cmbpartyid.SelectedValue = ydt.Rows(0).Item("PurchasePartyID")
                     txtpartyaddress.Text = ydt.Rows(0).Item("PartyAddress").ToString
                     txtcontactno.Text = ydt.Rows(0).Item("PartyContactNo").ToString
                     txtmobileno.Text = ydt.Rows(0).Item("PartyMobileNo").ToString
