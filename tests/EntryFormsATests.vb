@@ -11,9 +11,13 @@ Public Class EntryFormsATests
         db.insrtProduct(2, 1, 1, 2, 1, "Grocery", "Tata", "Tea", "250g", 5, -1, 1, "01-04-2026", "0902", 12)
     End Sub
 
-    ' The user leaves a control: its LostFocus handler runs.
+    ' Raises a control's event as the user's action does (leaving it, clicking a grid cell).
+    Private Shared Sub Raise(ByVal c As Control, ByVal onEvent As String, ByVal e As EventArgs)
+        c.GetType().GetMethod(onEvent, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {e})
+    End Sub
+
     Private Shared Sub Leave(ByVal c As Control)
-        GetType(Control).GetMethod("OnLostFocus", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
+        Raise(c, "OnLostFocus", EventArgs.Empty)
     End Sub
 
     ' The user picks a name from the combo's list.
@@ -221,5 +225,19 @@ Public Class EntryFormsATests
         Assert.Contains("Not Enough Cash to Pass this Voucher", TestUtil.Boxes)
         Assert.Equal(1, TestUtil.Rows("Select * from DailyCashTransaction").Rows.Count)
         Assert.Equal(100.0, Val(f.txtclosingbal.Text))
+    End Sub
+
+    <Fact>
+    Public Sub EditedVoucherIsUpdatedAndTheNextOneAdded()
+        Dim f = TestUtil.Open(Of CashBookEntry)()
+        Voucher(f, True, "Sales Counter", "1000")
+        f.DataGridView.CurrentCell = f.DataGridView.Rows(0).Cells(12)
+        Raise(f.DataGridView, "OnCellClick", New DataGridViewCellEventArgs(12, 0))
+        f.txtamount.Text = "900"
+        f.btnadd.PerformClick()
+        Assert.Contains("Cash Updated Successfully", TestUtil.Boxes)
+        Voucher(f, True, "Sales Counter", "50")
+        Assert.Equal({900.0, 50.0}, TestUtil.Rows("Select Amount from DailyCashTransaction order by DailyCashTransid").Rows.Cast(Of DataRow).Select(Function(r) CDbl(r(0))))
+        Assert.Equal(950.0, Val(f.txtclosingbal.Text))
     End Sub
 End Class
