@@ -47,7 +47,7 @@ Partial Class StockReport
         Me.Opening = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.InQty = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.OutQty = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.Closing = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ClosingQty = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.Label3 = New System.Windows.Forms.Label()
         Me.txttotin = New System.Windows.Forms.TextBox()
         Me.Label4 = New System.Windows.Forms.Label()
@@ -197,7 +197,7 @@ Partial Class StockReport
         Me.DataGridView.AllowUserToAddRows = False
         Me.DataGridView.AllowUserToDeleteRows = False
         Me.DataGridView.BackgroundColor = System.Drawing.SystemColors.ControlLight
-        Me.DataGridView.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.SLno, Me.TxnDate, Me.Office, Me.Godown, Me.Product, Me.TxnType, Me.Opening, Me.InQty, Me.OutQty, Me.Closing})
+        Me.DataGridView.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.SLno, Me.TxnDate, Me.Office, Me.Godown, Me.Product, Me.TxnType, Me.Opening, Me.InQty, Me.OutQty, Me.ClosingQty})
         Me.DataGridView.Location = New System.Drawing.Point(10, 20)
         Me.DataGridView.Name = "DataGridView"
         Me.DataGridView.ReadOnly = True
@@ -255,11 +255,11 @@ Partial Class StockReport
         Me.OutQty.Name = "OutQty"
         Me.OutQty.Width = 80
         '
-        'Closing
+        'ClosingQty
         '
-        Me.Closing.HeaderText = "Closing"
-        Me.Closing.Name = "Closing"
-        Me.Closing.Width = 80
+        Me.ClosingQty.HeaderText = "Closing"
+        Me.ClosingQty.Name = "ClosingQty"
+        Me.ClosingQty.Width = 80
         '
         'Label3
         '
@@ -339,7 +339,7 @@ Partial Class StockReport
     Friend WithEvents Opening As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents InQty As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents OutQty As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents Closing As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ClosingQty As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents Label3 As System.Windows.Forms.Label
     Friend WithEvents txttotin As System.Windows.Forms.TextBox
     Friend WithEvents Label4 As System.Windows.Forms.Label

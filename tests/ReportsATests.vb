@@ -70,11 +70,11 @@ Public Class ReportsATests
         Assert.Equal("3.00", f.txttotin.Text)
     End Sub
 
-    Private Sub Purchase(ByVal id As Integer, ByVal party As Integer, ByVal day As Integer, ByVal total As Double)
+    Private Sub Purchase(ByVal id As Integer, ByVal party As Integer, ByVal day As Integer, ByVal total As Double, Optional ByVal office As Integer = 1)
         Dim d As String = Format(day, "00") & "-12-2026"
         db.insrtpurchmain(id, "PR" & id, d, party, "INV" & id, d, d, total, 1, d)
-        db.insrtpurchdetail(id * 10 + 1, id, 1, 1, 1, 1, 1, 1, 1, 2, 0, 100, "3401", 9, 18, 9, 18, 0, 0, 236)
-        db.insrtpurchdetail(id * 10 + 2, id, 2, 1, 1, 1, 1, 1, 2, 1, 0, 200, "3401", 0, 0, 0, 0, 18, 36, total - 236)
+        db.insrtpurchdetail(id * 10 + 1, id, 1, office, 1, 1, 1, 1, 1, 2, 0, 100, "3401", 9, 18, 9, 18, 0, 0, 236)
+        db.insrtpurchdetail(id * 10 + 2, id, 2, office, 1, 1, 1, 1, 2, 1, 0, 200, "3401", 0, 0, 0, 0, 18, 36, total - 236)
     End Sub
 
     <Fact>
@@ -165,5 +165,26 @@ Public Class ReportsATests
         f.btnshow.PerformClick()
         Assert.Equal("DM1,DM2,DM3", Cells(f.DataGridView, 2))
         Assert.Equal("13.00", f.txttotqty.Text)
+    End Sub
+
+    <Fact>
+    Public Sub OtherUsers_SeeOnlyTheirOwnOffice()
+        db.insrtUsr(2, "clerk", "clerk", "Clerk", -1, 2)
+        db.UsrCrtlEntr(100, 2, 19, -1, -1, -1, -1)
+        db.insrtstockmain(5, 2, 1, 1, 1, 1, 1, "07-12-2026", 6)
+        Purchase(1, 1, 3, 472)
+        Purchase(2, 2, 4, 500, 2)
+        Dim s As New Stock_SummShort With {.PassedText = "2", .PassedcompText = "2"}
+        s.Show()
+        s.btnshow.PerformClick()
+        Assert.Equal("6", Cells(s.DataGridView, 4))
+        Assert.Equal("6.00", s.txttotqty.Text)
+
+        Dim p As New PurchaseReport With {.PassedText = "2", .PassedcompText = "2"}
+        p.Show()
+        Range(p.dtfromdate, p.dttodate, 1, 31)
+        p.btnshow.PerformClick()
+        Assert.Equal("PR2", Cells(p.SummaryGrid, 1))
+        Assert.Equal("500.00", p.txttotamt.Text)
     End Sub
 End Class
