@@ -2,15 +2,279 @@
 Partial Class ChallantoSaleReport
     Inherits System.Windows.Forms.Form
 
-    Private Sub InitializeComponent()
-        Me.txtUsrId = New System.Windows.Forms.TextBox()
-        Me.txtofficeid = New System.Windows.Forms.TextBox()
-        Me.txtUsrId.Visible = False
-        Me.txtofficeid.Visible = False
-        Me.Controls.Add(Me.txtUsrId)
-        Me.Controls.Add(Me.txtofficeid)
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
     End Sub
 
-    Friend WithEvents txtUsrId As System.Windows.Forms.TextBox
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim DataGridViewCellStyle1 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Me.txtofficeid = New System.Windows.Forms.TextBox()
+        Me.txtUsrId = New System.Windows.Forms.TextBox()
+        Me.GroupBox1 = New System.Windows.Forms.GroupBox()
+        Me.Label4 = New System.Windows.Forms.Label()
+        Me.Label6 = New System.Windows.Forms.Label()
+        Me.Label7 = New System.Windows.Forms.Label()
+        Me.dtfromdate = New System.Windows.Forms.DateTimePicker()
+        Me.dttodate = New System.Windows.Forms.DateTimePicker()
+        Me.btnshow = New System.Windows.Forms.Button()
+        Me.btncancel = New System.Windows.Forms.Button()
+        Me.btnclose = New System.Windows.Forms.Button()
+        Me.DataGridView = New System.Windows.Forms.DataGridView()
+        Me.SLNo = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Office = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Party = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ChallanNo = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ChallanDate = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.SaleMemoNo = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.SaleDate = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.BillAmount = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.txttotamt = New System.Windows.Forms.TextBox()
+        Me.Label21 = New System.Windows.Forms.Label()
+        Me.GroupBox1.SuspendLayout()
+        CType(Me.DataGridView, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'txtofficeid
+        '
+        Me.txtofficeid.Location = New System.Drawing.Point(247, 1)
+        Me.txtofficeid.Name = "txtofficeid"
+        Me.txtofficeid.Size = New System.Drawing.Size(47, 20)
+        Me.txtofficeid.Visible = False
+        '
+        'txtUsrId
+        '
+        Me.txtUsrId.Location = New System.Drawing.Point(300, 1)
+        Me.txtUsrId.Name = "txtUsrId"
+        Me.txtUsrId.Size = New System.Drawing.Size(47, 20)
+        Me.txtUsrId.Visible = False
+        '
+        'GroupBox1
+        '
+        Me.GroupBox1.Controls.Add(Me.Label4)
+        Me.GroupBox1.Controls.Add(Me.Label6)
+        Me.GroupBox1.Controls.Add(Me.Label7)
+        Me.GroupBox1.Controls.Add(Me.dtfromdate)
+        Me.GroupBox1.Controls.Add(Me.dttodate)
+        Me.GroupBox1.Controls.Add(Me.btnshow)
+        Me.GroupBox1.Controls.Add(Me.btncancel)
+        Me.GroupBox1.Controls.Add(Me.btnclose)
+        Me.GroupBox1.Controls.Add(Me.DataGridView)
+        Me.GroupBox1.Controls.Add(Me.txttotamt)
+        Me.GroupBox1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.GroupBox1.Location = New System.Drawing.Point(12, 23)
+        Me.GroupBox1.Name = "GroupBox1"
+        Me.GroupBox1.Size = New System.Drawing.Size(860, 500)
+        Me.GroupBox1.TabIndex = 0
+        Me.GroupBox1.TabStop = False
+        Me.GroupBox1.Text = "Challans Converted to Sale"
+        '
+        'Label4
+        '
+        Me.Label4.AutoSize = True
+        Me.Label4.Location = New System.Drawing.Point(15, 21)
+        Me.Label4.Name = "Label4"
+        Me.Label4.Text = "From :"
+        '
+        'Label6
+        '
+        Me.Label6.AutoSize = True
+        Me.Label6.Location = New System.Drawing.Point(185, 21)
+        Me.Label6.Name = "Label6"
+        Me.Label6.Text = "To :"
+        '
+        'Label7
+        '
+        Me.Label7.AutoSize = True
+        Me.Label7.Location = New System.Drawing.Point(680, 473)
+        Me.Label7.Name = "Label7"
+        Me.Label7.Text = "Total :"
+        '
+        'dtfromdate
+        '
+        Me.dtfromdate.CustomFormat = "dd/MM/yyyy"
+        Me.dtfromdate.Format = System.Windows.Forms.DateTimePickerFormat.Custom
+        Me.dtfromdate.Location = New System.Drawing.Point(62, 18)
+        Me.dtfromdate.Name = "dtfromdate"
+        Me.dtfromdate.Size = New System.Drawing.Size(114, 20)
+        Me.dtfromdate.TabIndex = 0
+        '
+        'dttodate
+        '
+        Me.dttodate.CustomFormat = "dd/MM/yyyy"
+        Me.dttodate.Format = System.Windows.Forms.DateTimePickerFormat.Custom
+        Me.dttodate.Location = New System.Drawing.Point(220, 18)
+        Me.dttodate.Name = "dttodate"
+        Me.dttodate.Size = New System.Drawing.Size(114, 20)
+        Me.dttodate.TabIndex = 1
+        '
+        'btnshow
+        '
+        Me.btnshow.Location = New System.Drawing.Point(350, 16)
+        Me.btnshow.Name = "btnshow"
+        Me.btnshow.Size = New System.Drawing.Size(75, 23)
+        Me.btnshow.TabIndex = 2
+        Me.btnshow.Text = "SHOW"
+        Me.btnshow.UseVisualStyleBackColor = True
+        '
+        'btncancel
+        '
+        Me.btncancel.Location = New System.Drawing.Point(425, 16)
+        Me.btncancel.Name = "btncancel"
+        Me.btncancel.Size = New System.Drawing.Size(75, 23)
+        Me.btncancel.TabIndex = 3
+        Me.btncancel.Text = "CANCEL"
+        Me.btncancel.UseVisualStyleBackColor = True
+        '
+        'btnclose
+        '
+        Me.btnclose.Location = New System.Drawing.Point(500, 16)
+        Me.btnclose.Name = "btnclose"
+        Me.btnclose.Size = New System.Drawing.Size(75, 23)
+        Me.btnclose.TabIndex = 4
+        Me.btnclose.Text = "Close"
+        Me.btnclose.UseVisualStyleBackColor = True
+        '
+        'DataGridView
+        '
+        Me.DataGridView.AllowUserToAddRows = False
+        Me.DataGridView.AllowUserToDeleteRows = False
+        Me.DataGridView.BackgroundColor = System.Drawing.SystemColors.ControlLight
+        Me.DataGridView.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        Me.DataGridView.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.SLNo, Me.Office, Me.Party, Me.ChallanNo, Me.ChallanDate, Me.SaleMemoNo, Me.SaleDate, Me.BillAmount})
+        Me.DataGridView.Location = New System.Drawing.Point(6, 50)
+        Me.DataGridView.Name = "DataGridView"
+        Me.DataGridView.ReadOnly = True
+        Me.DataGridView.RowHeadersVisible = False
+        Me.DataGridView.Size = New System.Drawing.Size(845, 410)
+        Me.DataGridView.TabIndex = 5
+        '
+        'SLNo
+        '
+        Me.SLNo.HeaderText = "SL No."
+        Me.SLNo.Name = "SLNo"
+        Me.SLNo.ReadOnly = True
+        Me.SLNo.Width = 50
+        '
+        'Office
+        '
+        Me.Office.HeaderText = "Office"
+        Me.Office.Name = "Office"
+        Me.Office.ReadOnly = True
+        Me.Office.Width = 120
+        '
+        'Party
+        '
+        Me.Party.HeaderText = "Party"
+        Me.Party.Name = "Party"
+        Me.Party.ReadOnly = True
+        Me.Party.Width = 175
+        '
+        'ChallanNo
+        '
+        Me.ChallanNo.HeaderText = "Challan No."
+        Me.ChallanNo.Name = "ChallanNo"
+        Me.ChallanNo.ReadOnly = True
+        Me.ChallanNo.Width = 120
+        '
+        'ChallanDate
+        '
+        Me.ChallanDate.HeaderText = "Challan Date"
+        Me.ChallanDate.Name = "ChallanDate"
+        Me.ChallanDate.ReadOnly = True
+        Me.ChallanDate.Width = 80
+        '
+        'SaleMemoNo
+        '
+        Me.SaleMemoNo.HeaderText = "Sale Memo No."
+        Me.SaleMemoNo.Name = "SaleMemoNo"
+        Me.SaleMemoNo.ReadOnly = True
+        Me.SaleMemoNo.Width = 120
+        '
+        'SaleDate
+        '
+        Me.SaleDate.HeaderText = "Sale Date"
+        Me.SaleDate.Name = "SaleDate"
+        Me.SaleDate.ReadOnly = True
+        Me.SaleDate.Width = 80
+        '
+        'BillAmount
+        '
+        DataGridViewCellStyle1.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        Me.BillAmount.DefaultCellStyle = DataGridViewCellStyle1
+        Me.BillAmount.HeaderText = "Bill Amount"
+        Me.BillAmount.Name = "BillAmount"
+        Me.BillAmount.ReadOnly = True
+        Me.BillAmount.Width = 100
+        '
+        'txttotamt
+        '
+        Me.txttotamt.Location = New System.Drawing.Point(730, 470)
+        Me.txttotamt.Name = "txttotamt"
+        Me.txttotamt.ReadOnly = True
+        Me.txttotamt.Size = New System.Drawing.Size(100, 20)
+        Me.txttotamt.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'Label21
+        '
+        Me.Label21.AutoSize = True
+        Me.Label21.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label21.ForeColor = System.Drawing.Color.DarkOrchid
+        Me.Label21.Location = New System.Drawing.Point(680, 6)
+        Me.Label21.Name = "Label21"
+        Me.Label21.Text = "Challan to Sale Report"
+        Me.Label21.UseMnemonic = False
+        '
+        'ChallantoSaleReport
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.BackColor = System.Drawing.SystemColors.ActiveCaption
+        Me.ClientSize = New System.Drawing.Size(890, 535)
+        Me.Controls.Add(Me.Label21)
+        Me.Controls.Add(Me.GroupBox1)
+        Me.Controls.Add(Me.txtofficeid)
+        Me.Controls.Add(Me.txtUsrId)
+        Me.Name = "ChallantoSaleReport"
+        Me.Text = "ChallantoSaleReport"
+        Me.GroupBox1.ResumeLayout(False)
+        Me.GroupBox1.PerformLayout()
+        CType(Me.DataGridView, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
     Friend WithEvents txtofficeid As System.Windows.Forms.TextBox
+    Friend WithEvents txtUsrId As System.Windows.Forms.TextBox
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents dtfromdate As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dttodate As System.Windows.Forms.DateTimePicker
+    Friend WithEvents btnshow As System.Windows.Forms.Button
+    Friend WithEvents btncancel As System.Windows.Forms.Button
+    Friend WithEvents btnclose As System.Windows.Forms.Button
+    Friend WithEvents DataGridView As System.Windows.Forms.DataGridView
+    Friend WithEvents SLNo As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Office As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Party As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ChallanNo As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ChallanDate As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents SaleMemoNo As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents SaleDate As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents BillAmount As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents txttotamt As System.Windows.Forms.TextBox
+    Friend WithEvents Label21 As System.Windows.Forms.Label
 End Class

@@ -1,21 +1,103 @@
 Public Class ProfitLossStatement
+    Dim cmn As New clsComn
+    Dim db As New clsDB
+    Dim Moduleid As Integer = 0
+    Dim REPName As String = ""
+
+    Private _PassedCompText As String
+    Private _passedText As String
+
+    Protected Overrides ReadOnly Property CreateParams() As CreateParams
+        Get
+            Dim cp As CreateParams = MyBase.CreateParams
+            cp.ClassStyle = cp.ClassStyle Or &H200
+            Return cp
+        End Get
+    End Property
 
     Public Property PassedText() As String
-        Set(ByVal value As String)
-            txtUsrId.Text = value
-        End Set
         Get
-            Return txtUsrId.Text
+            Return _passedText
         End Get
+        Set(ByVal Value As String)
+            _passedText = Value
+            txtUsrId.Text = _passedText
+        End Set
     End Property
 
     Public Property PassedcompText() As String
-        Set(ByVal value As String)
-            txtofficeid.Text = value
-        End Set
         Get
-            Return txtofficeid.Text
+            Return _PassedCompText
         End Get
+        Set(ByVal Value As String)
+            _PassedCompText = Value
+            txtofficeid.Text = _PassedCompText
+        End Set
     End Property
 
+    Private Sub ProfitLossStatement_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Me.Text = db.getheader
+        REPName = "Profit & Loss Statement"
+        Moduleid = db.GetModuleid(db.GetReportTyp(REPName))
+        If db.GetPermission(txtUsrId.Text, Moduleid, 4) = -1 Then
+            btncancel_Click(Nothing, e)
+        Else
+            MsgBox("You Do Not Have the Requisite Permission", MsgBoxStyle.Information, "Trader")
+            btnclose_Click(Nothing, e)
+        End If
+    End Sub
+
+    Private Sub btncancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btncancel.Click
+        DataGridView.Rows.Clear()
+        dtfromdate.Text = FormatDateTime(Now, DateFormat.ShortDate)
+        dttodate.Text = FormatDateTime(Now, DateFormat.ShortDate)
+        txttotsale.Text = Format(Val(0), "0.00")
+        txttotcost.Text = Format(Val(0), "0.00")
+        txtprofit.Text = Format(Val(0), "0.00")
+    End Sub
+
+    Private Sub btnclose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnclose.Click
+        Me.Close()
+        MainFrm.PassedText = txtUsrId.Text
+        MainFrm.PassedcompText = txtofficeid.Text
+        MainFrm.Show()
+    End Sub
+
+    ' Sale value is the taxable value (BillValue) of what was sold in the period; its cost is the
+    ' quantity sold at the product's average purchase unit price before GST.
+    Private Sub btnshow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnshow.Click
+        Dim d1, d2, str, ids As String
+        Dim dt As DataTable
+        Dim cost, totsale, totcost As Double
+        If db.GetPermission(txtUsrId.Text, Moduleid, 4) = -1 Then
+            d1 = dtfromdate.Text.Substring(3, 2) & "/" & dtfromdate.Text.Substring(0, 2) & "/" & dtfromdate.Text.Substring(6, 4)
+            d2 = dttodate.Text.Substring(3, 2) & "/" & dttodate.Text.Substring(0, 2) & "/" & dttodate.Text.Substring(6, 4)
+            str = "SELECT GroupID, ProductCompanyID, ProductID, ProductItemID, Sum(Quantity) AS SumQty, Sum(BillValue) AS SumBill"
+            str = str & " FROM SaleTableMain INNER JOIN SaleTableDetail ON SaleTableMain.SaleID = SaleTableDetail.SaleID"
+            str = str & " WHERE CashMemoDate >=#" & d1 & "# and CashMemoDate <=#" & d2 & "#"
+            str = str & " GROUP BY GroupID, ProductCompanyID, ProductID, ProductItemID ORDER BY GroupID, ProductCompanyID, ProductID, ProductItemID"
+            dt = cmn.load_datatable(str)
+            DataGridView.Rows.Clear()
+            totsale = 0
+            totcost = 0
+            For i As Integer = 0 To dt.Rows.Count - 1
+                ids = " GroupID=" & Val(dt.Rows(i)("GroupID").ToString) & " and ProductCompanyID=" & Val(dt.Rows(i)("ProductCompanyID").ToString) & " and ProductID=" & Val(dt.Rows(i)("ProductID").ToString) & " and ProductItemID=" & Val(dt.Rows(i)("ProductItemID").ToString)
+                cost = Val(db.SelectData("SELECT Sum(Quantity*UnitPrice)/Sum(Quantity) FROM PurchaseTableDetail WHERE" & ids))
+                cost = cost * Val(dt.Rows(i)("SumQty").ToString)
+                totsale = totsale + Val(dt.Rows(i)("SumBill").ToString)
+                totcost = totcost + cost
+                DataGridView.Rows.Add(New String() {i + 1, db.getProductName(dt.Rows(i)("GroupID").ToString, dt.Rows(i)("ProductCompanyID").ToString, dt.Rows(i)("ProductID").ToString, dt.Rows(i)("ProductItemID").ToString), _
+                    dt.Rows(i)("SumQty").ToString, Format(Val(dt.Rows(i)("SumBill").ToString), "0.00"), Format(cost, "0.00"), Format(Val(dt.Rows(i)("SumBill").ToString) - cost, "0.00")})
+            Next
+            txttotsale.Text = Format(totsale, "0.00")
+            txttotcost.Text = Format(totcost, "0.00")
+            txtprofit.Text = Format(totsale - totcost, "0.00")
+            If dt.Rows.Count = 0 Then
+                MsgBox("No Sale Records Found", MsgBoxStyle.Information, "Trader")
+            End If
+        Else
+            MsgBox("You Do Not Have the Requisite Permission", MsgBoxStyle.Information, "Trader")
+            btnclose_Click(Nothing, e)
+        End If
+    End Sub
 End Class
