@@ -73,10 +73,11 @@ Public Class CashVoucherReprint
                 MsgBox("Select Voucher Number", MsgBoxStyle.Information, "Trader")
                 Exit Sub
             End If
-            dt = cmn.load_datatable("SELECT format(VoucherDate,""dd/MM/yyyy"") as VoucherDate1, Ledgerid, Mode, Amount, Naration FROM DailyCashTransaction WHERE DailyCashTransid =" & Val(CStr(cmbvoucherno.SelectedValue)) & " and CompanyID =" & Val(txtofficeid.Text))
+            dt = cmn.load_datatable("SELECT format(VoucherDate,""dd/MM/yyyy"") as VoucherDate1, LedgerName, Mode, Amount, Naration FROM DailyCashTransaction INNER JOIN LedgerMaster ON DailyCashTransaction.Ledgerid = LedgerMaster.Ledgerid" _
+                & " WHERE DailyCashTransid =" & Val(CStr(cmbvoucherno.SelectedValue)) & " and DailyCashTransaction.CompanyID =" & Val(txtofficeid.Text))
             If dt.Rows.Count > 0 Then
                 txtvoucherdate.Text = dt.Rows(0)("VoucherDate1").ToString
-                txtledger.Text = db.Getledgername(dt.Rows(0)("Ledgerid").ToString)
+                txtledger.Text = dt.Rows(0)("LedgerName").ToString
                 txtmode.Text = IIf(Val(dt.Rows(0)("Mode").ToString) = 1, "Receipt", "Payment")
                 txtamount.Text = Format(Val(dt.Rows(0)("Amount").ToString), "0.00")
                 txtnaration.Text = dt.Rows(0)("Naration").ToString

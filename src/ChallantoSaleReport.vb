@@ -69,7 +69,7 @@ Public Class ChallantoSaleReport
             d1 = dtfromdate.Text.Substring(3, 2) & "/" & dtfromdate.Text.Substring(0, 2) & "/" & dtfromdate.Text.Substring(6, 4)
             d2 = dttodate.Text.Substring(3, 2) & "/" & dttodate.Text.Substring(0, 2) & "/" & dttodate.Text.Substring(6, 4)
             str = "SELECT ChallanTableMain.CompanyID, ChallanTableMain.SellerPartyID, ChallanMemoNumb, format(ChallanMemoDate,""dd/MM/yyyy"") as ChallanMemoDate1, CashMemoNo,"
-            str = str & " format(ChallanTableMain.CashMemoDate,""dd/MM/yyyy"") as CashMemoDate1, GrandtotalAmount"
+            str = str & " format(ChallanTableMain.CashMemoDate,""dd/MM/yyyy"") as CashMemoDate1, SaleTableMain.GrandtotalAmount AS BillAmount"
             str = str & " FROM ChallanTableMain LEFT JOIN SaleTableMain ON ChallanTableMain.CashMemoNo = SaleTableMain.CashMemoNumb"
             str = str & " WHERE YNSaleCreated <> 0 and ChallanMemoDate >=#" & d1 & "# and ChallanMemoDate <=#" & d2 & "#"
             If CInt(txtUsrId.Text) <> 1 Then
@@ -79,9 +79,9 @@ Public Class ChallantoSaleReport
             dt = cmn.load_datatable(str)
             DataGridView.Rows.Clear()
             For i As Integer = 0 To dt.Rows.Count - 1
-                totamt = totamt + Val(dt.Rows(i)("GrandtotalAmount").ToString)
+                totamt = totamt + Val(dt.Rows(i)("BillAmount").ToString)
                 DataGridView.Rows.Add(New String() {i + 1, db.getcompname(dt.Rows(i)("CompanyID").ToString), db.getPartyName(dt.Rows(i)("SellerPartyID").ToString, 1), dt.Rows(i)("ChallanMemoNumb").ToString, _
-                    dt.Rows(i)("ChallanMemoDate1").ToString, dt.Rows(i)("CashMemoNo").ToString, dt.Rows(i)("CashMemoDate1").ToString, Format(Val(dt.Rows(i)("GrandtotalAmount").ToString), "0.00")})
+                    dt.Rows(i)("ChallanMemoDate1").ToString, dt.Rows(i)("CashMemoNo").ToString, dt.Rows(i)("CashMemoDate1").ToString, Format(Val(dt.Rows(i)("BillAmount").ToString), "0.00")})
             Next
             txttotamt.Text = Format(totamt, "0.00")
             If dt.Rows.Count = 0 Then
