@@ -25,44 +25,13 @@ Public Class MastersReportsTests
         Raise(g, how, New DataGridViewCellEventArgs(col, row))
     End Sub
 
-    Private Sub OnEvent(ByVal source As Object, ByVal name As String, ByVal handler As EventHandler)
-        Dim ev As EventInfo = source.GetType().GetEvent(name)
-        ev.AddEventHandler(source, [Delegate].CreateDelegate(ev.EventHandlerType, handler.Target, handler.Method))
-    End Sub
-
-    ' Print: OK in the print dialog opens the preview. With no printer installed here, Mono's preview
-    ' draws no page (it says "No printers are installed."), so the page is then drawn as the preview
-    ' would draw it, onto a picture of the paper Printbill sets (850 x 1000, margins 30/25; Mono reads
-    ' no page setting without a printer). Returns the pages drawn.
-    Private Function PrintToPreview(ByVal print As Button, ByVal doc As Object) As Integer
+    ' Print: OK to a notice and the print dialog, then the preview draws the pages (more than once when
+    ' it is resized). Returns the pages drawn.
+    Private Function PrintToPreview(ByVal print As Button, ByVal doc As System.Drawing.Printing.PrintDocument) As Integer
         Dim pages As Integer = 0
-        OnEvent(doc, "PrintPage", Sub(s, e) pages += 1)
-        Dim util As Timer = GetType(TestUtil).GetField("timer", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing)
-        Dim t As New Timer With {.Interval = 20}
-        AddHandler t.Tick, Sub()
-                               For Each d As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal AndAlso x.Visible).ToList()
-                                   If d.GetType().Name = "DialogForm" Then
-                                       d.DialogResult = DialogResult.OK
-                                   Else
-                                       util.Start()
-                                   End If
-                               Next
-                           End Sub
-        util.Stop()
-        t.Start()
+        AddHandler doc.PrintPage, Sub(s, e) pages += 1
+        TestUtil.Answer(DialogResult.OK, DialogResult.OK)
         print.PerformClick()
-        t.Stop()
-        util.Start()
-        Dim drawing As Assembly = doc.GetType().Assembly
-        Dim g As Object = drawing.GetType("System.Drawing.Graphics").GetMethod("FromImage").Invoke(Nothing, {Activator.CreateInstance(drawing.GetType("System.Drawing.Bitmap"), 850, 1000)})
-        Dim page As Object = Activator.CreateInstance(drawing.GetType("System.Drawing.Rectangle"), 0, 0, 850, 1000)
-        Dim margins As Object = Activator.CreateInstance(drawing.GetType("System.Drawing.Rectangle"), 30, 25, 790, 950)
-        Dim more As Boolean = True
-        While more
-            Dim e As Object = Activator.CreateInstance(drawing.GetType("System.Drawing.Printing.PrintPageEventArgs"), g, margins, page, doc.DefaultPageSettings)
-            Raise(doc, "OnPrintPage", e)
-            more = e.HasMorePages
-        End While
         Return pages
     End Function
 
@@ -292,8 +261,8 @@ Public Class MastersReportsTests
         f.btnshow.PerformClick()
         Assert.Equal({"1|CEILING 48 INCH|2|500|1000|8414", "2|TABLE 16 INCH|1|200|200|8414"}, Cells(f.PrintINVGrid, 0, 1, 4, 5, 6, 15))
         Assert.Equal({"1416", "1200", "108", "108"}, {f.txtorderamt.Text, f.txtbillvall.Text, f.txttotsgstamt.Text, f.txttotcgstamt.Text})
-        Assert.Equal(1, PrintToPreview(f.btnPrint, f.Pdcreport))
-        Assert.Equal({"Cash Memo Cannot be blank", "PrintPreviewDialog"}, TestUtil.Boxes.Take(2))
+        Assert.NotEqual(0, PrintToPreview(f.btnPrint, f.Pdcreport))
+        Assert.Equal({"Cash Memo Cannot be blank", "DialogForm", "PrintPreviewDialog"}, TestUtil.Boxes.Take(3))
     End Sub
 
     <Fact>
@@ -348,8 +317,8 @@ Public Class MastersReportsTests
         f.btnpull.PerformClick()
         Assert.Equal("1|CEILING 48 INCH|3 ; 2|TABLE 16 INCH|1", Rows(f.PrintINVGrid, 0, 1, 4))
         Assert.Equal({"Ram Stores", "ORD-5", "Truck"}, {f.cmbpartyid.Text, f.txtorderno.Text, f.txtdespatchedthru.Text})
-        Assert.Equal(1, PrintToPreview(f.btnPrint, f.Pdcreport))
-        Assert.Equal({"Memo Number Cannot be Blank", "PrintPreviewDialog"}, TestUtil.Boxes.Take(2))
+        Assert.NotEqual(0, PrintToPreview(f.btnPrint, f.Pdcreport))
+        Assert.Equal({"Memo Number Cannot be Blank", "DialogForm", "PrintPreviewDialog"}, TestUtil.Boxes.Take(3))
     End Sub
 
     <Fact>
@@ -383,7 +352,7 @@ Public Class MastersReportsTests
         Range(f.dtfordate, f.dttodate, 1, 30)
         f.btnshow.PerformClick()
         Assert.Equal({"4200.00", "5000.00"}, {f.txtdbttotal.Text, f.txtcrdtotal.Text})
-        Assert.Equal(1, PrintToPreview(f.btnprint, f.Pdcreport))
+        Assert.NotEqual(0, PrintToPreview(f.btnprint, f.Pdcreport))
         Assert.Equal("Please select Any one option to show", TestUtil.Boxes(0))
     End Sub
 

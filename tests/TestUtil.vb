@@ -8,6 +8,7 @@ Public Module TestUtil
     Public ReadOnly Boxes As New List(Of String)
     Private ReadOnly replies As New Queue(Of DialogResult)
     Private timer As Timer
+    Private ReadOnly shown As New Dictionary(Of Form, Integer)
 
     ' The program keeps its database beside the running exe (under dotnet test, the test host's), and
     ' makes it from Trader.sql there when it is missing.
@@ -19,6 +20,7 @@ Public Module TestUtil
         IO.File.Copy(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Trader.sql"), IO.Path.Combine(Application.StartupPath, "Trader.sql"), True)
         Boxes.Clear()
         replies.Clear()
+        shown.Clear()
         If timer Is Nothing Then
             timer = New Timer With {.Interval = 20}
             AddHandler timer.Tick, AddressOf CloseModal
@@ -48,10 +50,21 @@ Public Module TestUtil
             If Not frm.Modal OrElse Not frm.Visible Then Continue For
             Dim text As FieldInfo = frm.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
             If text Is Nothing Then
-                ' A form opened with ShowDialog leaves through its own Close button, as a user leaves it.
+                ' Another dialog stays up for a few ticks (a print preview renders its pages then) and is
+                ' answered with the next reply given, else through its own Close button, as a user leaves it.
+                If Not shown.ContainsKey(frm) Then shown(frm) = 0
+                shown(frm) += 1
+                If shown(frm) < 10 Then Continue For
+                shown.Remove(frm)
                 Boxes.Add(frm.GetType().Name)
                 Dim btnclose As Button = frm.Controls.Find("btnclose", True).OfType(Of Button).FirstOrDefault()
-                If btnclose IsNot Nothing Then btnclose.PerformClick() Else frm.Close()
+                If replies.Count > 0 Then
+                    frm.DialogResult = replies.Dequeue()
+                ElseIf btnclose IsNot Nothing Then
+                    btnclose.PerformClick()
+                Else
+                    frm.Close()
+                End If
             Else
                 Boxes.Add(CStr(text.GetValue(frm)))
                 Dim yesNo As Boolean = frm.Controls.OfType(Of Button).Any(Function(b) b.Text.Contains("Yes"))
