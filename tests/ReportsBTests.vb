@@ -12,16 +12,15 @@ Public Class ReportsBTests
         Return grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) String.Join("|", r.Cells.Cast(Of DataGridViewCell).Select(Function(c) CStr(c.Value)))).ToArray()
     End Function
 
-    ' Draws the document page by page on a bitmap (no printer here) and counts the pages.
-    Private Function Pages(ByVal doc As Drawing.Printing.PrintDocument) As Integer
-        Dim raise = Sub(name As String, args As EventArgs) doc.GetType().GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(doc, {args})
-        Dim page As Drawing.Printing.PrintPageEventArgs
-        raise("OnBeginPrint", New Drawing.Printing.PrintEventArgs())
-        Do
-            page = New Drawing.Printing.PrintPageEventArgs(Drawing.Graphics.FromImage(New Drawing.Bitmap(850, 1100)), New Drawing.Rectangle(30, 25, 790, 1050), New Drawing.Rectangle(0, 0, 850, 1100), Nothing)
-            raise("OnPrintPage", page)
-            Pages += 1
-        Loop While page.HasMorePages
+    ' Print: OK to the print dialog, then the preview draws the document; returns the pages of its
+    ' first drawing.
+    Private Function PrintToPreview(ByVal print As Button, ByVal doc As Drawing.Printing.PrintDocument) As Integer
+        Dim pages As Integer = 0, drawn As Boolean = False
+        AddHandler doc.EndPrint, Sub(s, e) drawn = True
+        AddHandler doc.PrintPage, Sub(s, e) If Not drawn Then pages += 1
+        TestUtil.Answer(DialogResult.OK, DialogResult.OK)
+        print.PerformClick()
+        Return pages
     End Function
 
     Private Sub Sale(ByVal id As Integer, ByVal day As String, ByVal grand As Double, ByVal paid As Double)
@@ -110,7 +109,7 @@ Public Class ReportsBTests
         For i As Integer = 1 To 27
             f.DataGridView.Rows.Add(New String() {"", "", "", "", "1.00", ""})
         Next
-        Assert.Equal(2, Pages(f.Pdcreport))
+        Assert.Equal(2, PrintToPreview(f.btnprint, f.Pdcreport))
     End Sub
 
     <Fact>
@@ -121,7 +120,7 @@ Public Class ReportsBTests
         f.cmbvoucherno.SelectedIndex = 1
         f.btnshow.PerformClick()
         Assert.Equal({"2026/CV/0002", "10/04/2026", "Rent", "Payment", "300.00", "april rent"}, {f.cmbvoucherno.Text, f.txtvoucherdate.Text, f.txtledger.Text, f.txtmode.Text, f.txtamount.Text, f.txtnaration.Text})
-        Assert.Equal(1, Pages(f.Pdcreport))
+        Assert.Equal(1, PrintToPreview(f.btnPrint, f.Pdcreport))
     End Sub
 
     ' Converted challans (YNSaleCreated set by updtchallanMain) dated in the range, with the sale's
