@@ -138,13 +138,13 @@ Public Class DailyCashBook
         T = T + 25
         e.Graphics.DrawLine(Pens.Black, L, T - 2, e.MarginBounds.Right, T - 2)
         For c As Integer = 0 To 5
-            e.Graphics.DrawString(DataGridView.Columns(c).HeaderText, bfnt, Brushes.Black, L + pos(c), T, IIf(c > 3, sf, StringFormat.GenericDefault))
+            e.Graphics.DrawString(DataGridView.Columns(c).HeaderText, bfnt, Brushes.Black, L + pos(c), T, If(c > 3, sf, StringFormat.GenericDefault))
         Next
         T = T + bfnt.Height + 2
         e.Graphics.DrawLine(Pens.Black, L, T - 2, e.MarginBounds.Right, T - 2)
         While RecordIndex < DataGridView.Rows.Count And n < 26
             For c As Integer = 0 To 5
-                e.Graphics.DrawString(CStr(DataGridView.Rows(RecordIndex).Cells(c).Value), fnt, Brushes.Black, L + pos(c), T, IIf(c > 3, sf, StringFormat.GenericDefault))
+                e.Graphics.DrawString(CStr(DataGridView.Rows(RecordIndex).Cells(c).Value), fnt, Brushes.Black, L + pos(c), T, If(c > 3, sf, StringFormat.GenericDefault))
             Next
             T = T + fnt.Height + 4
             RecordIndex = RecordIndex + 1
