@@ -45,16 +45,6 @@ Public Class BenchMarkReport
         End If
     End Sub
 
-    Private Function GetRows(ByVal sql As String, ByVal values As List(Of Object)) As DataTable
-        Dim dt As New DataTable
-        Dim da As New OleDb.OleDbDataAdapter(sql, db.GetConnection)
-        For Each v As Object In values
-            da.SelectCommand.Parameters.AddWithValue("?", v)
-        Next
-        da.Fill(dt)
-        Return dt
-    End Function
-
     Private Sub btnclose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnclose.Click
         Me.Close()
         MainFrm.PassedText = txtUsrId.Text
@@ -86,7 +76,7 @@ Public Class BenchMarkReport
         str = str & " AND StockMain.ProductID = ProductMaster.ProductID AND StockMain.ProductItemID = ProductMaster.ProductItemID"
         If CInt(txtUsrId.Text) <> 1 Then str = str & " AND StockMain.CompanyID = ?" : pars.Add(Val(txtofficeid.Text))
         str = str & ") AS SumStock FROM ProductMaster WHERE YNActive = -1 ORDER BY GroupName, ProductCompanyName, ProductName, ItemName"
-        dt = GetRows(str, pars)
+        dt = cmn.load_datatable(str, pars)
 
         For i As Integer = 0 To dt.Rows.Count - 1
             Dim r As DataRow = dt.Rows(i)

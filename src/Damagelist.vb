@@ -46,16 +46,6 @@ Public Class Damagelist
         End If
     End Sub
 
-    Private Function GetRows(ByVal sql As String, ByVal values As List(Of Object)) As DataTable
-        Dim dt As New DataTable
-        Dim da As New OleDb.OleDbDataAdapter(sql, db.GetConnection)
-        For Each v As Object In values
-            da.SelectCommand.Parameters.AddWithValue("?", v)
-        Next
-        da.Fill(dt)
-        Return dt
-    End Function
-
     Private Sub btnclose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnclose.Click
         Me.Close()
         MainFrm.PassedText = txtUsrId.Text
@@ -95,7 +85,7 @@ Public Class Damagelist
         If CInt(txtUsrId.Text) <> 1 Then str = str & " AND DamageTableDetail.CompanyID = ?" : pars.Add(Val(txtofficeid.Text))
         If cmbproductid.Text <> "All" Then str = str & " AND MainProductID = ?" : pars.Add(Val(cmbproductid.SelectedValue))
         str = str & " ORDER BY DamageEntryDate, DamageMemoNo, SLNO"
-        dt = GetRows(str, pars)
+        dt = cmn.load_datatable(str, pars)
 
         If dt.Rows.Count > 0 Then
             For i As Integer = 0 To dt.Rows.Count - 1

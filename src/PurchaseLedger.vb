@@ -46,21 +46,11 @@ Public Class PurchaseLedger
         End If
     End Sub
 
-    Private Function GetRows(ByVal sql As String, ByVal values As List(Of Object)) As DataTable
-        Dim dt As New DataTable
-        Dim da As New OleDb.OleDbDataAdapter(sql, db.GetConnection)
-        For Each v As Object In values
-            da.SelectCommand.Parameters.AddWithValue("?", v)
-        Next
-        da.Fill(dt)
-        Return dt
-    End Function
-
     Private Sub loadcombo()
         Dim pars As New List(Of Object)
         Dim str As String = "SELECT distinct PaymentTable.PurchasePartyid, PartyName FROM PurchasePartyMaster INNER JOIN PaymentTable ON PurchasePartyMaster.PurchasePartyID = PaymentTable.PurchasePartyid"
         If CInt(txtUsrId.Text) <> 1 Then str = str & " WHERE PaymentTable.CompanyID = ?" : pars.Add(Val(txtofficeid.Text))
-        cmbpartyid.DataSource = GetRows(str & " ORDER BY PartyName", pars)
+        cmbpartyid.DataSource = cmn.load_datatable(str & " ORDER BY PartyName", pars)
         cmbpartyid.DisplayMember = "PartyName"
         cmbpartyid.ValueMember = "PurchasePartyid"
     End Sub
@@ -122,7 +112,7 @@ Public Class PurchaseLedger
             str = str & " ORDER BY CompanyID, InvoiceNumber, PurchasePartyid, PaymentID"
         End If
         PaymentDate.Visible = rdbtndetail.Checked
-        dt = GetRows(str, pars)
+        dt = cmn.load_datatable(str, pars)
 
         If dt.Rows.Count > 0 Then
             lastkey = ""

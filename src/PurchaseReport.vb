@@ -46,21 +46,11 @@ Public Class PurchaseReport
         End If
     End Sub
 
-    Private Function GetRows(ByVal sql As String, ByVal values As List(Of Object)) As DataTable
-        Dim dt As New DataTable
-        Dim da As New OleDb.OleDbDataAdapter(sql, db.GetConnection)
-        For Each v As Object In values
-            da.SelectCommand.Parameters.AddWithValue("?", v)
-        Next
-        da.Fill(dt)
-        Return dt
-    End Function
-
     Private Sub loadcombo()
         Dim pars As New List(Of Object)
         Dim str As String = "SELECT PurchasePartyID, PartyName FROM PurchasePartyMaster"
         If CInt(txtUsrId.Text) <> 1 Then str = str & " WHERE CompanyID = ?" : pars.Add(Val(txtofficeid.Text))
-        cmbpartyid.DataSource = GetRows(str & " ORDER BY PartyName", pars)
+        cmbpartyid.DataSource = cmn.load_datatable(str & " ORDER BY PartyName", pars)
         cmbpartyid.DisplayMember = "PartyName"
         cmbpartyid.ValueMember = "PurchasePartyID"
     End Sub
@@ -120,7 +110,7 @@ Public Class PurchaseReport
             If CInt(txtUsrId.Text) <> 1 Then cond = cond & " AND PurchaseTableMain.PurchaseID IN (SELECT PurchaseID FROM PurchaseTableDetail WHERE CompanyID = ?)" : pars.Add(Val(txtofficeid.Text))
             str = "SELECT PurchaseBillNo, format(PurchaseBillDate,""dd/MM/yyyy"") as PurchaseBillDate1, InvoiceNumber, format(InvoiceDate,""dd/MM/yyyy"") as InvoiceDate1, PartyName, TotalPurchaseValue"
             str = str & " FROM PurchaseTableMain INNER JOIN PurchasePartyMaster ON PurchaseTableMain.PurchasePartyID = PurchasePartyMaster.PurchasePartyID"
-            dt = GetRows(str & cond & " ORDER BY InvoiceDate, PurchaseTableMain.PurchaseID", pars)
+            dt = cmn.load_datatable(str & cond & " ORDER BY InvoiceDate, PurchaseTableMain.PurchaseID", pars)
             For i As Integer = 0 To dt.Rows.Count - 1
                 Dim row As String() = New String() {i + 1, dt.Rows(i)("PurchaseBillNo").ToString, dt.Rows(i)("PurchaseBillDate1").ToString, dt.Rows(i)("InvoiceNumber").ToString, _
                     dt.Rows(i)("InvoiceDate1").ToString, dt.Rows(i)("PartyName").ToString, Format(Val(dt.Rows(i)("TotalPurchaseValue").ToString), "0.00")}
@@ -135,7 +125,7 @@ Public Class PurchaseReport
             str = str & " Quantity, UnitPrice, SGSTAmt, CGSTAmt, IGSTAmt, TotalCostPrice"
             str = str & " FROM (PurchaseTableMain INNER JOIN PurchasePartyMaster ON PurchaseTableMain.PurchasePartyID = PurchasePartyMaster.PurchasePartyID)"
             str = str & " INNER JOIN PurchaseTableDetail ON PurchaseTableMain.PurchaseID = PurchaseTableDetail.PurchaseID"
-            dt = GetRows(str & cond & " ORDER BY InvoiceDate, PurchaseTableMain.PurchaseID, SlNo", pars)
+            dt = cmn.load_datatable(str & cond & " ORDER BY InvoiceDate, PurchaseTableMain.PurchaseID, SlNo", pars)
             For i As Integer = 0 To dt.Rows.Count - 1
                 Dim r As DataRow = dt.Rows(i)
                 Dim row As String() = New String() {db.getcompname(r("CompanyID").ToString), r("PartyName").ToString, r("PurchaseBillNo").ToString, r("InvoiceDate1").ToString, r("SlNo").ToString, _

@@ -47,16 +47,6 @@ Public Class Stock_SummShort
         End If
     End Sub
 
-    Private Function GetRows(ByVal sql As String, ByVal values As List(Of Object)) As DataTable
-        Dim dt As New DataTable
-        Dim da As New OleDb.OleDbDataAdapter(sql, db.GetConnection)
-        For Each v As Object In values
-            da.SelectCommand.Parameters.AddWithValue("?", v)
-        Next
-        da.Fill(dt)
-        Return dt
-    End Function
-
     Private Sub btnclose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnclose.Click
         Me.Close()
         MainFrm.PassedText = txtUsrId.Text
@@ -95,7 +85,7 @@ Public Class Stock_SummShort
         str = str & " AND StockMain.ProductID = ProductMaster.ProductID AND StockMain.ProductItemID = ProductMaster.ProductItemID)"
         If cond <> "" Then str = str & " WHERE" & cond.Substring(4)
         str = str & " ORDER BY StockMain.CompanyID, GodownID, GroupName, ProductCompanyName, ProductName, ItemName"
-        dt = GetRows(str, pars)
+        dt = cmn.load_datatable(str, pars)
 
         If dt.Rows.Count > 0 Then
             For i As Integer = 0 To dt.Rows.Count - 1

@@ -289,6 +289,17 @@ Public Class clsComn
         Return data
     End Function
 
+    ' The same, with the values of the query's ? parameters.
+    Public Function load_datatable(ByVal sql As String, ByVal values As List(Of Object)) As DataTable
+        Dim DataA As New OleDbDataAdapter(sql, New clsDB().GetConnection)
+        For Each v As Object In values
+            DataA.SelectCommand.Parameters.AddWithValue("?", v)
+        Next
+        Dim data As New DataTable
+        DataA.Fill(data)
+        Return data
+    End Function
+
     Public Function load_NACashdatatable(ByVal sql As String) As DataTable
         Dim connobj As New clsDB
         Dim DataA As OleDbDataAdapter
