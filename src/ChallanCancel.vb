@@ -109,7 +109,7 @@ Public Class ChallanCancel
     Private Sub cmbpartyid_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbpartyid.LostFocus
         If cmbpartyid.Text <> "" And db.SelectData("Select count(SellerPartyID) from SellerPartyMaster where Partyname ='" & cmbpartyid.Text.Replace("'", "''") & "'") > 0 Then
             Dim dt As DataTable = cmn.load_datatable("Select * from SellerPartyMaster where Partyname ='" & cmbpartyid.Text.Replace("'", "''") & "' and Companyid=" & txtofficeid.Text)
-            cmbpartyid.SelectedValue = dt.Rows(0).Item("SellerPartyID").ToString()
+            cmbpartyid.SelectedValue = dt.Rows(0).Item("SellerPartyID")
             txtpartyaddress.Text = dt.Rows(0).Item("PartyAddress").ToString()
             txtcontactno.Text = dt.Rows(0).Item("PartyContactNo").ToString()
             cmbstate.Text = dt.Rows(0).Item("PartyState").ToString()
@@ -132,7 +132,7 @@ Public Class ChallanCancel
             If dt.Rows.Count > 0 Then
                 DataGridView.Rows.Clear()
 
-                cmbpartyid.SelectedValue = dt.Rows(0).Item("SellerPartyID").ToString()
+                cmbpartyid.SelectedValue = dt.Rows(0).Item("SellerPartyID")
                 cmbpartyid.Text = db.getPartyName(dt.Rows(0).Item("SellerPartyID").ToString(), 1)
                 cmbpartyid_SelectedIndexChanged(Nothing, e)
                 dtsaledate.Text = dt.Rows(0).Item("ChallanMemoDate1").ToString()

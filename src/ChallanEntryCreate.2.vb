@@ -36,7 +36,7 @@ Partial Public Class ChallanEntryCreate
             Case Keys.Enter, Keys.Tab
                 If cmbpartyid.Text <> "" And db.SelectData("Select count(SellerPartyID) from SellerPartyMaster where Partyname ='" & cmbpartyid.Text.Replace("'", "''") & "'") > 0 Then
                     Dim dtp As DataTable = cmn.load_datatable("Select * from SellerPartyMaster where Partyname ='" & cmbpartyid.Text.Replace("'", "''") & "' and Companyid=" & txtofficeid.Text)
-                    cmbpartyid.SelectedValue = dtp.Rows(0)("SellerPartyID").ToString()
+                    cmbpartyid.SelectedValue = dtp.Rows(0)("SellerPartyID")
                     txtpartyaddress.Text = dtp.Rows(0).Item("PartyAddress").ToString()
                     txtcontactno.Text = dtp.Rows(0).Item("PartyContactNo").ToString()
                     cmbstate.Text = dtp.Rows(0).Item("PartyState").ToString()

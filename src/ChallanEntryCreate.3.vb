@@ -52,7 +52,7 @@ Partial Public Class ChallanEntryCreate
             str = "Select * from SellerPartyMaster where Partyname ='" & Replace(cmbpartyid.Text, "'", "''") & "' and Companyid=" & txtofficeid.Text
             Dim dt1 As DataTable
             dt1 = cmn.load_datatable(str)
-            cmbpartyid.SelectedValue = dt1.Rows(0)("SellerPartyID").ToString
+            cmbpartyid.SelectedValue = dt1.Rows(0)("SellerPartyID")
             txtpartyaddress.Text = dt1.Rows(0)("PartyAddress").ToString
             txtcontactno.Text = dt1.Rows(0)("PartyContactNo").ToString
             cmbstate.Text = dt1.Rows(0)("PartyState").ToString
@@ -246,9 +246,9 @@ Partial Public Class ChallanEntryCreate
                 txtproductid.Text = DataGridView.CurrentRow.Cells(5).Value
                 txtproditmid.Text = DataGridView.CurrentRow.Cells(6).Value
                 txtprodmainid.Text = DataGridView.CurrentRow.Cells(7).Value
-                cmbprodname.SelectedValue = DataGridView.CurrentRow.Cells(7).Value
+                cmbprodname.SelectedValue = CInt(DataGridView.CurrentRow.Cells(7).Value)
                 txtgodownid.Text = DataGridView.CurrentRow.Cells(12).Value
-                cmbgodownid.SelectedValue = DataGridView.CurrentRow.Cells(12).Value
+                cmbgodownid.SelectedValue = CInt(DataGridView.CurrentRow.Cells(12).Value)
                 cmbgodownid.Text = db.getGodown(DataGridView.CurrentRow.Cells(12).Value)
             End If
         End If

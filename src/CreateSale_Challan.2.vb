@@ -156,7 +156,7 @@ Partial Public Class CreateSale_Challan
             dt = cmn.load_datatable("Select * from SellerPartyMaster where Partyname ='" + partyName & "' and Companyid=" & CLng(txtofficeid.Text).ToString() & "")
 
             ' Only the first matching row fills the party details.
-            cmbpartyid.SelectedValue = dt.Rows(0)("SellerPartyID").ToString()
+            cmbpartyid.SelectedValue = dt.Rows(0)("SellerPartyID")
             txtpartyaddress.Text = dt.Rows(0)("PartyAddress").ToString()
             txtcontactno.Text = dt.Rows(0)("PartyContactNo").ToString()
             cmbstate.Text = dt.Rows(0)("PartyState").ToString()

@@ -15,7 +15,7 @@ Partial Public Class CreateSale_Challan
                 ' The grid is cleared only when the challan has detail rows. A challan with none
                 ' leaves the previous grid in place.
                 DataGridView.Rows.Clear()
-                cmbpartyid.SelectedValue = dt.Rows(0)("SellerPartyID").ToString
+                cmbpartyid.SelectedValue = dt.Rows(0)("SellerPartyID")
                 cmbpartyid.Text = db.getPartyName(dt.Rows(0)("SellerPartyID").ToString, 1)
                 ' Runs the party-change handler as if the user had picked the party, so anything
                 ' tied to the party is refreshed before items load.

@@ -40,7 +40,7 @@ Partial Public Class SaleEntryAdd
             Case Keys.Enter, Keys.Tab
                 If cmbpartyid.Text <> "" And db.SelectData("Select count(SellerPartyID) from SellerPartyMaster where Partyname ='" & Replace(cmbpartyid.Text, "'", "''") & "'") > 0 Then
                     dt = cmn.load_datatable("Select * from SellerPartyMaster where Partyname ='" & Replace(cmbpartyid.Text, "'", "''") & "' and Companyid=" & Me.txtofficeid.Text)
-                    cmbpartyid.SelectedValue = dt.Rows(0).Item("SellerPartyID").ToString()
+                    cmbpartyid.SelectedValue = dt.Rows(0).Item("SellerPartyID")
                     txtpartyaddress.Text = dt.Rows(0).Item("PartyAddress").ToString()
                     txtcontactno.Text = dt.Rows(0).Item("PartyContactNo").ToString()
                     cmbstate.Text = dt.Rows(0).Item("PartyState").ToString()

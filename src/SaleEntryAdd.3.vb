@@ -313,7 +313,7 @@ Partial Public Class SaleEntryAdd
         If cmbpartyid.Text <> "" And db.SelectData("Select count(SellerPartyID) from SellerPartyMaster where Partyname ='" & Replace(cmbpartyid.Text, "'", "''") & "'") > 0 Then
             Dim dtParty As DataTable
             dtParty = cmn.load_datatable("Select * from SellerPartyMaster where Partyname ='" & Replace(cmbpartyid.Text, "'", "''") & "' and Companyid=" & txtofficeid.Text)
-            cmbpartyid.SelectedValue = dtParty.Rows(0)("SellerPartyID").ToString
+            cmbpartyid.SelectedValue = dtParty.Rows(0)("SellerPartyID")
             txtpartyaddress.Text = dtParty.Rows(0)("PartyAddress").ToString
             txtcontactno.Text = dtParty.Rows(0)("PartyContactNo").ToString
             cmbstate.Text = dtParty.Rows(0)("PartyState").ToString

@@ -120,7 +120,7 @@ Public Class SaleEntryCanceled
         If cmbpartyid.Text <> "" And db.SelectData("Select count(SellerPartyID) from SellerPartyMaster where Partyname ='" & Replace(cmbpartyid.Text, "'", "''") & "'") > 0 Then
             Dim SDataTable As DataTable
             SDataTable = cmn.load_datatable("Select * from SellerPartyMaster where Partyname ='" & Replace(cmbpartyid.Text, "'", "''") & "' and Companyid=" & txtofficeid.Text)
-            cmbpartyid.SelectedValue = SDataTable.Rows(0)("SellerPartyID").ToString
+            cmbpartyid.SelectedValue = SDataTable.Rows(0)("SellerPartyID")
             txtpartyaddress.Text = SDataTable.Rows(0)("PartyAddress").ToString
             txtcontactno.Text = SDataTable.Rows(0)("PartyContactNo").ToString
             cmbstate.Text = SDataTable.Rows(0)("PartyState").ToString
@@ -160,7 +160,7 @@ Public Class SaleEntryCanceled
         SDataTable = cmn.load_datatable(SQLString)
         If SDataTable.Rows.Count > 0 Then
             dtsaledate.Text = SDataTable.Rows(0)("CashMemoDate1").ToString
-            cmbpartyid.SelectedValue = SDataTable.Rows(0)("SellerPartyID").ToString
+            cmbpartyid.SelectedValue = SDataTable.Rows(0)("SellerPartyID")
             cmbpartyid.Text = db.getPartyName(SDataTable.Rows(0)("SellerPartyID").ToString, 1)
             cmbpartyid_SelectedIndexChanged(Nothing, e)
             txtsaletotalvalue.Text = SDataTable.Rows(0)("TotalSaleAmount").ToString

@@ -40,39 +40,6 @@ Public Class EntryFormsBTests
         Key(f.txtqty, Keys.Enter)
     End Sub
 
-    ' Runs act with the printer box answered OK and the preview closed once it has drawn the bill;
-    ' TestUtil's timer (which cancels every dialog) waits meanwhile. Returns the pages drawn.
-    Private Shared Function Printing(ByVal doc As Drawing.Printing.PrintDocument, ByVal act As Action) As Integer
-        Dim util As Type = GetType(TestUtil)
-        Dim theirs As Timer = util.GetField("timer", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing)
-        Dim pages As Integer = 0, waited As Integer = 0
-        AddHandler doc.PrintPage, Sub() pages += 1
-        Dim mine As New Timer With {.Interval = 20}
-        AddHandler mine.Tick, Sub()
-                                  Dim dlg As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.Modal AndAlso x.Visible AndAlso (TypeOf x Is PrintPreviewDialog OrElse x.GetType().Name = "DialogForm"))
-                                  If dlg Is Nothing Then
-                                      util.GetMethod("CloseModal", BindingFlags.NonPublic Or BindingFlags.Static).Invoke(Nothing, {Nothing, EventArgs.Empty})
-                                  ElseIf TypeOf dlg IsNot PrintPreviewDialog Then
-                                      dlg.DialogResult = DialogResult.OK
-                                  Else
-                                      waited += 1
-                                      If pages > 0 Or waited > 250 Then
-                                          TestUtil.Boxes.Add("PrintPreviewDialog")
-                                          dlg.Close()
-                                      End If
-                                  End If
-                              End Sub
-        theirs.Stop()
-        mine.Start()
-        Try
-            act()
-        Finally
-            mine.Dispose()
-            theirs.Start()
-        End Try
-        Return pages
-    End Function
-
     <Fact>
     Public Sub SaleAdd_CashSaleOfTwoLines_SavedStockDownAndBillPreviewed()
         Dim f = TestUtil.Open(Of SaleEntryAdd)()
@@ -86,9 +53,10 @@ Public Class EntryFormsBTests
         f.txtamountpaid.Text = "551"
         f.btncalculate.PerformClick()
         Assert.Equal("551.00", f.txtpayableamt.Text)
-        Dim pages = Printing(f.Pdcreport, Sub() f.btnsubmit.PerformClick())
-
-        Console.WriteLine(String.Join(" | ", TestUtil.Boxes))
+        Dim pages As Integer = 0
+        AddHandler f.Pdcreport.PrintPage, Sub() pages += 1
+        TestUtil.Answer(DialogResult.OK, DialogResult.OK) ' the saved message, then the printer box
+        f.btnsubmit.PerformClick()
         Dim main = TestUtil.Rows("Select * from SaleTableMain")
         Assert.Equal(1, main.Rows.Count)
         Assert.Equal(551.0, CDbl(main.Rows(0)("GrandtotalAmount")))
@@ -100,6 +68,140 @@ Public Class EntryFormsBTests
         Assert.Equal(17.0, Stock(2))
         Assert.Equal("2", db.getBillnumber(1))
         Assert.Contains("PrintPreviewDialog", TestUtil.Boxes)
-        Assert.True(pages >= 1)
+        Assert.True(pages >= 2) ' the original and the duplicate copy
+    End Sub
+
+    ' A sale of SOAP 2 and OIL 3 (payable 551) with the amount paid given; the bill print is cancelled.
+    Private Shared Function Sale(ByVal paid As String) As SaleEntryAdd
+        Dim f = TestUtil.Open(Of SaleEntryAdd)()
+        f.cmbpartyid.Text = "RAMESH TRADERS"
+        Leave(f.cmbpartyid)
+        SaleLine(f, Soap, "118", "2")
+        SaleLine(f, Oil, "105", "3")
+        f.txtamountpaid.Text = paid
+        f.btnsubmit.PerformClick()
+        Return f
+    End Function
+
+    <Fact>
+    Public Sub SaleAdd_LineOverStockAndBillWithoutParty_Refused()
+        Dim f = TestUtil.Open(Of SaleEntryAdd)()
+        SaleLine(f, Soap, "118", "11")
+        Assert.Contains("Not Enough Stock to Add.", TestUtil.Boxes)
+        Assert.Equal(0, f.DataGridView.Rows.Count)
+        SaleLine(f, Soap, "118", "10")
+        f.btnsubmit.PerformClick()
+        Assert.Contains("Sale Party Cannot be Blank", TestUtil.Boxes)
+        Assert.Equal(0, TestUtil.Rows("Select * from SaleTableMain").Rows.Count)
+        Assert.Equal(10.0, Stock(1))
+    End Sub
+
+    <Fact>
+    Public Sub SaleAdd_CreditSale_KeepsBalanceAndRefusesOverpayment()
+        Sale("600")
+        Assert.Contains("Paid Amount cannot be more than Payable Amount", TestUtil.Boxes)
+        Assert.Equal(0, TestUtil.Rows("Select * from SaleTableMain").Rows.Count)
+        Sale("500")
+        Dim r = TestUtil.Rows("Select GrandtotalAmount, PaidAmount, BalanceAmount, AllPaid from ReceiptTable").Rows(0)
+        Assert.Equal({551.0, 500.0, 51.0}, {CDbl(r(0)), CDbl(r(1)), CDbl(r(2))})
+        Assert.False(CBool(r(3)))
+        Assert.Equal(51.0, CDbl(TestUtil.Rows("Select BalanceAmount from SaleTableMain").Rows(0)(0)))
+        Assert.Equal(1, TestUtil.Rows("Select * from ReceiptDetailsTable").Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub SaleCancel_StockBackSaleAndReceiptsGone()
+        Sale("551")
+        Dim f = TestUtil.Open(Of SaleEntryCanceled)()
+        f.cmbsaleid.SelectedIndex = 0
+        f.btnshow.PerformClick()
+        Assert.Equal(2, f.DataGridView.Rows.Count)
+        f.btnsubmit.PerformClick()
+        Assert.Contains("Cancelation Remarks is Mandatory", TestUtil.Boxes)
+        f.cmbsaleid.SelectedIndex = 0
+        f.btnshow.PerformClick()
+        f.txtcancelremarks.Text = "Wrong party"
+        f.btnsubmit.PerformClick()
+        Assert.Contains("Sale Cancelled Successfully", TestUtil.Boxes)
+        Assert.Equal("Sale", TestUtil.Rows("Select CancelType from CancelledRecords where WhatCancelled=2").Rows(0)(0))
+        Assert.Equal(10.0, Stock(1))
+        Assert.Equal(20.0, Stock(2))
+        For Each tbl In {"SaleTableMain", "SaleTableDetail", "ReceiptTable", "ReceiptDetailsTable"}
+            Assert.Equal(0, TestUtil.Rows("Select * from " & tbl).Rows.Count)
+        Next
+    End Sub
+
+    ' A challan of SOAP 2 and OIL 3 for party name given.
+    Private Shared Function Challan(ByVal party As String) As ChallanEntryCreate
+        Dim f = TestUtil.Open(Of ChallanEntryCreate)()
+        f.cmbpartyid.Text = party
+        Leave(f.cmbpartyid)
+        For Each pq In {({Soap, "2"}), ({Oil, "3"})}
+            f.cmbgodownid.Text = "MAIN"
+            Key(f.cmbgodownid, Keys.Enter)
+            f.cmbprodname.Text = pq(0)
+            Key(f.cmbprodname, Keys.Enter)
+            f.txtqty.Text = pq(1)
+            f.btnAdd.PerformClick()
+        Next
+        f.btnsubmit.PerformClick()
+        Return f
+    End Function
+
+    <Fact>
+    Public Sub ChallanAdd_TwoLines_StockDown_AndPartyChecked()
+        Dim f = Challan("")
+        Assert.Contains("Sale Party Cannot be Blank", TestUtil.Boxes)
+        Assert.DoesNotContain("You Do Not Have the Requisite Permission", TestUtil.Boxes)
+        Assert.False(f.IsDisposed)
+        Assert.Equal(0, TestUtil.Rows("Select * from ChallanTableMain").Rows.Count)
+        Challan("SURESH STORES")
+        Assert.Contains("Challan Entry Saved Successfully", TestUtil.Boxes)
+        Assert.Equal(1, TestUtil.Rows("Select * from ChallanTableMain where YNSaleCreated=0").Rows.Count)
+        Assert.Equal(2, TestUtil.Rows("Select * from ChallanTableDetail").Rows.Count)
+        Assert.Equal(8.0, Stock(1))
+        Assert.Equal(17.0, Stock(2))
+        Assert.Equal("2", db.getBillnumber(8))
+    End Sub
+
+    <Fact>
+    Public Sub ChallanCancel_CtrlS_StockBackChallanGone()
+        Challan("SURESH STORES")
+        Dim f = TestUtil.Open(Of ChallanCancel)()
+        f.cmbsaleid.SelectedIndex = 0
+        f.btnshow.PerformClick()
+        f.txtcancelremarks.Text = "Not sent"
+        f.SUBMITCRTLSToolStripMenuItem.PerformClick()
+        Assert.Contains("Challan Cancelled Successfully", TestUtil.Boxes)
+        Assert.Equal(10.0, Stock(1))
+        Assert.Equal(20.0, Stock(2))
+        Assert.Equal(0, TestUtil.Rows("Select * from ChallanTableMain").Rows.Count)
+        Assert.Equal(1, TestUtil.Rows("Select * from CancelledRecords where WhatCancelled=1").Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub CreateSaleFromChallan_PricedLinesSaved_ChallanConverted()
+        Challan("SURESH STORES")
+        Dim f = TestUtil.Open(Of CreateSale_Challan)()
+        f.cmbsaleid.SelectedIndex = 0
+        f.btnshow.PerformClick()
+        Assert.Equal(2, f.DataGridView.Rows.Count)
+        f.btnsubmit.PerformClick()
+        Assert.Contains("Unit Price not entered for " & f.DataGridView.Rows(0).Cells(2).Value, TestUtil.Boxes)
+        f.DataGridView.Rows(0).Cells(4).Value = "118"
+        f.DataGridView.Rows(1).Cells(4).Value = "105"
+        f.btncalculate.PerformClick()
+        f.txtamountpaid.Text = "551"
+        Assert.Equal("0.00", f.txtbalanceamt.Text)
+        f.btnsubmit.PerformClick()
+        Assert.Contains("Sale Entry Saved Successfully", TestUtil.Boxes)
+        Dim m = TestUtil.Rows("Select SellerPartyID, GrandtotalAmount, PaidAmount from SaleTableMain").Rows(0)
+        Assert.Equal(551.0, CDbl(m(1)))
+        Assert.Equal("SURESH STORES", db.getPartyName(m(0), 1))
+        Assert.Equal(2, TestUtil.Rows("Select * from SaleTableDetail").Rows.Count)
+        Assert.Equal(1, TestUtil.Rows("Select * from ReceiptTable").Rows.Count)
+        Assert.True(CBool(TestUtil.Rows("Select YNSaleCreated from ChallanTableMain").Rows(0)(0)))
+        Assert.Equal(8.0, Stock(1))
+        Assert.Equal("2", db.getBillnumber(1))
     End Sub
 End Class
