@@ -165,9 +165,14 @@ Public Class EntryFormsBTests
     End Sub
 
     <Fact>
-    Public Sub ChallanCancel_CtrlS_StockBackChallanGone()
+    Public Sub ChallanCancel_CtrlS_NeedsRemarks_StockBackChallanGone()
         Challan("SURESH STORES")
         Dim f = TestUtil.Open(Of ChallanCancel)()
+        f.cmbsaleid.SelectedIndex = 0
+        f.btnshow.PerformClick()
+        f.SUBMITCRTLSToolStripMenuItem.PerformClick()
+        Assert.Contains("Cancelation Remarks is Mandatory", TestUtil.Boxes)
+        Assert.Equal(8.0, Stock(1))
         f.cmbsaleid.SelectedIndex = 0
         f.btnshow.PerformClick()
         f.txtcancelremarks.Text = "Not sent"
