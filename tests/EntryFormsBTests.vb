@@ -40,15 +40,20 @@ Public Class EntryFormsBTests
         Key(f.txtqty, Keys.Enter)
     End Sub
 
-    <Fact>
-    Public Sub SaleAdd_CashSaleOfTwoLines_SavedStockDownAndBillPreviewed()
+    ' The sale form with a new party and the lines SOAP 2 at MRP 118 and OIL 3 at MRP 105.
+    Private Shared Function SaleForm() As SaleEntryAdd
         Dim f = TestUtil.Open(Of SaleEntryAdd)()
         f.cmbpartyid.Text = "RAMESH TRADERS"
         Leave(f.cmbpartyid)
         f.txtpartyaddress.Text = "Park Street"
-        f.txtcontactno.Text = "98300"
         SaleLine(f, Soap, "118", "2")
         SaleLine(f, Oil, "105", "3")
+        Return f
+    End Function
+
+    <Fact>
+    Public Sub SaleAdd_CashSaleOfTwoLines_SavedStockDownAndBillPreviewed()
+        Dim f = SaleForm()
         Assert.Equal(2, f.DataGridView.Rows.Count)
         f.txtamountpaid.Text = "551"
         f.btncalculate.PerformClick()
@@ -72,16 +77,11 @@ Public Class EntryFormsBTests
     End Sub
 
     ' A sale of SOAP 2 and OIL 3 (payable 551) with the amount paid given; the bill print is cancelled.
-    Private Shared Function Sale(ByVal paid As String) As SaleEntryAdd
-        Dim f = TestUtil.Open(Of SaleEntryAdd)()
-        f.cmbpartyid.Text = "RAMESH TRADERS"
-        Leave(f.cmbpartyid)
-        SaleLine(f, Soap, "118", "2")
-        SaleLine(f, Oil, "105", "3")
+    Private Shared Sub Sale(ByVal paid As String)
+        Dim f = SaleForm()
         f.txtamountpaid.Text = paid
         f.btnsubmit.PerformClick()
-        Return f
-    End Function
+    End Sub
 
     <Fact>
     Public Sub SaleAdd_LineOverStockAndBillWithoutParty_Refused()
