@@ -22,6 +22,8 @@ Partial Class PaymentFrm
         Me.CLOSEALTCToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.txtUsrId = New System.Windows.Forms.TextBox()
         Me.txtofficeid = New System.Windows.Forms.TextBox()
+        Me.Label10 = New System.Windows.Forms.Label()
+        Me.txtpaymentno = New System.Windows.Forms.TextBox()
         Me.Label1 = New System.Windows.Forms.Label()
         Me.cmbinvoice = New System.Windows.Forms.ComboBox()
         Me.btnshow = New System.Windows.Forms.Button()
@@ -61,8 +63,14 @@ Partial Class PaymentFrm
         Me.txtUsrId.Visible = False
         Me.txtofficeid.Visible = False
         '
-        'bill
+        'payment number and invoice
         '
+        Me.Label10.AutoSize = True
+        Me.Label10.Location = New System.Drawing.Point(240, 140)
+        Me.Label10.Text = "Payment No"
+        Me.txtpaymentno.Location = New System.Drawing.Point(320, 137)
+        Me.txtpaymentno.ReadOnly = True
+        Me.txtpaymentno.Size = New System.Drawing.Size(120, 20)
         Me.Label1.AutoSize = True
         Me.Label1.Location = New System.Drawing.Point(12, 40)
         Me.Label1.Text = "Invoice No"
@@ -90,7 +98,7 @@ Partial Class PaymentFrm
         Me.txtbalance.ReadOnly = True
         Me.txtbalance.Size = New System.Drawing.Size(100, 20)
         '
-        'receipt
+        'payment
         '
         Me.Label5.AutoSize = True
         Me.Label5.Location = New System.Drawing.Point(12, 140)
@@ -100,16 +108,16 @@ Partial Class PaymentFrm
         Me.dtpaymentdate.Location = New System.Drawing.Point(120, 137)
         Me.dtpaymentdate.Size = New System.Drawing.Size(110, 20)
         Me.Label6.AutoSize = True
-        Me.Label6.Location = New System.Drawing.Point(240, 140)
+        Me.Label6.Location = New System.Drawing.Point(12, 170)
         Me.Label6.Text = "Amount"
-        Me.txtamount.Location = New System.Drawing.Point(300, 137)
+        Me.txtamount.Location = New System.Drawing.Point(120, 167)
         Me.txtamount.Size = New System.Drawing.Size(100, 20)
         Me.rdbtncash.AutoSize = True
         Me.rdbtncash.Checked = True
-        Me.rdbtncash.Location = New System.Drawing.Point(120, 170)
+        Me.rdbtncash.Location = New System.Drawing.Point(240, 168)
         Me.rdbtncash.Text = "Cash"
         Me.rdbtncheque.AutoSize = True
-        Me.rdbtncheque.Location = New System.Drawing.Point(200, 170)
+        Me.rdbtncheque.Location = New System.Drawing.Point(320, 168)
         Me.rdbtncheque.Text = "Cheque"
         Me.Label7.AutoSize = True
         Me.Label7.Location = New System.Drawing.Point(12, 203)
@@ -141,7 +149,7 @@ Partial Class PaymentFrm
         'PaymentFrm
         '
         Me.ClientSize = New System.Drawing.Size(460, 310)
-        Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.MenuStrip1, Me.txtUsrId, Me.txtofficeid, Me.Label1, Me.cmbinvoice, Me.btnshow, Me.Label2, Me.txtpartyname, Me.Label3, Me.txtbillamt, Me.Label4, Me.txtbalance,
+        Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.MenuStrip1, Me.txtUsrId, Me.txtofficeid, Me.Label10, Me.txtpaymentno, Me.Label1, Me.cmbinvoice, Me.btnshow, Me.Label2, Me.txtpartyname, Me.Label3, Me.txtbillamt, Me.Label4, Me.txtbalance,
                              Me.Label5, Me.dtpaymentdate, Me.Label6, Me.txtamount, Me.rdbtncash, Me.rdbtncheque, Me.Label7, Me.txtchequeno, Me.Label8, Me.dtchequedate, Me.Label9, Me.txtbankname, Me.btnsubmit, Me.btncancel, Me.btnclose})
         Me.MainMenuStrip = Me.MenuStrip1
         Me.Name = "PaymentFrm"
@@ -155,6 +163,8 @@ Partial Class PaymentFrm
     Friend WithEvents CLOSEALTCToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents txtUsrId As System.Windows.Forms.TextBox
     Friend WithEvents txtofficeid As System.Windows.Forms.TextBox
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents txtpaymentno As System.Windows.Forms.TextBox
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents cmbinvoice As System.Windows.Forms.ComboBox
     Friend WithEvents btnshow As System.Windows.Forms.Button

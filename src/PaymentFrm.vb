@@ -3,6 +3,7 @@ Public Class PaymentFrm
     Private cmn As New clsComn
     Private db As New clsDB
     Private Moduleid As Integer = 0
+    Private Const BillFor As Integer = 12       'BillMaster: payment
 
     Protected Overrides ReadOnly Property CreateParams() As System.Windows.Forms.CreateParams
         Get
@@ -57,6 +58,13 @@ Public Class PaymentFrm
         cmbinvoice.DisplayMember = "InvoiceNumber"
         cmbinvoice.ValueMember = "PurchaseID"
         cmbinvoice.Text = ""
+        getorderno()
+    End Sub
+
+    Private Sub getorderno()
+        Dim tmpyr As Integer = Year(Convert.ToDateTime(dtpaymentdate.Text))
+        If Month(Convert.ToDateTime(dtpaymentdate.Text)) <= 3 Then tmpyr = tmpyr - 1
+        txtpaymentno.Text = (tmpyr & "/") + db.getprefix(BillFor) + "/" + Format(Val(db.getBillnumber(BillFor)), "0000")
     End Sub
 
     Private Sub btnclose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnclose.Click
@@ -102,6 +110,7 @@ Public Class PaymentFrm
             MsgBox("Cheque No and Bank Name are Mandatory", MsgBoxStyle.Information, "Trader")
             Exit Sub
         End If
+        getorderno()
         Dim newbal As Double = Math.Round(Val(txtbalance.Text) - amt, 2)
         Dim payid, detid As Double
         Dim ret As Integer
@@ -128,7 +137,8 @@ Public Class PaymentFrm
             If ret <> 0 Then db.SelectData("Delete from PaymentTable where PaymentID=" & payid)
         End If
         If ret = 0 Then
-            MsgBox("Payment Saved Successfully. Balance " & Format(newbal, "0.00"), MsgBoxStyle.Information, "Trader")
+            db.updtbillnumber(db.getBillnumber(BillFor) + 1, dtpaymentdate.Text, BillFor)
+            MsgBox("Payment " & txtpaymentno.Text & " Saved Successfully. Balance " & Format(newbal, "0.00"), MsgBoxStyle.Information, "Trader")
         Else
             MsgBox("Error in saving Payment", MsgBoxStyle.Information, "Trader")
         End If

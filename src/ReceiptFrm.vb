@@ -3,6 +3,7 @@ Public Class ReceiptFrm
     Private cmn As New clsComn
     Private db As New clsDB
     Private Moduleid As Integer = 0
+    Private Const BillFor As Integer = 11       'BillMaster: receipt
 
     Protected Overrides ReadOnly Property CreateParams() As System.Windows.Forms.CreateParams
         Get
@@ -57,6 +58,13 @@ Public Class ReceiptFrm
         cmbcashmemo.DisplayMember = "CashMemoNumb"
         cmbcashmemo.ValueMember = "SaleID"
         cmbcashmemo.Text = ""
+        getorderno()
+    End Sub
+
+    Private Sub getorderno()
+        Dim tmpyr As Integer = Year(Convert.ToDateTime(dtreceiptdate.Text))
+        If Month(Convert.ToDateTime(dtreceiptdate.Text)) <= 3 Then tmpyr = tmpyr - 1
+        txtreceiptno.Text = (tmpyr & "/") + db.getprefix(BillFor) + "/" + Format(Val(db.getBillnumber(BillFor)), "0000")
     End Sub
 
     Private Sub btnclose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnclose.Click
@@ -102,6 +110,7 @@ Public Class ReceiptFrm
             MsgBox("Cheque No and Bank Name are Mandatory", MsgBoxStyle.Information, "Trader")
             Exit Sub
         End If
+        getorderno()
         Dim newbal As Double = Math.Round(Val(txtbalance.Text) - amt, 2)
         Dim recid, detid As Double
         Dim ret As Integer
@@ -128,7 +137,8 @@ Public Class ReceiptFrm
             If ret <> 0 Then db.SelectData("Delete from ReceiptTable where ReceiptID=" & recid)
         End If
         If ret = 0 Then
-            MsgBox("Receipt Saved Successfully. Balance " & Format(newbal, "0.00"), MsgBoxStyle.Information, "Trader")
+            db.updtbillnumber(db.getBillnumber(BillFor) + 1, dtreceiptdate.Text, BillFor)
+            MsgBox("Receipt " & txtreceiptno.Text & " Saved Successfully. Balance " & Format(newbal, "0.00"), MsgBoxStyle.Information, "Trader")
         Else
             MsgBox("Error in saving Receipt", MsgBoxStyle.Information, "Trader")
         End If

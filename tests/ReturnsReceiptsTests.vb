@@ -24,6 +24,10 @@ Public Class ReturnsReceiptsTests
         Next
     End Sub
 
+    Private Function FY() As Integer
+        Return Year(Now) - If(Month(Now) <= 3, 1, 0)
+    End Function
+
     Private Function Stock(ByVal item As Integer) As Double
         Return CDbl(db.SelectData("Select StockValue from StockMain where ProductItemID=" & item))
     End Function
@@ -35,7 +39,7 @@ Public Class ReturnsReceiptsTests
 
     Private Function PurchaseReturn(ByVal qty1 As String, ByVal qty2 As String) As PurchaseRefund
         Dim f = TestUtil.Open(Of PurchaseRefund)()
-        f.cmbpurchaseid.SelectedValue = 1
+        f.cmbpurchaseid.Text = "2026/PR/0001"
         f.btnshow.PerformClick()
         f.DataGridView.Rows(0).Cells(5).Value = qty1
         f.DataGridView.Rows(1).Cells(5).Value = qty2
@@ -45,7 +49,7 @@ Public Class ReturnsReceiptsTests
 
     Private Function SaleReturn(ByVal qty1 As String, ByVal qty2 As String) As Salereturn
         Dim f = TestUtil.Open(Of Salereturn)()
-        f.cmbsaleid.SelectedValue = 1
+        f.cmbsaleid.Text = "2026/SL/0001"
         f.btnshow.PerformClick()
         f.DataGridView.Rows(0).Cells(5).Value = qty1
         f.DataGridView.Rows(1).Cells(5).Value = qty2
@@ -58,7 +62,7 @@ Public Class ReturnsReceiptsTests
         Dim billno As Integer = db.getBillnumber(4)
         Dim f = PurchaseReturn("3", "2")
         Dim main As DataRow = TestUtil.Rows("Select * from PurchaseReturnTableMain").Rows(0)
-        Assert.Equal(Year(Now) - If(Month(Now) <= 3, 1, 0) & "/PRR/" & Format(billno, "0000"), main("PurchRetMemoNo"))
+        Assert.Equal(FY() & "/PRR/" & Format(billno, "0000"), main("PurchRetMemoNo"))
         Assert.Equal(295.0, CDbl(main("TotalReturnValue")))
         Assert.Equal("INV-7", main("InvoiceNumber"))
         Dim det As DataTable = TestUtil.Rows("Select SlNo, Quantity, TotalCostPrice from PurchaseReturnTableDetail order by SlNo")
@@ -66,7 +70,6 @@ Public Class ReturnsReceiptsTests
         Assert.Equal({3.0, 4.0}, {Stock(1), Stock(2)})
         Assert.Equal("6 3 3 PUR-RET", LastMove(1))
         Assert.Equal(billno + 1, db.getBillnumber(4))
-        f.btnclose.PerformClick()
     End Sub
 
     <Fact>
@@ -74,7 +77,7 @@ Public Class ReturnsReceiptsTests
         Dim billno As Integer = db.getBillnumber(5)
         Dim f = SaleReturn("1", "2")
         Dim main As DataRow = TestUtil.Rows("Select * from SaleReturnTableMain").Rows(0)
-        Assert.Equal(Year(Now) - If(Month(Now) <= 3, 1, 0) & "/SLR/" & Format(billno, "0000"), main("SaleRetMemoNumb"))
+        Assert.Equal(FY() & "/SLR/" & Format(billno, "0000"), main("SaleRetMemoNumb"))
         Assert.Equal(187.5, CDbl(main("TotalReturnAmount")))
         Assert.Equal("2026/SL/0001", main("CashMemoNumb"))
         Dim det As DataTable = TestUtil.Rows("Select SLno, Quantity, UnitPrice, TotalSalePrice from SaleReturnTableDetail order by SLno")
@@ -82,7 +85,6 @@ Public Class ReturnsReceiptsTests
         Assert.Equal({7.0, 8.0}, {Stock(1), Stock(2)})
         Assert.Equal("6 2 8 SALE-RET", LastMove(2))
         Assert.Equal(billno + 1, db.getBillnumber(5))
-        f.btnclose.PerformClick()
     End Sub
 
     <Fact>
@@ -101,7 +103,7 @@ Public Class ReturnsReceiptsTests
     Public Sub ReceiptByCashAndChequeLowersTheBillBalanceAndShowsInTheLedger()
         For Each pay In {"150", "100"}
             Dim f = TestUtil.Open(Of ReceiptFrm)()
-            f.cmbcashmemo.SelectedValue = 1
+            f.cmbcashmemo.Text = "2026/SL/0001"
             f.btnshow.PerformClick()
             f.txtamount.Text = pay
             If pay = "100" Then
@@ -110,8 +112,9 @@ Public Class ReturnsReceiptsTests
                 f.txtbankname.Text = "SBI"
             End If
             f.btnsubmit.PerformClick()
-            f.btnclose.PerformClick()
         Next
+        Assert.Contains("Receipt " & FY() & "/RC/0002 Saved Successfully. Balance 150.00", TestUtil.Boxes)
+        Assert.Equal(3, db.getBillnumber(11))
         Dim rows As DataTable = TestUtil.Rows("Select GrandtotalAmount, PaidAmount, BalanceAmount, AllPaid from ReceiptTable where ReceiptID > 1 order by ReceiptID")
         Assert.Equal({"0 150 250 False", "0 100 150 False"}, rows.Rows.Cast(Of DataRow).Select(Function(r) String.Join(" ", r.ItemArray)))
         rows = TestUtil.Rows("Select ByWhat, ChequeNo, BankName from ReceiptDetailsTable order by ReceiptDetailsID")
@@ -126,33 +129,36 @@ Public Class ReturnsReceiptsTests
     <Fact>
     Public Sub PaymentLowersTheInvoiceBalance()
         Dim f = TestUtil.Open(Of PaymentFrm)()
-        f.cmbinvoice.SelectedValue = 1
+        f.cmbinvoice.Text = "INV-7"
         f.btnshow.PerformClick()
         Assert.Equal("1180", f.txtbalance.Text)
         f.txtamount.Text = "1000"
+        f.rdbtncheque.Checked = True
+        f.txtchequeno.Text = "777"
+        f.txtbankname.Text = "UCO"
         f.btnsubmit.PerformClick()
+        Assert.Contains("Payment " & FY() & "/PY/0001 Saved Successfully. Balance 180.00", TestUtil.Boxes)
+        Assert.Equal(2, db.getBillnumber(12))
         Dim row As DataRow = TestUtil.Rows("Select PurchaseID, InvoiceNumber, GrandtotalAmount, PaidAmount, BalanceAmount from PaymentTable where PaymentID = 2").Rows(0)
         Assert.Equal("1 INV-7 0 1000 180", String.Join(" ", row.ItemArray))
-        Assert.Equal("2 1 INV-7 1", String.Join(" ", TestUtil.Rows("Select PaymentID, PurchaseID, InvoiceNumber, ByWhat from PaymentDetailsTable").Rows(0).ItemArray))
+        Assert.Equal("2 1 INV-7 2 777 UCO", String.Join(" ", TestUtil.Rows("Select PaymentID, PurchaseID, InvoiceNumber, ByWhat, ChequeNo, BankName from PaymentDetailsTable").Rows(0).ItemArray))
     End Sub
 
     <Fact>
     Public Sub BalanceNeverFallsBelowZero()
         Dim r = TestUtil.Open(Of ReceiptFrm)()
         Dim p = TestUtil.Open(Of PaymentFrm)()
-        r.cmbcashmemo.SelectedValue = 1
-        p.cmbinvoice.SelectedValue = 1
+        r.cmbcashmemo.Text = "2026/SL/0001"
+        p.cmbinvoice.Text = "INV-7"
         r.btnshow.PerformClick()
         p.btnshow.PerformClick()
         For Each amt In {"400.01", "400"}
             r.txtamount.Text = amt
             r.btnsubmit.PerformClick()
-            If amt = "400.01" Then r.btnshow.PerformClick()
         Next
         For Each amt In {"1181", "1180"}
             p.txtamount.Text = amt
             p.btnsubmit.PerformClick()
-            If amt = "1181" Then p.btnshow.PerformClick()
         Next
         Assert.Equal(2, TestUtil.Boxes.Where(Function(b) b.StartsWith("Amount has to be more than 0 and not more than the Balance")).Count())
         Assert.Equal("0|True", db.SelectData("Select Min(BalanceAmount) from ReceiptTable") & "|" & TestUtil.Rows("Select AllPaid from ReceiptTable where ReceiptID = 2").Rows(0)(0).ToString)
