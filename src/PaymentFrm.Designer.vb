@@ -53,48 +53,64 @@ Partial Class PaymentFrm
         'MenuStrip1
         '
         Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.SUBMITCRTLSToolStripMenuItem, Me.CLOSEALTCToolStripMenuItem})
+        Me.MenuStrip1.Name = "MenuStrip1"
         Me.SUBMITCRTLSToolStripMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.S), System.Windows.Forms.Keys)
+        Me.SUBMITCRTLSToolStripMenuItem.Name = "SUBMITCRTLSToolStripMenuItem"
         Me.SUBMITCRTLSToolStripMenuItem.Text = "SUBMIT (CRTL+S)"
         Me.CLOSEALTCToolStripMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Alt Or System.Windows.Forms.Keys.C), System.Windows.Forms.Keys)
+        Me.CLOSEALTCToolStripMenuItem.Name = "CLOSEALTCToolStripMenuItem"
         Me.CLOSEALTCToolStripMenuItem.Text = "CLOSE (ALT+C)"
         '
         'hidden user and office
         '
         Me.txtUsrId.Visible = False
+        Me.txtUsrId.Name = "txtUsrId"
         Me.txtofficeid.Visible = False
+        Me.txtofficeid.Name = "txtofficeid"
         '
         'payment number and invoice
         '
         Me.Label10.AutoSize = True
         Me.Label10.Location = New System.Drawing.Point(240, 140)
+        Me.Label10.Name = "Label10"
         Me.Label10.Text = "Payment No"
         Me.txtpaymentno.Location = New System.Drawing.Point(320, 137)
+        Me.txtpaymentno.Name = "txtpaymentno"
         Me.txtpaymentno.ReadOnly = True
         Me.txtpaymentno.Size = New System.Drawing.Size(120, 20)
         Me.Label1.AutoSize = True
         Me.Label1.Location = New System.Drawing.Point(12, 40)
+        Me.Label1.Name = "Label1"
         Me.Label1.Text = "Invoice No"
         Me.cmbinvoice.Location = New System.Drawing.Point(120, 37)
+        Me.cmbinvoice.Name = "cmbinvoice"
         Me.cmbinvoice.Size = New System.Drawing.Size(150, 21)
         Me.btnshow.Location = New System.Drawing.Point(280, 35)
+        Me.btnshow.Name = "btnshow"
         Me.btnshow.Size = New System.Drawing.Size(75, 23)
         Me.btnshow.Text = "Show"
         Me.Label2.AutoSize = True
         Me.Label2.Location = New System.Drawing.Point(12, 70)
+        Me.Label2.Name = "Label2"
         Me.Label2.Text = "Party"
         Me.txtpartyname.Location = New System.Drawing.Point(120, 67)
+        Me.txtpartyname.Name = "txtpartyname"
         Me.txtpartyname.ReadOnly = True
         Me.txtpartyname.Size = New System.Drawing.Size(250, 20)
         Me.Label3.AutoSize = True
         Me.Label3.Location = New System.Drawing.Point(12, 100)
+        Me.Label3.Name = "Label3"
         Me.Label3.Text = "Invoice Amount"
         Me.txtbillamt.Location = New System.Drawing.Point(120, 97)
+        Me.txtbillamt.Name = "txtbillamt"
         Me.txtbillamt.ReadOnly = True
         Me.txtbillamt.Size = New System.Drawing.Size(100, 20)
         Me.Label4.AutoSize = True
         Me.Label4.Location = New System.Drawing.Point(240, 100)
+        Me.Label4.Name = "Label4"
         Me.Label4.Text = "Balance"
         Me.txtbalance.Location = New System.Drawing.Point(300, 97)
+        Me.txtbalance.Name = "txtbalance"
         Me.txtbalance.ReadOnly = True
         Me.txtbalance.Size = New System.Drawing.Size(100, 20)
         '
@@ -102,47 +118,62 @@ Partial Class PaymentFrm
         '
         Me.Label5.AutoSize = True
         Me.Label5.Location = New System.Drawing.Point(12, 140)
+        Me.Label5.Name = "Label5"
         Me.Label5.Text = "Payment Date"
         Me.dtpaymentdate.CustomFormat = "dd/MM/yyyy"
         Me.dtpaymentdate.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.dtpaymentdate.Location = New System.Drawing.Point(120, 137)
+        Me.dtpaymentdate.Name = "dtpaymentdate"
         Me.dtpaymentdate.Size = New System.Drawing.Size(110, 20)
         Me.Label6.AutoSize = True
         Me.Label6.Location = New System.Drawing.Point(12, 170)
+        Me.Label6.Name = "Label6"
         Me.Label6.Text = "Amount"
         Me.txtamount.Location = New System.Drawing.Point(120, 167)
+        Me.txtamount.Name = "txtamount"
         Me.txtamount.Size = New System.Drawing.Size(100, 20)
         Me.rdbtncash.AutoSize = True
         Me.rdbtncash.Checked = True
         Me.rdbtncash.Location = New System.Drawing.Point(240, 168)
+        Me.rdbtncash.Name = "rdbtncash"
         Me.rdbtncash.Text = "Cash"
         Me.rdbtncheque.AutoSize = True
         Me.rdbtncheque.Location = New System.Drawing.Point(320, 168)
+        Me.rdbtncheque.Name = "rdbtncheque"
         Me.rdbtncheque.Text = "Cheque"
         Me.Label7.AutoSize = True
         Me.Label7.Location = New System.Drawing.Point(12, 203)
+        Me.Label7.Name = "Label7"
         Me.Label7.Text = "Cheque No"
         Me.txtchequeno.Location = New System.Drawing.Point(120, 200)
+        Me.txtchequeno.Name = "txtchequeno"
         Me.txtchequeno.Size = New System.Drawing.Size(110, 20)
         Me.Label8.AutoSize = True
         Me.Label8.Location = New System.Drawing.Point(240, 203)
+        Me.Label8.Name = "Label8"
         Me.Label8.Text = "Cheque Date"
         Me.dtchequedate.CustomFormat = "dd/MM/yyyy"
         Me.dtchequedate.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.dtchequedate.Location = New System.Drawing.Point(320, 200)
+        Me.dtchequedate.Name = "dtchequedate"
         Me.dtchequedate.Size = New System.Drawing.Size(110, 20)
         Me.Label9.AutoSize = True
         Me.Label9.Location = New System.Drawing.Point(12, 233)
+        Me.Label9.Name = "Label9"
         Me.Label9.Text = "Bank Name"
         Me.txtbankname.Location = New System.Drawing.Point(120, 230)
+        Me.txtbankname.Name = "txtbankname"
         Me.txtbankname.Size = New System.Drawing.Size(250, 20)
         Me.btnsubmit.Location = New System.Drawing.Point(200, 270)
+        Me.btnsubmit.Name = "btnsubmit"
         Me.btnsubmit.Size = New System.Drawing.Size(75, 23)
         Me.btnsubmit.Text = "Submit"
         Me.btncancel.Location = New System.Drawing.Point(281, 270)
+        Me.btncancel.Name = "btncancel"
         Me.btncancel.Size = New System.Drawing.Size(75, 23)
         Me.btncancel.Text = "Cancel"
         Me.btnclose.Location = New System.Drawing.Point(362, 270)
+        Me.btnclose.Name = "btnclose"
         Me.btnclose.Size = New System.Drawing.Size(75, 23)
         Me.btnclose.Text = "Close"
         '

@@ -45,49 +45,65 @@ Partial Class PurchaseRefund
         'MenuStrip1
         '
         Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.SUBMITCRTLSToolStripMenuItem, Me.CLOSEALTCToolStripMenuItem})
+        Me.MenuStrip1.Name = "MenuStrip1"
         Me.SUBMITCRTLSToolStripMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.S), System.Windows.Forms.Keys)
+        Me.SUBMITCRTLSToolStripMenuItem.Name = "SUBMITCRTLSToolStripMenuItem"
         Me.SUBMITCRTLSToolStripMenuItem.Text = "SUBMIT (CRTL+S)"
         Me.CLOSEALTCToolStripMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Alt Or System.Windows.Forms.Keys.C), System.Windows.Forms.Keys)
+        Me.CLOSEALTCToolStripMenuItem.Name = "CLOSEALTCToolStripMenuItem"
         Me.CLOSEALTCToolStripMenuItem.Text = "CLOSE (ALT+C)"
         '
         'hidden user and office
         '
         Me.txtUsrId.Visible = False
+        Me.txtUsrId.Name = "txtUsrId"
         Me.txtofficeid.Visible = False
+        Me.txtofficeid.Name = "txtofficeid"
         '
         'header
         '
         Me.Label1.AutoSize = True
         Me.Label1.Location = New System.Drawing.Point(12, 40)
+        Me.Label1.Name = "Label1"
         Me.Label1.Text = "Return Memo No"
         Me.txtretmemono.Location = New System.Drawing.Point(120, 37)
+        Me.txtretmemono.Name = "txtretmemono"
         Me.txtretmemono.ReadOnly = True
         Me.txtretmemono.Size = New System.Drawing.Size(150, 20)
         Me.Label2.AutoSize = True
         Me.Label2.Location = New System.Drawing.Point(300, 40)
+        Me.Label2.Name = "Label2"
         Me.Label2.Text = "Return Date"
         Me.dtreturndate.CustomFormat = "dd/MM/yyyy"
         Me.dtreturndate.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.dtreturndate.Location = New System.Drawing.Point(380, 37)
+        Me.dtreturndate.Name = "dtreturndate"
         Me.dtreturndate.Size = New System.Drawing.Size(110, 20)
         Me.Label3.AutoSize = True
         Me.Label3.Location = New System.Drawing.Point(12, 70)
+        Me.Label3.Name = "Label3"
         Me.Label3.Text = "Purchase Bill No"
         Me.cmbpurchaseid.Location = New System.Drawing.Point(120, 67)
+        Me.cmbpurchaseid.Name = "cmbpurchaseid"
         Me.cmbpurchaseid.Size = New System.Drawing.Size(150, 21)
         Me.btnshow.Location = New System.Drawing.Point(280, 65)
+        Me.btnshow.Name = "btnshow"
         Me.btnshow.Size = New System.Drawing.Size(75, 23)
         Me.btnshow.Text = "Show"
         Me.Label4.AutoSize = True
         Me.Label4.Location = New System.Drawing.Point(12, 100)
+        Me.Label4.Name = "Label4"
         Me.Label4.Text = "Party"
         Me.txtpartyname.Location = New System.Drawing.Point(120, 97)
+        Me.txtpartyname.Name = "txtpartyname"
         Me.txtpartyname.ReadOnly = True
         Me.txtpartyname.Size = New System.Drawing.Size(250, 20)
         Me.Label5.AutoSize = True
         Me.Label5.Location = New System.Drawing.Point(400, 100)
+        Me.Label5.Name = "Label5"
         Me.Label5.Text = "Invoice No"
         Me.txtinvnumb.Location = New System.Drawing.Point(480, 97)
+        Me.txtinvnumb.Name = "txtinvnumb"
         Me.txtinvnumb.ReadOnly = True
         Me.txtinvnumb.Size = New System.Drawing.Size(150, 20)
         '
@@ -96,6 +112,7 @@ Partial Class PurchaseRefund
         Me.DataGridView.AllowUserToAddRows = False
         Me.DataGridView.AllowUserToDeleteRows = False
         Me.DataGridView.Location = New System.Drawing.Point(12, 130)
+        Me.DataGridView.Name = "DataGridView"
         Me.DataGridView.Size = New System.Drawing.Size(760, 250)
         Me.DataGridView.Columns.Add("SlNo", "Sl No")
         Me.DataGridView.Columns.Add("Godown", "Godown")
@@ -117,16 +134,21 @@ Partial Class PurchaseRefund
         '
         Me.Label6.AutoSize = True
         Me.Label6.Location = New System.Drawing.Point(12, 393)
+        Me.Label6.Name = "Label6"
         Me.Label6.Text = "Remarks"
         Me.txtremarks.Location = New System.Drawing.Point(120, 390)
+        Me.txtremarks.Name = "txtremarks"
         Me.txtremarks.Size = New System.Drawing.Size(400, 20)
         Me.btnsubmit.Location = New System.Drawing.Point(535, 425)
+        Me.btnsubmit.Name = "btnsubmit"
         Me.btnsubmit.Size = New System.Drawing.Size(75, 23)
         Me.btnsubmit.Text = "Submit"
         Me.btncancel.Location = New System.Drawing.Point(616, 425)
+        Me.btncancel.Name = "btncancel"
         Me.btncancel.Size = New System.Drawing.Size(75, 23)
         Me.btncancel.Text = "Cancel"
         Me.btnclose.Location = New System.Drawing.Point(697, 425)
+        Me.btnclose.Name = "btnclose"
         Me.btnclose.Size = New System.Drawing.Size(75, 23)
         Me.btnclose.Text = "Close"
         '
