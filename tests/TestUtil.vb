@@ -61,7 +61,8 @@ Public Module TestUtil
                 If replies.Count > 0 Then
                     frm.DialogResult = replies.Dequeue()
                 ElseIf btnclose IsNot Nothing Then
-                    btnclose.PerformClick()
+                    ' Posted, so that boxes the close raises are answered by later ticks.
+                    frm.BeginInvoke(New Action(AddressOf btnclose.PerformClick))
                 Else
                     frm.Close()
                 End If
