@@ -804,7 +804,7 @@ Public Class clsDB
         Return errorflag
     End Function
 
-    Private Function SelectDataParams(ByVal cond As String, ByVal ParamArray values() As Object) As String
+    Function SelectDataParams(ByVal cond As String, ByVal ParamArray values() As Object) As String
         Dim conn As OleDbConnection = New OleDbConnection(GetConnection)
         id = ""
         sql = cond
