@@ -20,7 +20,7 @@ Public Class Loginfrm
             MsgBox("Login Name not given", MsgBoxStyle.Information, "Trader")
             Return -1
         End If
-        usr = cmn.load_datatable("Select Loginid, LoginPassword, YNActive, CompanyID from LoginTbl where LoginName='" & Replace(txtloginname.Text, "'", "''") & "'")
+        usr = cmn.load_datatable("Select Loginid, LoginPassword, YNActive, CompanyID from LoginTbl where LoginName = ?", New List(Of Object) From {txtloginname.Text})
         If usr.Rows.Count = 0 Then
             MsgBox("Invalid Login Name", MsgBoxStyle.Information, "Trader")
             Return -1
