@@ -40,7 +40,7 @@ Public Class CashVoucherReprint
         REPName = "Cash Voucher Reprint"
         Moduleid = db.GetModuleid(db.GetReportTyp(REPName))
         If db.GetPermission(txtUsrId.Text, Moduleid, 4) = -1 Then
-            cmbvoucherno.DataSource = cmn.load_datatable("Select DailyCashTransid, VoucherNumber from DailyCashTransaction where CompanyID =" & Val(txtofficeid.Text) & " order by DailyCashTransid")
+            cmbvoucherno.DataSource = cmn.load_datatable("Select DailyCashTransid, VoucherNumber from DailyCashTransaction where CompanyID = ? order by DailyCashTransid", New List(Of Object) From {Val(txtofficeid.Text)})
             cmbvoucherno.DisplayMember = "VoucherNumber"
             cmbvoucherno.ValueMember = "DailyCashTransid"
             btncancel_Click(Nothing, e)
@@ -74,7 +74,7 @@ Public Class CashVoucherReprint
                 Exit Sub
             End If
             dt = cmn.load_datatable("SELECT format(VoucherDate,""dd/MM/yyyy"") as VoucherDate1, LedgerName, Mode, Amount, Naration FROM DailyCashTransaction INNER JOIN LedgerMaster ON DailyCashTransaction.Ledgerid = LedgerMaster.Ledgerid" _
-                & " WHERE DailyCashTransid =" & Val(CStr(cmbvoucherno.SelectedValue)) & " and DailyCashTransaction.CompanyID =" & Val(txtofficeid.Text))
+                & " WHERE DailyCashTransid = ? and DailyCashTransaction.CompanyID = ?", New List(Of Object) From {Val(CStr(cmbvoucherno.SelectedValue)), Val(txtofficeid.Text)})
             If dt.Rows.Count > 0 Then
                 txtvoucherdate.Text = dt.Rows(0)("VoucherDate1").ToString
                 txtledger.Text = dt.Rows(0)("LedgerName").ToString

@@ -62,21 +62,21 @@ Public Class ChallantoSaleReport
     End Sub
 
     Private Sub btnshow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnshow.Click
-        Dim d1, d2, str As String
+        Dim str As String
         Dim dt As DataTable
         Dim totamt As Double = 0
         If db.GetPermission(txtUsrId.Text, Moduleid, 4) = -1 Then
-            d1 = dtfromdate.Text.Substring(3, 2) & "/" & dtfromdate.Text.Substring(0, 2) & "/" & dtfromdate.Text.Substring(6, 4)
-            d2 = dttodate.Text.Substring(3, 2) & "/" & dttodate.Text.Substring(0, 2) & "/" & dttodate.Text.Substring(6, 4)
             str = "SELECT ChallanTableMain.CompanyID, ChallanTableMain.SellerPartyID, ChallanMemoNumb, format(ChallanMemoDate,""dd/MM/yyyy"") as ChallanMemoDate1, CashMemoNo,"
             str = str & " format(ChallanTableMain.CashMemoDate,""dd/MM/yyyy"") as CashMemoDate1, SaleTableMain.GrandtotalAmount AS BillAmount"
             str = str & " FROM ChallanTableMain LEFT JOIN SaleTableMain ON ChallanTableMain.CashMemoNo = SaleTableMain.CashMemoNumb"
-            str = str & " WHERE YNSaleCreated <> 0 and ChallanMemoDate >=#" & d1 & "# and ChallanMemoDate <=#" & d2 & "#"
+            str = str & " WHERE YNSaleCreated <> 0 and ChallanMemoDate >= ? and ChallanMemoDate <= ?"
+            Dim vals As New List(Of Object) From {dtfromdate.Value.Date, dttodate.Value.Date}
             If CInt(txtUsrId.Text) <> 1 Then
-                str = str & " and ChallanTableMain.CompanyID =" & Val(txtofficeid.Text)
+                str = str & " and ChallanTableMain.CompanyID = ?"
+                vals.Add(Val(txtofficeid.Text))
             End If
             str = str & " ORDER BY ChallanMemoDate, ChallanMemoNumb"
-            dt = cmn.load_datatable(str)
+            dt = cmn.load_datatable(str, vals)
             DataGridView.Rows.Clear()
             For i As Integer = 0 To dt.Rows.Count - 1
                 totamt = totamt + Val(dt.Rows(i)("BillAmount").ToString)

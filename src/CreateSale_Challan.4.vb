@@ -41,10 +41,10 @@ Partial Public Class CreateSale_Challan
                     db.updtbillnumber(db.getBillnumber(1) + 1, dtsaledate.Text, 1)
                     MsgBox("Sale Entry Saved Successfully")
                 Else
-                    db.SelectData("Delete from SaleTableDetail where SaleID=" & maxid)
-                    db.SelectData("Delete from ReceiptDetailsTable where SaleID=" & maxid)
-                    db.SelectData("Delete from ReceiptTable where SaleID=" & maxid)
-                    db.SelectData("Delete from SaleTableMain where SaleID=" & maxid)
+                    db.SelectDataParams("Delete from SaleTableDetail where SaleID=?", maxid)
+                    db.SelectDataParams("Delete from ReceiptDetailsTable where SaleID=?", maxid)
+                    db.SelectDataParams("Delete from ReceiptTable where SaleID=?", maxid)
+                    db.SelectDataParams("Delete from SaleTableMain where SaleID=?", maxid)
                     MsgBox("Error in saving Sale Entry")
                 End If
                 btncancel_Click(Nothing, e)

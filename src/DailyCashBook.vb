@@ -74,8 +74,8 @@ Public Class DailyCashBook
             d = dtcashdate.Text.Substring(3, 2) & "/" & dtcashdate.Text.Substring(0, 2) & "/" & dtcashdate.Text.Substring(6, 4)
             str = "SELECT VoucherNumber, LedgerName, Naration, Mode, Amount"
             str = str & " FROM DailyCashTransaction INNER JOIN LedgerMaster ON DailyCashTransaction.Ledgerid = LedgerMaster.Ledgerid"
-            str = str & " WHERE DailyCashTransaction.CompanyID =" & Val(txtofficeid.Text) & " and VoucherDate =#" & d & "# ORDER BY DailyCashTransid"
-            dt = cmn.load_datatable(str)
+            str = str & " WHERE DailyCashTransaction.CompanyID = ? and VoucherDate = ? ORDER BY DailyCashTransid"
+            dt = cmn.load_datatable(str, New List(Of Object) From {Val(txtofficeid.Text), dtcashdate.Value.Date})
             DataGridView.Rows.Clear()
             For i As Integer = 0 To dt.Rows.Count - 1
                 amt = Val(dt.Rows(i)("Amount").ToString)
