@@ -296,7 +296,11 @@ Public Class clsComn
             DataA.SelectCommand.Parameters.AddWithValue("?", v)
         Next
         Dim data As New DataTable
-        DataA.Fill(data)
+        Try
+            DataA.Fill(data)
+        Catch ex As Exception
+            MsgBox(ex.Message.ToString)
+        End Try
         Return data
     End Function
 
