@@ -64,7 +64,7 @@ Public Class Allowpermission
         Dim r As Integer
         DataGridView.Rows.Clear()
         If cmbloginid.SelectedIndex >= 0 Then
-            dt = cmn.load_datatable("Select UserCntrlMaster.ModuleID, ModuleName, Allow_Add, Allow_Edit, Allow_Delete, Allow_View from UserCntrlMaster inner join ModuleMaster on UserCntrlMaster.ModuleID = ModuleMaster.ModuleID where UserID=" & cmbloginid.SelectedValue & " order by UserCntrlMaster.ModuleID")
+            dt = cmn.load_datatable("Select UserCntrlMaster.ModuleID, ModuleName, Allow_Add, Allow_Edit, Allow_Delete, Allow_View from UserCntrlMaster inner join ModuleMaster on UserCntrlMaster.ModuleID = ModuleMaster.ModuleID where UserID=? order by UserCntrlMaster.ModuleID", New List(Of Object) From {cmbloginid.SelectedValue})
             For r = 0 To dt.Rows.Count - 1
                 With dt.Rows(r)
                     DataGridView.Rows.Add(r + 1, .Item("ModuleName").ToString, CBool(.Item("Allow_Add").ToString), CBool(.Item("Allow_Edit").ToString), CBool(.Item("Allow_Delete").ToString), CBool(.Item("Allow_View").ToString), .Item("ModuleID").ToString)

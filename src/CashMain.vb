@@ -37,7 +37,7 @@ Public Class CashMain
     Private Sub CashMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Moduleid = 21 'Cash Master
         Me.Text = db.getheader
-        Me.Label20.Text = "M/S. " & db.SelectData("Select CompanyName from CompanyMaster where Companyid=" & txtofficeid.Text)
+        Me.Label20.Text = "M/S. " & db.SelectDataParams("Select CompanyName from CompanyMaster where Companyid=?", Val(txtofficeid.Text))
         If db.GetPermission(Me.txtUsrId.Text, Moduleid, 1) = -1 Or db.GetPermission(Me.txtUsrId.Text, Moduleid, 2) = -1 Or db.GetPermission(Me.txtUsrId.Text, Moduleid, 3) = -1 Or db.GetPermission(Me.txtUsrId.Text, Moduleid, 4) = -1 Then
             Call loaddata()
         Else
@@ -48,7 +48,7 @@ Public Class CashMain
     End Sub
 
     Sub loaddata()
-        Dim dt As DataTable = cmn.load_datatable("Select CashID, CashInHand from CashMaster where CompanyID=" & txtofficeid.Text)
+        Dim dt As DataTable = cmn.load_datatable("Select CashID, CashInHand from CashMaster where CompanyID=?", New List(Of Object) From {Val(txtofficeid.Text)})
         chk = 1
         txtcashid.Text = ""
         txtcashinhand.Text = ""

@@ -48,18 +48,20 @@ Public Class CreditLimitUpdate
         End If
     End Sub
 
-    Private Function partycond() As String
+    Private Function partycond(ByVal vals As List(Of Object)) As String
         If CInt(txtUsrId.Text) = 1 Then   'For admin user all records will be shown
             Return ""
         End If
-        Return " where SellerPartyMaster.Companyid =" & txtofficeid.Text
+        vals.Add(Val(txtofficeid.Text))
+        Return " where SellerPartyMaster.Companyid = ?"
     End Function
 
     Private Sub loadcombo()
+        Dim vals As New List(Of Object)
         With cmbpartyid
             .DisplayMember = "PartyName"
             .ValueMember = "SellerPartyID"
-            .DataSource = cmn.load_datatable("Select SellerPartyID, PartyName from SellerPartyMaster" & partycond() & " order by PartyName")
+            .DataSource = cmn.load_datatable("Select SellerPartyID, PartyName from SellerPartyMaster" & partycond(vals) & " order by PartyName", vals)
             .SelectedIndex = -1
         End With
     End Sub
@@ -67,9 +69,10 @@ Public Class CreditLimitUpdate
     Sub loaddata()
         Dim dt As DataTable
         Dim r As Integer
+        Dim vals As New List(Of Object)
         DataGridView.Rows.Clear()
         If db.GetPermission(Me.txtUsrId.Text, Moduleid, 4) = -1 Then
-            dt = cmn.load_datatable("Select PartyName, CreditAmount, CreditDays from SellerCreditLimit inner join SellerPartyMaster on SellerCreditLimit.SellerPartyID = SellerPartyMaster.SellerPartyID" & partycond() & " order by PartyName")
+            dt = cmn.load_datatable("Select PartyName, CreditAmount, CreditDays from SellerCreditLimit inner join SellerPartyMaster on SellerCreditLimit.SellerPartyID = SellerPartyMaster.SellerPartyID" & partycond(vals) & " order by PartyName", vals)
             For r = 0 To dt.Rows.Count - 1
                 DataGridView.Rows.Add(r + 1, dt.Rows(r).Item("PartyName").ToString, Format(Val(dt.Rows(r).Item("CreditAmount").ToString), "0.00"), dt.Rows(r).Item("CreditDays").ToString)
             Next
@@ -84,7 +87,7 @@ Public Class CreditLimitUpdate
         txtcreditdays.Text = ""
         btnsubmit.Text = "Add"
         If cmbpartyid.SelectedIndex >= 0 Then
-            dt = cmn.load_datatable("Select SellerCreditID, CreditAmount, CreditDays from SellerCreditLimit where SellerPartyID=" & cmbpartyid.SelectedValue)
+            dt = cmn.load_datatable("Select SellerCreditID, CreditAmount, CreditDays from SellerCreditLimit where SellerPartyID=?", New List(Of Object) From {cmbpartyid.SelectedValue})
             If dt.Rows.Count > 0 Then
                 chk = 2
                 txtcreditid.Text = dt.Rows(0).Item("SellerCreditID").ToString

@@ -48,11 +48,17 @@ Public Class GodownMaster
     End Sub
 
     Private Function Verify()
+        Dim sql As String = "Select count(*) from GodownMaster where GodownName=?"
+        Dim vals As New List(Of Object) From {txtgodownname.Text}
+        If chk = 2 Then
+            sql = sql & " and GodownID<>?"
+            vals.Add(Val(txtgodownid.Text))
+        End If
         Verify = 0
         If txtgodownname.Text = "" Then
             MsgBox("Godown Name Cannot be blank", MsgBoxStyle.Information, "Trader")
             Verify = -1
-        ElseIf db.SelectData("Select count(*) from GodownMaster where GodownName='" & Replace(txtgodownname.Text, "'", "''") & "'" & IIf(chk = 2, " and GodownID<>" & Val(txtgodownid.Text), "")) > 0 Then
+        ElseIf db.SelectDataParams(sql, vals.ToArray) > 0 Then
             MsgBox("Godown Name Already Exists", MsgBoxStyle.Information, "Trader")
             Verify = -1
         End If

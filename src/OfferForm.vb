@@ -139,7 +139,7 @@ Public Class OfferForm
                     Else
                         MaxID = db.SelectData("Select max(OfferSettingsID) as mid from BundleOfferSettings") + 1
                     End If
-                    Dim dt As DataTable = cmn.load_datatable("Select GroupID, ProductCompanyID, ProductID, ProductItemID from ProductMaster where MainProductID=" & cmbfullproduct.SelectedValue)
+                    Dim dt As DataTable = cmn.load_datatable("Select GroupID, ProductCompanyID, ProductID, ProductItemID from ProductMaster where MainProductID=?", New List(Of Object) From {cmbfullproduct.SelectedValue})
                     With dt.Rows(0)
                         If db.insrtOffers(MaxID, cmbfullproduct.SelectedValue, .Item("GroupID"), .Item("ProductCompanyID"), .Item("ProductID"), .Item("ProductItemID"), cmboffertype.SelectedIndex + 1, cmboffertype.Text, _
                                           Val(txtcriteriaqty.Text), Val(txtqty.Text), IIf(chkdiscount.Checked, -1, 0), Val(txtdiscperc.Text), IIf(chkactive.Checked, -1, 0), txtUsrId.Text, dttransdate.Text) = 0 Then

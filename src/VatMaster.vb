@@ -49,11 +49,17 @@ Public Class VatMaster
     End Sub
 
     Private Function Verify()
+        Dim sql As String = "Select count(*) from IGSTMASTER where IGSTTaxPerc=?"
+        Dim vals As New List(Of Object) From {Val(txtigstperc.Text)}
+        If chk = 2 Then
+            sql = sql & " and IGSTTaxID<>?"
+            vals.Add(Val(txtigstid.Text))
+        End If
         Verify = 0
         If Not IsNumeric(txtigstperc.Text) Then
             MsgBox("Please give a proper IGST %", MsgBoxStyle.Information, "Trader")
             Verify = -1
-        ElseIf db.SelectData("Select count(*) from IGSTMASTER where IGSTTaxPerc=" & Val(txtigstperc.Text) & IIf(chk = 2, " and IGSTTaxID<>" & Val(txtigstid.Text), "")) > 0 Then
+        ElseIf db.SelectDataParams(sql, vals.ToArray) > 0 Then
             MsgBox("IGST % Already Exists", MsgBoxStyle.Information, "Trader")
             Verify = -1
         End If
