@@ -54,7 +54,7 @@ Public Class PaymentFrm
         txtchequeno.Text = ""
         txtbankname.Text = ""
         rdbtncash.Checked = True
-        cmbinvoice.DataSource = cmn.load_datatable("SELECT PurchaseID, InvoiceNumber FROM PaymentTable where CompanyID=" & Val(txtofficeid.Text) & " GROUP BY PurchaseID, InvoiceNumber HAVING Min(BalanceAmount) > 0 ORDER BY InvoiceNumber")
+        cmbinvoice.DataSource = cmn.load_datatable("SELECT PurchaseID, InvoiceNumber FROM PaymentTable where CompanyID=? GROUP BY PurchaseID, InvoiceNumber HAVING Min(BalanceAmount) > 0 ORDER BY InvoiceNumber", New List(Of Object) From {Val(txtofficeid.Text)})
         cmbinvoice.DisplayMember = "InvoiceNumber"
         cmbinvoice.ValueMember = "PurchaseID"
         cmbinvoice.Text = ""
@@ -80,7 +80,7 @@ Public Class PaymentFrm
             MsgBox("Invoice Not Selected", MsgBoxStyle.Information, "Trader")
             Exit Sub
         End If
-        Dim dt As DataTable = cmn.load_datatable("SELECT First(PurchasePartyid) AS Party, Sum(GrandtotalAmount) AS Bill, Min(BalanceAmount) AS Bal FROM PaymentTable where PurchaseID=" & cmbinvoice.SelectedValue)
+        Dim dt As DataTable = cmn.load_datatable("SELECT First(PurchasePartyid) AS Party, Sum(GrandtotalAmount) AS Bill, Min(BalanceAmount) AS Bal FROM PaymentTable where PurchaseID=?", New List(Of Object) From {cmbinvoice.SelectedValue})
         txtpartyname.Text = db.getPartyName(dt.Rows(0)("Party").ToString, 2)
         txtbillamt.Text = dt.Rows(0)("Bill").ToString
         txtbalance.Text = dt.Rows(0)("Bal").ToString
@@ -114,7 +114,7 @@ Public Class PaymentFrm
         Dim newbal As Double = Math.Round(Val(txtbalance.Text) - amt, 2)
         Dim payid, detid As Double
         Dim ret As Integer
-        Dim dt As DataTable = cmn.load_datatable("SELECT InvoiceNumber, Format(InvoiceDate,""dd/MM/yyyy"") as InvDate, PurchasePartyid FROM PaymentTable where PurchaseID=" & cmbinvoice.SelectedValue)
+        Dim dt As DataTable = cmn.load_datatable("SELECT InvoiceNumber, Format(InvoiceDate,""dd/MM/yyyy"") as InvDate, PurchasePartyid FROM PaymentTable where PurchaseID=?", New List(Of Object) From {cmbinvoice.SelectedValue})
         Dim invno As String = dt.Rows(0)("InvoiceNumber").ToString
         Dim invdate As String = dt.Rows(0)("InvDate").ToString
         If db.SelectData("Select count(PaymentID) from PaymentTable") = 0 Then
@@ -134,7 +134,7 @@ Public Class PaymentFrm
             Else
                 ret = db.insrtPaymentDetailsTable(detid, payid, cmbinvoice.SelectedValue, invno, invdate, dtpaymentdate.Text, txtofficeid.Text, dt.Rows(0)("PurchasePartyid"), 2, txtchequeno.Text, dtchequedate.Text, txtbankname.Text, "", "01/01/1900", "", txtUsrId.Text, FormatDateTime(Now, DateFormat.ShortDate))
             End If
-            If ret <> 0 Then db.SelectData("Delete from PaymentTable where PaymentID=" & payid)
+            If ret <> 0 Then db.SelectDataParams("Delete from PaymentTable where PaymentID=?", payid)
         End If
         If ret = 0 Then
             db.updtbillnumber(db.getBillnumber(BillFor) + 1, dtpaymentdate.Text, BillFor)

@@ -77,14 +77,14 @@ Public Class PurchaseRefund
             MsgBox("Purchase Number Not Selected", MsgBoxStyle.Information, "Trader")
             Exit Sub
         End If
-        Dim dt As DataTable = cmn.load_datatable("SELECT PurchasePartyID, InvoiceNumber FROM PurchaseTableMain where PurchaseID=" & cmbpurchaseid.SelectedValue)
+        Dim dt As DataTable = cmn.load_datatable("SELECT PurchasePartyID, InvoiceNumber FROM PurchaseTableMain where PurchaseID=?", New List(Of Object) From {cmbpurchaseid.SelectedValue})
         If dt.Rows.Count = 0 Then Exit Sub
         txtpartyname.Text = db.getPartyName(dt.Rows(0)("PurchasePartyID").ToString, 2)
         txtinvnumb.Text = dt.Rows(0)("InvoiceNumber").ToString
-        dt = cmn.load_datatable("SELECT SlNo, CompanyID, GodownID, GroupID, ProductCompanyID, ProductID, ProductItemID, Quantity, UnitPrice, TotalCostPrice FROM PurchaseTableDetail where PurchaseID=" & cmbpurchaseid.SelectedValue & " order by SlNo")
+        dt = cmn.load_datatable("SELECT SlNo, CompanyID, GodownID, GroupID, ProductCompanyID, ProductID, ProductItemID, Quantity, UnitPrice, TotalCostPrice FROM PurchaseTableDetail where PurchaseID=? order by SlNo", New List(Of Object) From {cmbpurchaseid.SelectedValue})
         For k As Integer = 0 To dt.Rows.Count - 1
             Dim r As DataRow = dt.Rows(k)
-            Dim returned As String = db.SelectData("SELECT Sum(PurchaseReturnTableDetail.Quantity) FROM PurchaseReturnTableDetail INNER JOIN PurchaseReturnTableMain ON PurchaseReturnTableDetail.PurchaseReturnID = PurchaseReturnTableMain.PurchaseReturnID where PurchaseID=" & cmbpurchaseid.SelectedValue & " and SlNo=" & r("SlNo").ToString)
+            Dim returned As String = db.SelectDataParams("SELECT Sum(PurchaseReturnTableDetail.Quantity) FROM PurchaseReturnTableDetail INNER JOIN PurchaseReturnTableMain ON PurchaseReturnTableDetail.PurchaseReturnID = PurchaseReturnTableMain.PurchaseReturnID where PurchaseID=? and SlNo=?", cmbpurchaseid.SelectedValue, r("SlNo"))
             DataGridView.Rows.Add(r("SlNo").ToString, db.getGodown(r("GodownID").ToString), db.getProductName(r("GroupID").ToString, r("ProductCompanyID").ToString, r("ProductID").ToString, r("ProductItemID").ToString),
                                   r("Quantity").ToString, Val(returned), "", r("UnitPrice").ToString, r("TotalCostPrice").ToString,
                                   r("GodownID").ToString, r("GroupID").ToString, r("ProductCompanyID").ToString, r("ProductID").ToString, r("ProductItemID").ToString, r("CompanyID").ToString)
@@ -114,7 +114,7 @@ Public Class PurchaseRefund
         Dim retid As Double = 0
         Dim detid As Double = 0
         Dim ret As Integer = 0
-        Dim dt As DataTable = cmn.load_datatable("SELECT PurchaseBillNo, Format(PurchaseBillDate,""dd/MM/yyyy"") as BillDate, PurchasePartyID, InvoiceNumber, Format(InvoiceDate,""dd/MM/yyyy"") as InvDate FROM PurchaseTableMain where PurchaseID=" & cmbpurchaseid.SelectedValue)
+        Dim dt As DataTable = cmn.load_datatable("SELECT PurchaseBillNo, Format(PurchaseBillDate,""dd/MM/yyyy"") as BillDate, PurchasePartyID, InvoiceNumber, Format(InvoiceDate,""dd/MM/yyyy"") as InvDate FROM PurchaseTableMain where PurchaseID=?", New List(Of Object) From {cmbpurchaseid.SelectedValue})
         If db.SelectData("Select count(PurchaseReturnID) from PurchaseReturnTableMain") = 0 Then
             retid = 1
         Else
@@ -142,8 +142,8 @@ Public Class PurchaseRefund
             db.updtbillnumber(db.getBillnumber(BillFor) + 1, dtreturndate.Text, BillFor)
             MsgBox("Purchase Return Saved Successfully", MsgBoxStyle.Information, "Trader")
         Else
-            db.SelectData("Delete from PurchaseReturnTableDetail where PurchaseReturnID=" & retid)
-            db.SelectData("Delete from PurchaseReturnTableMain where PurchaseReturnID=" & retid)
+            db.SelectDataParams("Delete from PurchaseReturnTableDetail where PurchaseReturnID=?", retid)
+            db.SelectDataParams("Delete from PurchaseReturnTableMain where PurchaseReturnID=?", retid)
             MsgBox("Error in saving Purchase Return", MsgBoxStyle.Information, "Trader")
         End If
         btncancel_Click(Nothing, e)
@@ -153,9 +153,8 @@ Public Class PurchaseRefund
     Private Function insrtstock(ByVal officeid As Integer, ByVal godwnid As Integer, ByVal grpid As Integer, ByVal compid As Integer, ByVal prodid As Integer, ByVal proditmid As Integer, ByVal transdate As String, ByVal quantity As Double) As Integer
         Dim ret As Integer
         Dim stTid, opstk, clstk As Double
-        Dim cond As String = " where CompanyID=" & officeid & " and GodownID=" & godwnid & " and GroupID=" & grpid & " and ProductCompanyID=" & compid & " and ProductID=" & prodid & " and ProductItemID=" & proditmid
         Try
-            opstk = Val(db.SelectData("SELECT ClosingStock, Max(StockTransactionID) AS MaxOfStockTransactionID FROM StockTransaction" & cond & " GROUP BY ClosingStock ORDER BY Max(StockTransactionID)"))
+            opstk = Val(db.SelectDataParams("SELECT ClosingStock, Max(StockTransactionID) AS MaxOfStockTransactionID FROM StockTransaction where CompanyID=? and GodownID=? and GroupID=? and ProductCompanyID=? and ProductID=? and ProductItemID=? GROUP BY ClosingStock ORDER BY Max(StockTransactionID)", officeid, godwnid, grpid, compid, prodid, proditmid))
             clstk = opstk - quantity
             If db.SelectData("Select count(StockTransactionid) from StockTransaction") = 0 Then
                 stTid = 1

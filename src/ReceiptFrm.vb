@@ -54,7 +54,7 @@ Public Class ReceiptFrm
         txtchequeno.Text = ""
         txtbankname.Text = ""
         rdbtncash.Checked = True
-        cmbcashmemo.DataSource = cmn.load_datatable("SELECT SaleID, CashMemoNumb FROM ReceiptTable where CompanyID=" & Val(txtofficeid.Text) & " GROUP BY SaleID, CashMemoNumb HAVING Min(BalanceAmount) > 0 ORDER BY CashMemoNumb")
+        cmbcashmemo.DataSource = cmn.load_datatable("SELECT SaleID, CashMemoNumb FROM ReceiptTable where CompanyID=? GROUP BY SaleID, CashMemoNumb HAVING Min(BalanceAmount) > 0 ORDER BY CashMemoNumb", New List(Of Object) From {Val(txtofficeid.Text)})
         cmbcashmemo.DisplayMember = "CashMemoNumb"
         cmbcashmemo.ValueMember = "SaleID"
         cmbcashmemo.Text = ""
@@ -80,7 +80,7 @@ Public Class ReceiptFrm
             MsgBox("Sale Memo Not Selected", MsgBoxStyle.Information, "Trader")
             Exit Sub
         End If
-        Dim dt As DataTable = cmn.load_datatable("SELECT First(SellerPartyid) AS Party, Sum(GrandtotalAmount) AS Bill, Min(BalanceAmount) AS Bal FROM ReceiptTable where SaleID=" & cmbcashmemo.SelectedValue)
+        Dim dt As DataTable = cmn.load_datatable("SELECT First(SellerPartyid) AS Party, Sum(GrandtotalAmount) AS Bill, Min(BalanceAmount) AS Bal FROM ReceiptTable where SaleID=?", New List(Of Object) From {cmbcashmemo.SelectedValue})
         txtpartyname.Text = db.getPartyName(dt.Rows(0)("Party").ToString, 1)
         txtbillamt.Text = dt.Rows(0)("Bill").ToString
         txtbalance.Text = dt.Rows(0)("Bal").ToString
@@ -114,7 +114,7 @@ Public Class ReceiptFrm
         Dim newbal As Double = Math.Round(Val(txtbalance.Text) - amt, 2)
         Dim recid, detid As Double
         Dim ret As Integer
-        Dim dt As DataTable = cmn.load_datatable("SELECT CashMemoNumb, Format(CashMemoDate,""dd/MM/yyyy"") as MemoDate, SellerPartyid FROM ReceiptTable where SaleID=" & cmbcashmemo.SelectedValue)
+        Dim dt As DataTable = cmn.load_datatable("SELECT CashMemoNumb, Format(CashMemoDate,""dd/MM/yyyy"") as MemoDate, SellerPartyid FROM ReceiptTable where SaleID=?", New List(Of Object) From {cmbcashmemo.SelectedValue})
         Dim memo As String = dt.Rows(0)("CashMemoNumb").ToString
         Dim memodate As String = dt.Rows(0)("MemoDate").ToString
         If db.SelectData("Select count(ReceiptID) from ReceiptTable") = 0 Then
@@ -134,7 +134,7 @@ Public Class ReceiptFrm
             Else
                 ret = db.insrtReceiptDetailsTable(detid, recid, cmbcashmemo.SelectedValue, memo, memodate, dtreceiptdate.Text, txtofficeid.Text, dt.Rows(0)("SellerPartyid"), 2, txtchequeno.Text, dtchequedate.Text, txtbankname.Text, "", "01/01/1900", "", txtUsrId.Text, FormatDateTime(Now, DateFormat.ShortDate))
             End If
-            If ret <> 0 Then db.SelectData("Delete from ReceiptTable where ReceiptID=" & recid)
+            If ret <> 0 Then db.SelectDataParams("Delete from ReceiptTable where ReceiptID=?", recid)
         End If
         If ret = 0 Then
             db.updtbillnumber(db.getBillnumber(BillFor) + 1, dtreceiptdate.Text, BillFor)

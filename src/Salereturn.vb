@@ -78,14 +78,14 @@ Public Class Salereturn
             MsgBox("Sale Number Not Selected", MsgBoxStyle.Information, "Trader")
             Exit Sub
         End If
-        Dim dt As DataTable = cmn.load_datatable("SELECT SellerPartyID, GrandtotalAmount FROM SaleTableMain where SaleID=" & cmbsaleid.SelectedValue)
+        Dim dt As DataTable = cmn.load_datatable("SELECT SellerPartyID, GrandtotalAmount FROM SaleTableMain where SaleID=?", New List(Of Object) From {cmbsaleid.SelectedValue})
         If dt.Rows.Count = 0 Then Exit Sub
         txtpartyname.Text = db.getPartyName(dt.Rows(0)("SellerPartyID").ToString, 1)
         txtsaletotal.Text = dt.Rows(0)("GrandtotalAmount").ToString
-        dt = cmn.load_datatable("SELECT SLno, GodownID, GroupID, ProductCompanyID, ProductID, ProductItemID, Quantity, UnitPrice, TotalSalePrice FROM SaleTableDetail where SaleID=" & cmbsaleid.SelectedValue & " order by SLno")
+        dt = cmn.load_datatable("SELECT SLno, GodownID, GroupID, ProductCompanyID, ProductID, ProductItemID, Quantity, UnitPrice, TotalSalePrice FROM SaleTableDetail where SaleID=? order by SLno", New List(Of Object) From {cmbsaleid.SelectedValue})
         For k As Integer = 0 To dt.Rows.Count - 1
             Dim r As DataRow = dt.Rows(k)
-            Dim returned As String = db.SelectData("SELECT Sum(SaleReturnTableDetail.Quantity) FROM SaleReturnTableDetail INNER JOIN SaleReturnTableMain ON SaleReturnTableDetail.SaleReturnID = SaleReturnTableMain.SaleReturnID where SaleID=" & cmbsaleid.SelectedValue & " and SLno=" & r("SLno").ToString)
+            Dim returned As String = db.SelectDataParams("SELECT Sum(SaleReturnTableDetail.Quantity) FROM SaleReturnTableDetail INNER JOIN SaleReturnTableMain ON SaleReturnTableDetail.SaleReturnID = SaleReturnTableMain.SaleReturnID where SaleID=? and SLno=?", cmbsaleid.SelectedValue, r("SLno"))
             DataGridView.Rows.Add(r("SLno").ToString, db.getGodown(r("GodownID").ToString), db.getProductName(r("GroupID").ToString, r("ProductCompanyID").ToString, r("ProductID").ToString, r("ProductItemID").ToString),
                                   r("Quantity").ToString, Val(returned), "", r("UnitPrice").ToString, r("TotalSalePrice").ToString,
                                   r("GodownID").ToString, r("GroupID").ToString, r("ProductCompanyID").ToString, r("ProductID").ToString, r("ProductItemID").ToString)
@@ -129,7 +129,7 @@ Public Class Salereturn
         Dim retid As Double = 0
         Dim detid As Double = 0
         Dim ret As Integer = 0
-        Dim dt As DataTable = cmn.load_datatable("SELECT CashMemoNumb, Format(CashMemoDate,""dd/MM/yyyy"") as MemoDate, CompanyID, SellerPartyID FROM SaleTableMain where SaleID=" & cmbsaleid.SelectedValue)
+        Dim dt As DataTable = cmn.load_datatable("SELECT CashMemoNumb, Format(CashMemoDate,""dd/MM/yyyy"") as MemoDate, CompanyID, SellerPartyID FROM SaleTableMain where SaleID=?", New List(Of Object) From {cmbsaleid.SelectedValue})
         If db.SelectData("Select count(SaleReturnID) from SaleReturnTableMain") = 0 Then
             retid = 1
         Else
@@ -157,8 +157,8 @@ Public Class Salereturn
             db.updtbillnumber(db.getBillnumber(BillFor) + 1, dtreturndate.Text, BillFor)
             MsgBox("Sale Return Saved Successfully. Refund " & txttotalrefund.Text, MsgBoxStyle.Information, "Trader")
         Else
-            db.SelectData("Delete from SaleReturnTableDetail where SaleReturnID=" & retid)
-            db.SelectData("Delete from SaleReturnTableMain where SaleReturnID=" & retid)
+            db.SelectDataParams("Delete from SaleReturnTableDetail where SaleReturnID=?", retid)
+            db.SelectDataParams("Delete from SaleReturnTableMain where SaleReturnID=?", retid)
             MsgBox("Error in saving Sale Return", MsgBoxStyle.Information, "Trader")
         End If
         btncancel_Click(Nothing, e)
@@ -168,9 +168,8 @@ Public Class Salereturn
     Private Function insrtstock(ByVal officeid As Integer, ByVal godwnid As Integer, ByVal grpid As Integer, ByVal compid As Integer, ByVal prodid As Integer, ByVal proditmid As Integer, ByVal transdate As String, ByVal quantity As Double) As Integer
         Dim ret As Integer
         Dim stTid, opstk, clstk As Double
-        Dim cond As String = " where CompanyID=" & officeid & " and GodownID=" & godwnid & " and GroupID=" & grpid & " and ProductCompanyID=" & compid & " and ProductID=" & prodid & " and ProductItemID=" & proditmid
         Try
-            opstk = Val(db.SelectData("SELECT ClosingStock, Max(StockTransactionID) AS MaxOfStockTransactionID FROM StockTransaction" & cond & " GROUP BY ClosingStock ORDER BY Max(StockTransactionID)"))
+            opstk = Val(db.SelectDataParams("SELECT ClosingStock, Max(StockTransactionID) AS MaxOfStockTransactionID FROM StockTransaction where CompanyID=? and GodownID=? and GroupID=? and ProductCompanyID=? and ProductID=? and ProductItemID=? GROUP BY ClosingStock ORDER BY Max(StockTransactionID)", officeid, godwnid, grpid, compid, prodid, proditmid))
             clstk = opstk + quantity
             If db.SelectData("Select count(StockTransactionid) from StockTransaction") = 0 Then
                 stTid = 1
