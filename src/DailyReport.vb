@@ -60,15 +60,15 @@ Public Class DailyReport
     End Sub
 
     Private Sub btnshow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnshow.Click
-        Dim d As String
+        Dim d As Date
         If db.GetPermission(txtUsrId.Text, Moduleid, 4) = -1 Then
-            d = dtreportdate.Text.Substring(3, 2) & "/" & dtreportdate.Text.Substring(0, 2) & "/" & dtreportdate.Text.Substring(6, 4)
+            d = dtreportdate.Value.Date
             DataGridView.Rows.Clear()
-            addrow("Sales", "SELECT Count(SaleID), Sum(GrandtotalAmount) FROM SaleTableMain WHERE CashMemoDate =#" & d & "#")
-            addrow("Receipts", "SELECT Count(ReceiptID), Sum(PaidAmount) FROM ReceiptTable WHERE PaidAmount > 0 and ReceiptDate =#" & d & "#")
-            addrow("Purchases", "SELECT Count(PurchaseID), Sum(TotalPurchaseValue) FROM PurchaseTableMain WHERE PurchaseBillDate =#" & d & "#")
-            addrow("Payments", "SELECT Count(PaymentID), Sum(PaidAmount) FROM PaymentTable WHERE PaidAmount > 0 and PaymentDate =#" & d & "#")
-            addrow("Damage (Quantity)", "SELECT Count(DamageDetailID), Sum(Quantity) FROM DamageTableMain INNER JOIN DamageTableDetail ON DamageTableMain.DamageID = DamageTableDetail.DamageID WHERE DamageEntryDate =#" & d & "#")
+            addrow("Sales", "SELECT Count(SaleID), Sum(GrandtotalAmount) FROM SaleTableMain WHERE CashMemoDate = ?", d)
+            addrow("Receipts", "SELECT Count(ReceiptID), Sum(PaidAmount) FROM ReceiptTable WHERE PaidAmount > 0 and ReceiptDate = ?", d)
+            addrow("Purchases", "SELECT Count(PurchaseID), Sum(TotalPurchaseValue) FROM PurchaseTableMain WHERE PurchaseBillDate = ?", d)
+            addrow("Payments", "SELECT Count(PaymentID), Sum(PaidAmount) FROM PaymentTable WHERE PaidAmount > 0 and PaymentDate = ?", d)
+            addrow("Damage (Quantity)", "SELECT Count(DamageDetailID), Sum(Quantity) FROM DamageTableMain INNER JOIN DamageTableDetail ON DamageTableMain.DamageID = DamageTableDetail.DamageID WHERE DamageEntryDate = ?", d)
         Else
             MsgBox("You Do Not Have the Requisite Permission", MsgBoxStyle.Information, "Trader")
             btnclose_Click(Nothing, e)
@@ -76,8 +76,8 @@ Public Class DailyReport
     End Sub
 
     ' One row per kind of entry: the number of entries that day and their amount.
-    Private Sub addrow(ByVal particulars As String, ByVal sql As String)
-        Dim dt As DataTable = cmn.load_datatable(sql)
+    Private Sub addrow(ByVal particulars As String, ByVal sql As String, ByVal d As Date)
+        Dim dt As DataTable = cmn.load_datatable(sql, New List(Of Object) From {d})
         DataGridView.Rows.Add(New String() {particulars, Val(dt.Rows(0)(0).ToString), Format(Val(dt.Rows(0)(1).ToString), "0.00")})
     End Sub
 End Class

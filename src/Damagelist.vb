@@ -60,7 +60,7 @@ Public Class Damagelist
     End Sub
 
     Private Sub btnshow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnshow.Click
-        Dim str, fromdate, todate As String
+        Dim str As String
         Dim pars As New List(Of Object)
         Dim dt As DataTable
         Dim tot As Double = 0
@@ -72,15 +72,13 @@ Public Class Damagelist
         End If
         DataGridView.Rows.Clear()
         txttotqty.Text = ""
-        fromdate = dtfromdate.Text.Substring(3, 2) & "/" & dtfromdate.Text.Substring(0, 2) & "/" & dtfromdate.Text.Substring(6, 4)
-        todate = dttodate.Text.Substring(3, 2) & "/" & dttodate.Text.Substring(0, 2) & "/" & dttodate.Text.Substring(6, 4)
-
         str = "SELECT DamageTableDetail.CompanyID, DamageMemoNo, format(DamageEntryDate,""dd/MM/yyyy"") as DamageEntryDate1, GodownID, (ProductName +"" - ""+ ItemName) AS ProdName,"
         str = str & " Quantity, Naration, DamageTableMain.CreatedBy"
         str = str & " FROM (DamageTableMain INNER JOIN DamageTableDetail ON DamageTableMain.DamageID = DamageTableDetail.DamageID)"
         str = str & " INNER JOIN ProductMaster ON (DamageTableDetail.GroupID = ProductMaster.GroupID AND DamageTableDetail.ProductCompanyID = ProductMaster.ProductCompanyID"
         str = str & " AND DamageTableDetail.ProductID = ProductMaster.ProductID AND DamageTableDetail.ProductItemID = ProductMaster.ProductItemID)"
-        str = str & " WHERE DamageEntryDate >=#" & fromdate & "# and DamageEntryDate <=#" & todate & "#"
+        str = str & " WHERE DamageEntryDate >= ? and DamageEntryDate <= ?"
+        pars.Add(dtfromdate.Value.Date) : pars.Add(dttodate.Value.Date)
         ' DamageTableMain has no office; it is on the detail rows.
         If CInt(txtUsrId.Text) <> 1 Then str = str & " AND DamageTableDetail.CompanyID = ?" : pars.Add(Val(txtofficeid.Text))
         If cmbproductid.Text <> "All" Then str = str & " AND MainProductID = ?" : pars.Add(Val(cmbproductid.SelectedValue))

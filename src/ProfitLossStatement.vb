@@ -66,23 +66,21 @@ Public Class ProfitLossStatement
     ' Sale value is the taxable value (BillValue) of what was sold in the period; its cost is the
     ' quantity sold at the product's average purchase unit price before GST.
     Private Sub btnshow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnshow.Click
-        Dim d1, d2, str, ids As String
+        Dim str As String
         Dim dt As DataTable
         Dim cost, totsale, totcost As Double
         If db.GetPermission(txtUsrId.Text, Moduleid, 4) = -1 Then
-            d1 = dtfromdate.Text.Substring(3, 2) & "/" & dtfromdate.Text.Substring(0, 2) & "/" & dtfromdate.Text.Substring(6, 4)
-            d2 = dttodate.Text.Substring(3, 2) & "/" & dttodate.Text.Substring(0, 2) & "/" & dttodate.Text.Substring(6, 4)
             str = "SELECT GroupID, ProductCompanyID, ProductID, ProductItemID, Sum(Quantity) AS SumQty, Sum(BillValue) AS SumBill"
             str = str & " FROM SaleTableMain INNER JOIN SaleTableDetail ON SaleTableMain.SaleID = SaleTableDetail.SaleID"
-            str = str & " WHERE CashMemoDate >=#" & d1 & "# and CashMemoDate <=#" & d2 & "#"
+            str = str & " WHERE CashMemoDate >= ? and CashMemoDate <= ?"
             str = str & " GROUP BY GroupID, ProductCompanyID, ProductID, ProductItemID ORDER BY GroupID, ProductCompanyID, ProductID, ProductItemID"
-            dt = cmn.load_datatable(str)
+            dt = cmn.load_datatable(str, New List(Of Object) From {dtfromdate.Value.Date, dttodate.Value.Date})
             DataGridView.Rows.Clear()
             totsale = 0
             totcost = 0
             For i As Integer = 0 To dt.Rows.Count - 1
-                ids = " GroupID=" & Val(dt.Rows(i)("GroupID").ToString) & " and ProductCompanyID=" & Val(dt.Rows(i)("ProductCompanyID").ToString) & " and ProductID=" & Val(dt.Rows(i)("ProductID").ToString) & " and ProductItemID=" & Val(dt.Rows(i)("ProductItemID").ToString)
-                cost = Val(db.SelectData("SELECT Sum(Quantity*UnitPrice)/Sum(Quantity) FROM PurchaseTableDetail WHERE" & ids))
+                cost = Val(db.SelectDataParams("SELECT Sum(Quantity*UnitPrice)/Sum(Quantity) FROM PurchaseTableDetail WHERE GroupID = ? and ProductCompanyID = ? and ProductID = ? and ProductItemID = ?", _
+                    Val(dt.Rows(i)("GroupID").ToString), Val(dt.Rows(i)("ProductCompanyID").ToString), Val(dt.Rows(i)("ProductID").ToString), Val(dt.Rows(i)("ProductItemID").ToString)))
                 cost = cost * Val(dt.Rows(i)("SumQty").ToString)
                 totsale = totsale + Val(dt.Rows(i)("SumBill").ToString)
                 totcost = totcost + cost

@@ -79,7 +79,7 @@ Public Class PurchaseLedger
     End Sub
 
     Private Sub btnshow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnshow.Click
-        Dim str, cond, fromdate, todate, key, lastkey As String
+        Dim str, cond, key, lastkey As String
         Dim pars As New List(Of Object)
         Dim dt As DataTable
         Dim tot, totdisc, totpaid, totdue As Double
@@ -94,9 +94,8 @@ Public Class PurchaseLedger
             Exit Sub
         End If
         DataGridView.Rows.Clear()
-        fromdate = dtfromdate.Text.Substring(3, 2) & "/" & dtfromdate.Text.Substring(0, 2) & "/" & dtfromdate.Text.Substring(6, 4)
-        todate = dttodate.Text.Substring(3, 2) & "/" & dttodate.Text.Substring(0, 2) & "/" & dttodate.Text.Substring(6, 4)
-        cond = " WHERE PaymentDate >=#" & fromdate & "# and PaymentDate <=#" & todate & "#"
+        cond = " WHERE PaymentDate >= ? and PaymentDate <= ?"
+        pars.Add(dtfromdate.Value.Date) : pars.Add(dttodate.Value.Date)
         If rdbtnparticular.Checked = True Then cond = cond & " AND PurchasePartyid = ?" : pars.Add(Val(cmbpartyid.SelectedValue))
         If CInt(txtUsrId.Text) <> 1 Then cond = cond & " AND CompanyID = ?" : pars.Add(Val(txtofficeid.Text))
 

@@ -80,7 +80,7 @@ Public Class PurchaseReport
     End Sub
 
     Private Sub btnshow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnshow.Click
-        Dim str, cond, fromdate, todate As String
+        Dim str, cond As String
         Dim pars As New List(Of Object)
         Dim dt As DataTable
         Dim tot As Double = 0
@@ -94,10 +94,9 @@ Public Class PurchaseReport
             MsgBox("Select Party", MsgBoxStyle.Information, "Trader")
             Exit Sub
         End If
-        fromdate = dtfromdate.Text.Substring(3, 2) & "/" & dtfromdate.Text.Substring(0, 2) & "/" & dtfromdate.Text.Substring(6, 4)
-        todate = dttodate.Text.Substring(3, 2) & "/" & dttodate.Text.Substring(0, 2) & "/" & dttodate.Text.Substring(6, 4)
         ' The range is on the supplier's invoice date, as in CostPriceReport.
-        cond = " WHERE InvoiceDate >=#" & fromdate & "# and InvoiceDate <=#" & todate & "#"
+        cond = " WHERE InvoiceDate >= ? and InvoiceDate <= ?"
+        pars.Add(dtfromdate.Value.Date) : pars.Add(dttodate.Value.Date)
         If rdbtnparticular.Checked = True Then cond = cond & " AND PurchaseTableMain.PurchasePartyID = ?" : pars.Add(Val(cmbpartyid.SelectedValue))
         SummaryGrid.Rows.Clear()
         Detailgrid.Rows.Clear()

@@ -63,7 +63,7 @@ Public Class StockReport
     End Sub
 
     Private Sub btnshow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnshow.Click
-        Dim str, fromdate, todate, code As String
+        Dim str, code As String
         Dim pars As New List(Of Object)
         Dim dt As DataTable
         Dim qty, totin, totout As Double
@@ -76,14 +76,13 @@ Public Class StockReport
         DataGridView.Rows.Clear()
         txttotin.Text = ""
         txttotout.Text = ""
-        fromdate = dtfromdate.Text.Substring(3, 2) & "/" & dtfromdate.Text.Substring(0, 2) & "/" & dtfromdate.Text.Substring(6, 4)
-        todate = dttodate.Text.Substring(3, 2) & "/" & dttodate.Text.Substring(0, 2) & "/" & dttodate.Text.Substring(6, 4)
 
         str = "SELECT StockTransaction.CompanyID, GodownID, (ProductName +"" - ""+ ItemName) AS ProdName, format(TransactionDate,""dd/MM/yyyy"") as TransactionDate1,"
         str = str & " OpeningStock, TransactionValue, ClosingStock, TransactionTypeCode"
         str = str & " FROM StockTransaction INNER JOIN ProductMaster ON (StockTransaction.GroupID = ProductMaster.GroupID AND StockTransaction.ProductCompanyID = ProductMaster.ProductCompanyID"
         str = str & " AND StockTransaction.ProductID = ProductMaster.ProductID AND StockTransaction.ProductItemID = ProductMaster.ProductItemID)"
-        str = str & " WHERE TransactionDate >=#" & fromdate & "# and TransactionDate <=#" & todate & "#"
+        str = str & " WHERE TransactionDate >= ? and TransactionDate <= ?"
+        pars.Add(dtfromdate.Value.Date) : pars.Add(dttodate.Value.Date)
         If CInt(txtUsrId.Text) <> 1 Then str = str & " AND StockTransaction.CompanyID = ?" : pars.Add(Val(txtofficeid.Text))
         If cmbgodownid.Text <> "All" Then str = str & " AND GodownID = ?" : pars.Add(Val(cmbgodownid.SelectedValue))
         If cmbproductid.Text <> "All" Then str = str & " AND MainProductID = ?" : pars.Add(Val(cmbproductid.SelectedValue))
