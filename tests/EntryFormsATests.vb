@@ -11,11 +11,6 @@ Public Class EntryFormsATests
         db.insrtProduct(2, 1, 1, 2, 1, "Grocery", "Tata", "Tea", "250g", 5, -1, 1, "01-04-2026", "0902", 12)
     End Sub
 
-    ' Raises a control's event as the user's action does (leaving it, clicking a grid cell).
-    Private Shared Sub Raise(ByVal c As Control, ByVal onEvent As String, ByVal e As EventArgs)
-        c.GetType().GetMethod(onEvent, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {e})
-    End Sub
-
     Private Shared Sub Leave(ByVal c As Control)
         Raise(c, "OnLostFocus", EventArgs.Empty)
     End Sub

@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 ' Sale add/cancel, challan add/cancel and sale from challan, driven through the forms as MainFrm
 ' opens them. Stock: godown MAIN with SOAP (18% GST) 10 and OIL (5% GST) 20.
 Public Class EntryFormsBTests
@@ -20,10 +18,10 @@ Public Class EntryFormsBTests
 
     ' The user leaves a field (LostFocus) or presses a key in it (KeyDown).
     Private Shared Sub Leave(ByVal c As Control)
-        GetType(Control).GetMethod("OnLostFocus", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
+        Raise(c, "OnLostFocus", EventArgs.Empty)
     End Sub
     Private Shared Sub Key(ByVal c As Control, ByVal k As Keys)
-        GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {New KeyEventArgs(k)})
+        Raise(c, "OnKeyDown", New KeyEventArgs(k))
     End Sub
 
     Private Shared Function Stock(ByVal prod As Integer) As Double

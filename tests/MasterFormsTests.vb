@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 ' The master forms MainFrm opens: each saves what it says, and the forms that read it show it.
 Public Class MasterFormsTests
     Private ReadOnly db As New clsDB
@@ -9,7 +7,7 @@ Public Class MasterFormsTests
     End Sub
 
     Private Shared Sub DoubleClickRow(ByVal grid As DataGridView, ByVal row As Integer)
-        grid.GetType().GetMethod("OnCellDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {New DataGridViewCellEventArgs(1, row)})
+        Raise(grid, "OnCellDoubleClick", New DataGridViewCellEventArgs(1, row))
     End Sub
 
     Private Shared Function Items(ByVal cmb As ComboBox) As String()

@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 ' The master, user and report forms of the first commit, opened as MainFrm opens them.
 Public Class MastersReportsTests
     Private ReadOnly db As New clsDB
@@ -7,11 +5,6 @@ Public Class MastersReportsTests
     Public Sub New()
         TestUtil.FreshDb()
         db.insrtLockTable(Today, Today.AddDays(15), Today)
-    End Sub
-
-    ' A click on a grid cell, or the user leaving a box, as the control itself raises it.
-    Private Sub Raise(ByVal c As Object, ByVal name As String, ByVal e As EventArgs)
-        c.GetType().GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {e.GetType()}, Nothing).Invoke(c, {e})
     End Sub
 
     ' Typing into a combo box (under Mono, setting Text to the item already selected blanks it).

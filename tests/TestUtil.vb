@@ -41,6 +41,11 @@ Public Module TestUtil
         Return frm
     End Function
 
+    ' A user's action on a control (leaving it, a key, a click on a grid cell), as the control raises it.
+    Public Sub Raise(ByVal c As Object, ByVal name As String, ByVal e As EventArgs)
+        c.GetType().GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {e.GetType()}, Nothing).Invoke(c, {e})
+    End Sub
+
     Public Function Rows(ByVal sql As String) As DataTable
         Return New clsComn().load_datatable(sql)
     End Function
