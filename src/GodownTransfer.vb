@@ -47,6 +47,7 @@ Public Class GodownTransfer
 
 
     Private Sub GodownTransfer_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+        cmn.ComboPick(Me)
         chk = 1
         Me.Text = db.getheader
         Moduleid = 12

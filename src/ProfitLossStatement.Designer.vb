@@ -19,7 +19,6 @@ Partial Class ProfitLossStatement
 
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Dim DataGridViewCellStyle1 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
         Me.txtofficeid = New System.Windows.Forms.TextBox()
         Me.txtUsrId = New System.Windows.Forms.TextBox()
         Me.GroupBox1 = New System.Windows.Forms.GroupBox()
@@ -155,8 +154,7 @@ Partial Class ProfitLossStatement
         Me.DataGridView.BackgroundColor = System.Drawing.SystemColors.ControlLight
         Me.DataGridView.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.DataGridView.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.SLNo, Me.Product, Me.QtySold, Me.SaleValue, Me.CostValue, Me.Profit})
-        DataGridViewCellStyle1.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
-        Me.DataGridView.DefaultCellStyle = DataGridViewCellStyle1
+        Me.DataGridView.DefaultCellStyle.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
         Me.DataGridView.Location = New System.Drawing.Point(6, 50)
         Me.DataGridView.Name = "DataGridView"
         Me.DataGridView.ReadOnly = True

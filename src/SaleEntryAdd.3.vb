@@ -139,6 +139,7 @@ Partial Public Class SaleEntryAdd
     End Sub
 
     Private Sub SaleEntryAdd_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
+        cmn.ComboPick(Me)
         chk = 1
         Me.Text = db.getheader
         Moduleid = 12

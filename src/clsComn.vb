@@ -192,6 +192,44 @@ Public Class clsComn
     End Sub
 #End Region
 
+#Region "ComboBox Pick..."
+    ' Mono's combo box is not Windows' in two ways that the forms meet. Text typed or taken from the
+    ' suggestions selects no entry until the box is left, and the Enter key's character unselects it again
+    ' after the focus moved on, so SelectedValue is empty; here the box selects the entry it shows on Enter
+    ' and on leaving, as Windows' auto-complete does. And a click in the text of a box that has the focus
+    ' moves the focus into the text box inside it, so the box raises LostFocus as if it were left; such a
+    ' click is kept from the text box.
+    Private Shared clickFilter As ComboClick
+
+    Public Sub ComboPick(ByVal ctl As Control)
+        If clickFilter Is Nothing Then
+            clickFilter = New ComboClick
+            Application.AddMessageFilter(clickFilter)
+        End If
+        For Each c As Control In ctl.Controls
+            If TypeOf c Is ComboBox Then
+                AddHandler c.PreviewKeyDown, Sub(s, e) If e.KeyCode = Keys.Enter Then PickShown(s)
+                AddHandler c.Leave, Sub(s, e) PickShown(s)
+                AddHandler c.KeyPress, Sub(s, e) e.Handled = e.Handled Or e.KeyChar = vbCr
+            End If
+            ComboPick(c)
+        Next
+    End Sub
+
+    Private Sub PickShown(ByVal cmb As ComboBox)
+        Dim i As Integer = cmb.FindStringExact(cmb.Text)
+        If i <> -1 And i <> cmb.SelectedIndex Then cmb.SelectedIndex = i
+    End Sub
+
+    Private Class ComboClick
+        Implements IMessageFilter
+        Public Function PreFilterMessage(ByRef m As Message) As Boolean Implements IMessageFilter.PreFilterMessage
+            Dim c As Control = Control.FromHandle(m.HWnd)
+            Return m.Msg = &H201 AndAlso c IsNot Nothing AndAlso TypeOf c.Parent Is ComboBox AndAlso c.Parent.Focused
+        End Function
+    End Class
+#End Region
+
 #Region "Number Only Allow..."
     Function onlynumber(ByVal frm As System.Windows.Forms.Form, ByVal tx As System.Windows.Forms.TextBox, ByVal pstrchar As String) As Boolean
         If (Convert.ToString(pstrchar) = "." And InStr(tx.Text, ".")) Then

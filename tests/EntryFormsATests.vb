@@ -118,8 +118,8 @@ Public Class EntryFormsATests
 
     Private Shared Function Transfer(ByVal qty As String) As GodownTransfer
         Dim f = TestUtil.Open(Of GodownTransfer)()
-        Pick(f.cmbgodownid, "Main Godown") : Leave(f.cmbgodownid)
-        Pick(f.cmbtrnsgodownid, "Shop Godown")
+        Pick(f.cmbgodownid, "Main Godown") : TestUtil.Type(f.cmbgodownid, vbCr)
+        TestUtil.Type(f.cmbtrnsgodownid, "Shop Godown" & vbTab)
         f.btnshow.PerformClick()
         f.DataGridView.Rows(0).Cells(3).Value = True
         f.DataGridView.Rows(0).Cells(4).Value = qty

@@ -94,6 +94,7 @@ Public Class ReportsBTests
         f.btnshow.PerformClick()
         Assert.Equal({"1|Pen - Blue|6|300.00|210.00|90.00", "2|Ink - Black|3|30.00|0.00|30.00"}, Cells(f.DataGridView))
         Assert.Equal({"330.00", "210.00", "120.00"}, {f.txttotsale.Text, f.txttotcost.Text, f.txtprofit.Text})
+        f.DataGridView.DrawToBitmap(New Drawing.Bitmap(f.DataGridView.Width, f.DataGridView.Height), f.DataGridView.ClientRectangle) ' the rows are drawn
     End Sub
 
     ' The day's vouchers of the user's office only; opening from the day's cash row, closing =

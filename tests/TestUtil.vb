@@ -46,6 +46,25 @@ Public Module TestUtil
         c.GetType().GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {e.GetType()}, Nothing).Invoke(c, {e})
     End Sub
 
+    ' Keys as a user types them into a control, handed on as the message loop hands on the keyboard's
+    ' messages: a character (KeyPress), or vbCr / vbTab for the Enter and Tab keys (KeyDown, then the
+    ' Enter key's character). The control is focused first, as a click on it does.
+    Public Sub Type(ByVal c As Control, ByVal keys As String)
+        c.Focus()
+        For Each k As Char In keys
+            If k = vbCr Or k = vbTab Then Send(c, &H100, If(k = vbCr, Windows.Forms.Keys.Enter, Windows.Forms.Keys.Tab))
+            If k <> vbTab Then Send(c, &H102, AscW(k))
+            Application.DoEvents()
+        Next
+    End Sub
+
+    Private Sub Send(ByVal c As Control, ByVal msg As Integer, ByVal wparam As Integer)
+        Dim m As Message = Message.Create(c.Handle, msg, New IntPtr(wparam), IntPtr.Zero)
+        If c.PreProcessControlMessage(m) = PreProcessControlState.MessageProcessed Then Return
+        Dim args() As Object = {m}
+        GetType(Control).GetMethod("WndProc", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, args)
+    End Sub
+
     Public Function Rows(ByVal sql As String) As DataTable
         Return New clsComn().load_datatable(sql)
     End Function
