@@ -35,7 +35,7 @@ Public Class CashBookEntry
     Private _PassedCompText As String
 
     Private Sub CashBookEntry_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
-
+        cmn.ComboPick(Me)
         chk = 1
         Me.Text = db.getheader
         Moduleid = 22
@@ -448,10 +448,10 @@ Public Class CashBookEntry
                             If Val(txtamount.Text) > pvalue Then
                                 prevamt = Val(txtamount.Text) - pvalue
                                 pCashamt = pCashamt + prevamt + pvalue
-                                pCashamt = pCashamt + prevamt + pvalue
+                                pCashamt = pCashamt + pvalue
                             ElseIf Val(txtamount.Text) < pvalue Then
                                 prevamt = pvalue - Val(txtamount.Text)
-                                pCashamt = pCashamt - prevamt - pvalue
+                                pCashamt = pCashamt + pvalue
                                 pCashamt = pCashamt - prevamt + pvalue
                             ElseIf DataGridView.CurrentRow.Cells(9).Value <> 1 Then
                                 prevamt = pvalue - Val(txtamount.Text)
@@ -481,10 +481,10 @@ Public Class CashBookEntry
                             If Val(txtamount.Text) > pvalue Then
                                 prevamt = Val(txtamount.Text) - pvalue
                                 pCashamt = pCashamt - prevamt - pvalue
-                                pCashamt = pCashamt - prevamt - pvalue
+                                pCashamt = pCashamt - pvalue
                             ElseIf Val(txtamount.Text) < pvalue Then
                                 prevamt = pvalue - Val(txtamount.Text)
-                                pCashamt = pCashamt + prevamt + pvalue
+                                pCashamt = pCashamt - pvalue
                                 pCashamt = pCashamt + prevamt - pvalue
                             ElseIf DataGridView.CurrentRow.Cells(9).Value <> 2 Then
                                 prevamt = pvalue - Val(txtamount.Text)

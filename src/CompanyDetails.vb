@@ -105,7 +105,7 @@ Public Class CompanyDetails
                 ' path.
                 chk = 2
                 btnsubmit.Text = "Update"
-                If Val(DataGridView.CurrentRow.Cells(12).Value) = 1 Then
+                If Val(DataGridView.CurrentRow.Cells(11).Value) = 1 Then
                     txtcompname.Enabled = False
                 End If
                 txtcompname.Text = DataGridView.CurrentRow.Cells(1).Value

@@ -235,4 +235,21 @@ Public Class EntryFormsATests
         Assert.Equal({900.0, 50.0}, TestUtil.Rows("Select Amount from DailyCashTransaction order by DailyCashTransid").Rows.Cast(Of DataRow).Select(Function(r) CDbl(r(0))))
         Assert.Equal(950.0, Val(f.txtclosingbal.Text))
     End Sub
+
+    ' Switching a voucher between receipt and payment moves the day's cash by the old and the new amount.
+    <Fact>
+    Public Sub VoucherSwitchedBetweenReceiptAndPaymentKeepsTheDaysCash()
+        db.instcshmas(1, 1, 7500.5, "01-04-2026", 1, "01-04-2026")
+        Dim f = TestUtil.Open(Of CashBookEntry)()
+        Voucher(f, True, "Sales Counter", "1200")
+        Voucher(f, False, "Rent", "500")
+        Voucher(f, True, "Sales Counter", "100")
+        For Each edit In {(receipt:=False, amount:="150", cash:="8050.50"), (receipt:=True, amount:="120", cash:="8320.50")}
+            f.DataGridView.CurrentCell = f.DataGridView.Rows(2).Cells(12)
+            Raise(f.DataGridView, "OnCellClick", New DataGridViewCellEventArgs(12, 2))
+            Voucher(f, edit.receipt, "Sales Counter", edit.amount)
+            Assert.Equal(edit.cash, f.txtclosingbal.Text)
+            Assert.Equal(Val(edit.cash), CDbl(TestUtil.Rows("Select CashinHand from DailyCashEntryMain").Rows(0)(0)))
+        Next
+    End Sub
 End Class

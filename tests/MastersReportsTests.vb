@@ -47,6 +47,13 @@ Public Class MastersReportsTests
     End Sub
 
     <Fact>
+    Public Sub CompanyDetailsLocksCompany1sNameWhenEditingIt()
+        Dim f As CompanyDetails = TestUtil.Open(Of CompanyDetails)()
+        ClickCell(f.DataGridView, 0, 13)
+        Assert.False(f.txtcompname.Enabled)
+    End Sub
+
+    <Fact>
     Public Sub CreateUsersAddsASecondUserWithEveryModuleAndEditsThePickedRow()
         Dim f As CreateUsers = TestUtil.Open(Of CreateUsers)()
         f.cmbcompid.SelectedIndex = 0
