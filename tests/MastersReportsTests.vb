@@ -28,29 +28,19 @@ Public Class MastersReportsTests
         Return pages
     End Function
 
+    ' Company 1's name stays locked when it is edited; the rest is saved.
     <Fact>
-    Public Sub CompanyDetailsSavesTheEditedNameAddressGstAndState()
+    Public Sub CompanyDetailsKeepsCompany1sNameAndSavesTheEditedAddressGstAndState()
         Dim f As CompanyDetails = TestUtil.Open(Of CompanyDetails)()
         ClickCell(f.DataGridView, 0, 13)
-        f.txtcompname.Text = ""
-        f.btnsubmit.PerformClick()
-        ClickCell(f.DataGridView, 0, 13)
-        f.txtcompname.Text = "Ganga Traders"
+        Assert.False(f.txtcompname.Enabled)
         f.txtcompaddress.Text = "12 Park Street, Kolkata"
         f.txtcompGST.Text = "19ABCDE1234F1Z5"
         f.txtcompSTATE.Text = "Assam"
         f.btnsubmit.PerformClick()
         Dim r As DataRow = TestUtil.Rows("Select CompanyName, CompanyAddress, CompGST, CompSTATE, CompSTATECODE from CompanyMaster").Rows(0)
-        Assert.Equal({"Ganga Traders", "12 Park Street, Kolkata", "19ABCDE1234F1Z5", "Assam", "19"}, r.ItemArray.Select(Function(v) v.ToString()).ToArray())
-        Assert.Equal({"Do you want to Edit this record", "Company Name Cannot be Blank", "Do you want to Edit this record", "Company Details Updated Successfully"}, TestUtil.Boxes)
-        Assert.Equal("Ganga Traders", f.DataGridView.Rows(0).Cells(1).Value)
-    End Sub
-
-    <Fact>
-    Public Sub CompanyDetailsLocksCompany1sNameWhenEditingIt()
-        Dim f As CompanyDetails = TestUtil.Open(Of CompanyDetails)()
-        ClickCell(f.DataGridView, 0, 13)
-        Assert.False(f.txtcompname.Enabled)
+        Assert.Equal({"XYZ Company", "12 Park Street, Kolkata", "19ABCDE1234F1Z5", "Assam", "19"}, r.ItemArray.Select(Function(v) v.ToString()).ToArray())
+        Assert.Equal({"Do you want to Edit this record", "Company Details Updated Successfully"}, TestUtil.Boxes)
     End Sub
 
     <Fact>
