@@ -35,6 +35,7 @@ Public Class PaymentFrm
     End Property
 
     Private Sub PaymentFrm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        cmn.ComboPick(Me)
         Me.Text = db.getheader
         Moduleid = 17         'Payments
         If db.GetPermission(txtUsrId.Text, Moduleid, 1) = -1 Or db.GetPermission(txtUsrId.Text, Moduleid, 4) = -1 Then

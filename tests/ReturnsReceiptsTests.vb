@@ -49,7 +49,7 @@ Public Class ReturnsReceiptsTests
 
     Private Function SaleReturn(ByVal qty1 As String, ByVal qty2 As String) As Salereturn
         Dim f = TestUtil.Open(Of Salereturn)()
-        f.cmbsaleid.Text = "2026/SL/0001"
+        TestUtil.Type(f.cmbsaleid, "2026/SL/0001" & vbTab)
         f.btnshow.PerformClick()
         f.DataGridView.Rows(0).Cells(5).Value = qty1
         f.DataGridView.Rows(1).Cells(5).Value = qty2
@@ -103,7 +103,7 @@ Public Class ReturnsReceiptsTests
     Public Sub ReceiptByCashAndChequeLowersTheBillBalanceAndShowsInTheLedger()
         For Each pay In {"150", "100"}
             Dim f = TestUtil.Open(Of ReceiptFrm)()
-            f.cmbcashmemo.Text = "2026/SL/0001"
+            TestUtil.Type(f.cmbcashmemo, "2026/SL/0001" & vbCr)
             f.btnshow.PerformClick()
             f.txtamount.Text = pay
             If pay = "100" Then
@@ -129,7 +129,7 @@ Public Class ReturnsReceiptsTests
     <Fact>
     Public Sub PaymentLowersTheInvoiceBalance()
         Dim f = TestUtil.Open(Of PaymentFrm)()
-        f.cmbinvoice.Text = "INV-7"
+        TestUtil.Type(f.cmbinvoice, "INV-7" & vbCr)
         f.btnshow.PerformClick()
         Assert.Equal("1180", f.txtbalance.Text)
         f.txtamount.Text = "1000"
@@ -148,8 +148,8 @@ Public Class ReturnsReceiptsTests
     Public Sub BalanceNeverFallsBelowZero()
         Dim r = TestUtil.Open(Of ReceiptFrm)()
         Dim p = TestUtil.Open(Of PaymentFrm)()
-        r.cmbcashmemo.Text = "2026/SL/0001"
-        p.cmbinvoice.Text = "INV-7"
+        TestUtil.Type(r.cmbcashmemo, "2026/SL/0001" & vbTab)
+        TestUtil.Type(p.cmbinvoice, "INV-7" & vbTab)
         r.btnshow.PerformClick()
         p.btnshow.PerformClick()
         For Each amt In {"400.01", "400"}
