@@ -193,12 +193,13 @@ Public Class clsComn
 #End Region
 
 #Region "ComboBox Pick..."
-    ' Mono's combo box is not Windows' in two ways that the forms meet. Text typed or taken from the
+    ' Mono's combo box is not Windows' in ways that the forms meet. Text typed or taken from the
     ' suggestions selects no entry until the box is left, and the Enter key's character unselects it again
     ' after the focus moved on, so SelectedValue is empty; here the box selects the entry it shows on Enter
-    ' and on leaving, as Windows' auto-complete does. And a click in the text of a box that has the focus
-    ' moves the focus into the text box inside it, so the box raises LostFocus as if it were left; such a
-    ' click is kept from the text box.
+    ' and on leaving, as Windows' auto-complete does. An entry picked from the list that was selected
+    ' already behind a blanked text is not shown; here it is. And a click in the text of a box that has the
+    ' focus moves the focus into the text box inside it, so the box raises LostFocus as if it were left;
+    ' such a click is kept from the text box.
     Private Shared clickFilter As ComboClick
 
     Public Sub ComboPick(ByVal ctl As Control)
@@ -211,6 +212,7 @@ Public Class clsComn
                 AddHandler c.PreviewKeyDown, Sub(s, e) If e.KeyCode = Keys.Enter Then PickShown(s)
                 AddHandler c.Leave, Sub(s, e) PickShown(s)
                 AddHandler c.KeyPress, Sub(s, e) e.Handled = e.Handled Or e.KeyChar = vbCr
+                AddHandler CType(c, ComboBox).SelectionChangeCommitted, Sub(s, e) PickListed(s)
             End If
             ComboPick(c)
         Next
@@ -219,6 +221,14 @@ Public Class clsComn
     Private Sub PickShown(ByVal cmb As ComboBox)
         Dim i As Integer = cmb.FindStringExact(cmb.Text)
         If i <> -1 And i <> cmb.SelectedIndex Then cmb.SelectedIndex = i
+    End Sub
+
+    Private Sub PickListed(ByVal cmb As ComboBox)
+        Dim i As Integer = cmb.SelectedIndex
+        If cmb.Text <> cmb.GetItemText(cmb.SelectedItem) Then
+            cmb.SelectedIndex = -1
+            cmb.SelectedIndex = i
+        End If
     End Sub
 
     Private Class ComboClick

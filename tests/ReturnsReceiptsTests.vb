@@ -148,7 +148,7 @@ Public Class ReturnsReceiptsTests
     Public Sub BalanceNeverFallsBelowZero()
         Dim r = TestUtil.Open(Of ReceiptFrm)()
         Dim p = TestUtil.Open(Of PaymentFrm)()
-        TestUtil.Type(r.cmbcashmemo, "2026/SL/0001" & vbTab)
+        TestUtil.PickFromList(r.cmbcashmemo, "2026/SL/0001")
         TestUtil.Type(p.cmbinvoice, "INV-7" & vbTab)
         r.btnshow.PerformClick()
         p.btnshow.PerformClick()

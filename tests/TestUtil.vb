@@ -58,6 +58,12 @@ Public Module TestUtil
         Next
     End Sub
 
+    ' An entry the user clicks in a combo's drop-down list, as the list hands it to the combo.
+    Public Sub PickFromList(ByVal c As ComboBox, ByVal name As String)
+        c.SelectedIndex = c.FindStringExact(name)
+        Raise(c, "OnSelectionChangeCommitted", EventArgs.Empty)
+    End Sub
+
     Private Sub Send(ByVal c As Control, ByVal msg As Integer, ByVal wparam As Integer)
         Dim m As Message = Message.Create(c.Handle, msg, New IntPtr(wparam), IntPtr.Zero)
         If c.PreProcessControlMessage(m) = PreProcessControlState.MessageProcessed Then Return
