@@ -37,6 +37,7 @@ Public Class DamageItemAdd
         End Set
     End Property
     Private Sub DamageItemAdd_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        cmn.ComboPick(Me)
         chk = 1
         Me.Text = db.getheader
         Moduleid = 15         'Damage Entry

@@ -35,6 +35,7 @@ Partial Public Class PurchaseEntryAdd
         End Set
     End Property
     Private Sub PurchaseEntryAdd_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        cmn.ComboPick(Me)
         chk = 1
         Me.Text = db.getheader()
         Moduleid = 11

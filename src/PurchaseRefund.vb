@@ -36,6 +36,7 @@ Public Class PurchaseRefund
     End Property
 
     Private Sub PurchaseRefund_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        cmn.ComboPick(Me)
         Me.Text = db.getheader
         Moduleid = 13         'Purchase Return
         If db.GetPermission(txtUsrId.Text, Moduleid, 1) = -1 Or db.GetPermission(txtUsrId.Text, Moduleid, 4) = -1 Then

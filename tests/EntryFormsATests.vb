@@ -25,9 +25,10 @@ Public Class EntryFormsATests
         Return Val(TestUtil.Rows("Select StockValue from StockMain where GodownID=" & godown & " and ProductID=" & prod).Rows(0)(0).ToString())
     End Function
 
+    ' Godown and product are picked from their lists and taken with Enter, as a user does.
     Private Shared Sub PurchaseLine(ByVal f As PurchaseEntryAdd, ByVal prod As String, ByVal qty As String, ByVal price As String, ByVal igst As String)
-        Pick(f.cmbgodownid, "Main Godown") : Leave(f.cmbgodownid)
-        Pick(f.cmbprodname, prod) : Leave(f.cmbprodname)
+        Pick(f.cmbgodownid, "Main Godown") : TestUtil.Type(f.cmbgodownid, vbCr)
+        Pick(f.cmbprodname, prod) : TestUtil.Type(f.cmbprodname, vbCr)
         f.txtmrp.Text = "200"
         f.txtqty.Text = qty
         f.txtunitprice.Text = price
@@ -82,8 +83,8 @@ Public Class EntryFormsATests
     End Sub
 
     Private Shared Sub DamageLine(ByVal f As DamageItemAdd, ByVal prod As String, ByVal qty As String)
-        Pick(f.cmbgodownid, "Main Godown")
-        Pick(f.cmbprodname, "Grocery - Tata - " & prod) : Leave(f.cmbprodname)
+        Pick(f.cmbgodownid, "Main Godown") : TestUtil.Type(f.cmbgodownid, vbCr)
+        Pick(f.cmbprodname, "Grocery - Tata - " & prod) : TestUtil.Type(f.cmbprodname, vbCr)
         f.txtquanity.Text = qty
         f.txtnaration.Text = "Wet"
         f.btnadd.PerformClick()

@@ -39,7 +39,7 @@ Public Class ReturnsReceiptsTests
 
     Private Function PurchaseReturn(ByVal qty1 As String, ByVal qty2 As String) As PurchaseRefund
         Dim f = TestUtil.Open(Of PurchaseRefund)()
-        f.cmbpurchaseid.Text = "2026/PR/0001"
+        TestUtil.Type(f.cmbpurchaseid, "2026/PR/0001" & vbTab)
         f.btnshow.PerformClick()
         f.DataGridView.Rows(0).Cells(5).Value = qty1
         f.DataGridView.Rows(1).Cells(5).Value = qty2
