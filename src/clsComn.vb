@@ -196,10 +196,11 @@ Public Class clsComn
     ' Mono's combo box is not Windows' in ways that the forms meet. Text typed or taken from the
     ' suggestions selects no entry until the box is left, and the Enter key's character unselects it again
     ' after the focus moved on, so SelectedValue is empty; here the box selects the entry it shows on Enter
-    ' and on leaving, as Windows' auto-complete does. An entry picked from the list that was selected
-    ' already behind a blanked text is not shown; here it is. And a click in the text of a box that has the
-    ' focus moves the focus into the text box inside it, so the box raises LostFocus as if it were left;
-    ' such a click is kept from the text box.
+    ' and on leaving, as Windows' auto-complete does. Once the user typed in it, the box hands Enter to its
+    ' suggestions, shown or not, and the form never sees the key; here the suggestions are set aside for
+    ' the Enter key. An entry picked from the list that was selected already behind a blanked text is not
+    ' shown; here it is. And a click in the text of a box that has the focus moves the focus into the text
+    ' box inside it, so the box raises LostFocus as if it were left; such a click is kept from the text box.
     Private Shared clickFilter As ComboClick
 
     Public Sub ComboPick(ByVal ctl As Control)
@@ -209,7 +210,7 @@ Public Class clsComn
         End If
         For Each c As Control In ctl.Controls
             If TypeOf c Is ComboBox Then
-                AddHandler c.PreviewKeyDown, Sub(s, e) If e.KeyCode = Keys.Enter Then PickShown(s)
+                AddHandler c.PreviewKeyDown, AddressOf PickOnEnter
                 AddHandler c.Leave, Sub(s, e) PickShown(s)
                 AddHandler c.KeyPress, Sub(s, e) e.Handled = e.Handled Or e.KeyChar = vbCr
                 AddHandler CType(c, ComboBox).SelectionChangeCommitted, Sub(s, e) PickListed(s)
@@ -221,6 +222,17 @@ Public Class clsComn
     Private Sub PickShown(ByVal cmb As ComboBox)
         Dim i As Integer = cmb.FindStringExact(cmb.Text)
         If i <> -1 And i <> cmb.SelectedIndex Then cmb.SelectedIndex = i
+    End Sub
+
+    Private Sub PickOnEnter(ByVal sender As Object, ByVal e As PreviewKeyDownEventArgs)
+        Dim cmb As ComboBox = sender
+        If e.KeyCode <> Keys.Enter Then Return
+        PickShown(cmb)
+        Dim mode As AutoCompleteMode = cmb.AutoCompleteMode
+        If mode <> AutoCompleteMode.None Then
+            cmb.AutoCompleteMode = AutoCompleteMode.None
+            cmb.BeginInvoke(New Action(Sub() cmb.AutoCompleteMode = mode))
+        End If
     End Sub
 
     Private Sub PickListed(ByVal cmb As ComboBox)

@@ -28,10 +28,10 @@ Public Class EntryFormsBTests
         Return Val(TestUtil.Rows("Select StockValue from StockMain where ProductID=" & prod).Rows(0)(0))
     End Function
 
-    ' The godown shows MAIN: Enter takes it; the product is typed and left with Tab.
+    ' The godown shows MAIN: Enter takes it; the product is typed, and Enter takes it too.
     Private Shared Sub SaleLine(ByVal f As SaleEntryAdd, ByVal prod As String, ByVal mrp As String, ByVal qty As String)
         TestUtil.Type(f.cmbgodownid, vbCr)
-        TestUtil.Type(f.cmbprodname, prod & vbTab)
+        TestUtil.Type(f.cmbprodname, prod & vbCr)
         f.txtmrp.Text = mrp
         f.txtqty.Text = qty
         Key(f.txtqty, Keys.Enter)
