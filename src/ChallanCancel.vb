@@ -44,6 +44,7 @@ Public Class ChallanCancel
     End Property
 
     Private Sub ChallanCancel_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        cmn.ComboPick(Me)
         Me.Text = db.getheader()
         Moduleid = 23
         ' A result of -1 means the right is granted; any one of the four rights is enough to open
@@ -143,7 +144,7 @@ Public Class ChallanCancel
                     ' item, 8 office and 12 godown.
                     Dim row As String() = New String(15) {}
                     row(0) = "Product"
-                    row(1) = db.getProdShow(dt.Rows(i).Item("GroupID").ToString(), dt.Rows(i).Item("ProductID").ToString(), dt.Rows(i).Item("ProductItemID").ToString(), 1, 2) & " " & db.getProdShow(dt.Rows(i).Item("GroupID").ToString(), dt.Rows(i).Item("ProductID").ToString(), dt.Rows(i).Item("ProductItemID").ToString(), 1, 3)
+                    row(1) = db.getProduct(dt.Rows(i).Item("GroupID").ToString(), dt.Rows(i).Item("ProductCompanyID").ToString(), dt.Rows(i).Item("ProductID").ToString()) & " " & db.getItem(dt.Rows(i).Item("GroupID").ToString(), dt.Rows(i).Item("ProductCompanyID").ToString(), dt.Rows(i).Item("ProductID").ToString(), dt.Rows(i).Item("ProductItemID").ToString())
                     row(2) = dt.Rows(i).Item("Quantity").ToString()
                     row(3) = dt.Rows(i).Item("GroupID").ToString()
                     row(4) = dt.Rows(i).Item("ProductCompanyID").ToString()
@@ -294,6 +295,7 @@ Public Class ChallanCancel
         If txtcancelremarks.Text = "" Then
             MsgBox("Cancelation Remarks is Mandatory", MsgBoxStyle.Information)
         ElseIf db.GetPermission(txtUsrId.Text, Moduleid, 4) = -1 Then
+            btnshow_Click(Nothing, e)
             If db.SelectData("Select count(CancelID) from CancelledRecords") = 0 Then
                 cnfirmid = 1
             Else
@@ -303,8 +305,7 @@ Public Class ChallanCancel
             cnfirmmainid = db.insrtcancelRecords(cnfirmid, 1, "Challan", FormatDateTime(Now, DateFormat.ShortDate), txtofficeid.Text, cmbsaleid.Text & " " & qpn, dtsaledate.Text, 0, 0, 0, txtcancelremarks.Text, txtUsrId.Text, FormatDateTime(Now, DateFormat.ShortDate))
             If cnfirmmainid = 0 Then
                 ' Reads cells by index, so the grid column order must match the indices filled in
-                ' btnshow_Click. If Show was never pressed the grid is empty, the loop is skipped
-                ' and the challan is still deleted.
+                ' btnshow_Click, which filled the grid above whether or not Show was pressed.
                 For j As Integer = 0 To DataGridView.Rows.Count - 1
                     cnfirmmainid = insrtstock(txtofficeid.Text, DataGridView.Rows(j).Cells(12).Value, DataGridView.Rows(j).Cells(3).Value, DataGridView.Rows(j).Cells(4).Value, DataGridView.Rows(j).Cells(5).Value, DataGridView.Rows(j).Cells(6).Value, FormatDateTime(Now, DateFormat.ShortDate), DataGridView.Rows(j).Cells(2).Value)
                 Next
@@ -312,6 +313,7 @@ Public Class ChallanCancel
                     ' Detail rows go first, before the main row they join to.
                     db.SelectData("Delete from ChallanTableDetail where ChallanID=" & cmbsaleid.SelectedValue)
                     db.SelectData("Delete from ChallanTableMain where ChallanID=" & cmbsaleid.SelectedValue)
+                    db.SelectDataParams("Delete from ChallanTableConsignorDetails where ChallanID=?", cmbsaleid.SelectedValue)
                     MsgBox("Challan Cancelled Successfully")
                 End If
             End If

@@ -120,6 +120,7 @@ Partial Public Class ChallanEntryCreate
     End Sub
 
     Private Sub SaleEntryAdd_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        cmn.ComboPick(Me)
         chk = 1
         Me.Text = db.getheader()
         Moduleid = 23

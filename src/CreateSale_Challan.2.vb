@@ -40,6 +40,7 @@ Partial Public Class CreateSale_Challan
         End Set
     End Property
     Private Sub CreateSale_Challan_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        cmn.ComboPick(Me)
         chk = 1
         Me.Text = db.getheader()
         ' Moduleid is set before the permission calls, which use it.

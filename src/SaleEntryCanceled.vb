@@ -52,6 +52,7 @@ Public Class SaleEntryCanceled
         End Set
     End Property
     Private Sub ChallanEntryCancel_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+        cmn.ComboPick(Me)
         chk = 1
         Text = db.getheader
         Moduleid = 12
@@ -245,6 +246,7 @@ Public Class SaleEntryCanceled
             btncancel_Click(Nothing, e)
             Exit Sub
         End If
+        btnshow_Click(Nothing, e)
 
         Dim cancelid As Integer = 0
         Dim insrtdlvryitm As Integer = 0

@@ -115,8 +115,7 @@ Public Class EntryFormsBTests
         Assert.Equal(2, f.DataGridView.Rows.Count)
         f.btnsubmit.PerformClick()
         Assert.Contains("Cancelation Remarks is Mandatory", TestUtil.Boxes)
-        f.cmbsaleid.SelectedIndex = 0
-        f.btnshow.PerformClick()
+        f.cmbsaleid.SelectedIndex = 0 ' picked again, this time without SHOW
         f.txtcancelremarks.Text = "Wrong party"
         f.btnsubmit.PerformClick()
         Assert.Contains("Sale Cancelled Successfully", TestUtil.Boxes)
@@ -128,16 +127,16 @@ Public Class EntryFormsBTests
         Next
     End Sub
 
-    ' A challan of SOAP 2 and OIL 3 for party name given.
+    ' A challan of SOAP 2 and OIL 3 for party name given. The godown shows MAIN: Enter takes it;
+    ' the product is typed and left with Tab.
     Private Shared Function Challan(ByVal party As String) As ChallanEntryCreate
         Dim f = TestUtil.Open(Of ChallanEntryCreate)()
         f.cmbpartyid.Text = party
         Leave(f.cmbpartyid)
         For Each pq In {({Soap, "2"}), ({Oil, "3"})}
             f.cmbgodownid.Text = "MAIN"
-            Key(f.cmbgodownid, Keys.Enter)
-            f.cmbprodname.Text = pq(0)
-            Key(f.cmbprodname, Keys.Enter)
+            TestUtil.Type(f.cmbgodownid, vbCr)
+            TestUtil.Type(f.cmbprodname, pq(0) & vbTab)
             f.txtqty.Text = pq(1)
             f.btnAdd.PerformClick()
         Next
@@ -161,33 +160,41 @@ Public Class EntryFormsBTests
         Assert.Equal("2", db.getBillnumber(8))
     End Sub
 
+    ' LAMP of another company has SOAP's group, product and item ids.
+    Private Sub Lamp()
+        db.insrtProduct(3, 1, 2, 1, 1, "HOME", "BRITE", "LAMP", "LED", 0, -1, 1, "01-12-2026", "8539", 12)
+    End Sub
+
     <Fact>
     Public Sub ChallanCancel_CtrlS_NeedsRemarks_StockBackChallanGone()
         Challan("SURESH STORES")
+        Lamp()
         Dim f = TestUtil.Open(Of ChallanCancel)()
         f.cmbsaleid.SelectedIndex = 0
         f.btnshow.PerformClick()
+        Assert.Equal("SOAP BAR", f.DataGridView.Rows(0).Cells(1).Value)
         f.SUBMITCRTLSToolStripMenuItem.PerformClick()
         Assert.Contains("Cancelation Remarks is Mandatory", TestUtil.Boxes)
         Assert.Equal(8.0, Stock(1))
-        f.cmbsaleid.SelectedIndex = 0
-        f.btnshow.PerformClick()
+        f.cmbsaleid.SelectedIndex = 0 ' picked again, this time without SHOW
         f.txtcancelremarks.Text = "Not sent"
         f.SUBMITCRTLSToolStripMenuItem.PerformClick()
         Assert.Contains("Challan Cancelled Successfully", TestUtil.Boxes)
         Assert.Equal(10.0, Stock(1))
         Assert.Equal(20.0, Stock(2))
         Assert.Equal(0, TestUtil.Rows("Select * from ChallanTableMain").Rows.Count)
+        Assert.Equal(0, TestUtil.Rows("Select * from ChallanTableConsignorDetails").Rows.Count)
         Assert.Equal(1, TestUtil.Rows("Select * from CancelledRecords where WhatCancelled=1").Rows.Count)
     End Sub
 
     <Fact>
     Public Sub CreateSaleFromChallan_PricedLinesSaved_ChallanConverted()
         Challan("SURESH STORES")
+        Lamp()
         Dim f = TestUtil.Open(Of CreateSale_Challan)()
         f.cmbsaleid.SelectedIndex = 0
         f.btnshow.PerformClick()
-        Assert.Equal(2, f.DataGridView.Rows.Count)
+        Assert.Equal("SOAP BAR", f.DataGridView.Rows(0).Cells(2).Value)
         f.btnsubmit.PerformClick()
         Assert.Contains("Unit Price not entered for " & f.DataGridView.Rows(0).Cells(2).Value, TestUtil.Boxes)
         f.DataGridView.Rows(0).Cells(4).Value = "118"
