@@ -194,8 +194,8 @@ Public Class clsComn
 
 #Region "ComboBox Pick..."
     ' Mono's combo box is not Windows' in ways that the forms meet. Text typed or taken from the
-    ' suggestions selects no entry until the box is left, and the Enter key's character unselects it again
-    ' after the focus moved on, so SelectedValue is empty; here the box selects the entry it shows on Enter
+    ' suggestions selects no entry until the box is left, and the character of Enter or of a Ctrl key, which
+    ' types nothing, unselects it again, so SelectedValue is empty; here the box selects the entry it shows on Enter
     ' and on leaving, as Windows' auto-complete does. Once the user typed in it, the box hands Enter to its
     ' suggestions, shown or not, and the form never sees the key; here the suggestions are set aside for
     ' the Enter key. An entry picked from the list that was selected already behind a blanked text is not
@@ -212,7 +212,7 @@ Public Class clsComn
             If TypeOf c Is ComboBox Then
                 AddHandler c.PreviewKeyDown, AddressOf PickOnEnter
                 AddHandler c.Leave, Sub(s, e) PickShown(s)
-                AddHandler c.KeyPress, Sub(s, e) e.Handled = e.Handled Or e.KeyChar = vbCr
+                AddHandler c.KeyPress, Sub(s, e) e.Handled = e.Handled Or (e.KeyChar < " "c And e.KeyChar <> vbBack)
                 AddHandler CType(c, ComboBox).SelectionChangeCommitted, Sub(s, e) PickListed(s)
             End If
             ComboPick(c)

@@ -127,15 +127,13 @@ Public Class EntryFormsBTests
         Next
     End Sub
 
-    ' A challan of SOAP 2 and OIL 3 for party name given. The godown shows MAIN: Enter takes it;
-    ' the product is typed and left with Tab.
+    ' A challan of SOAP 2 and OIL 3 for party name given: the party is typed and left with Tab, the
+    ' godown typed and taken with Enter, the product typed and left with Tab.
     Private Shared Function Challan(ByVal party As String) As ChallanEntryCreate
         Dim f = TestUtil.Open(Of ChallanEntryCreate)()
-        f.cmbpartyid.Text = party
-        Leave(f.cmbpartyid)
+        TestUtil.Type(f.cmbpartyid, party & vbTab)
         For Each pq In {({Soap, "2"}), ({Oil, "3"})}
-            f.cmbgodownid.Text = "MAIN"
-            TestUtil.Type(f.cmbgodownid, vbCr)
+            TestUtil.Type(f.cmbgodownid, "MAIN" & vbCr)
             TestUtil.Type(f.cmbprodname, pq(0) & vbTab)
             f.txtqty.Text = pq(1)
             f.btnAdd.PerformClick()
@@ -176,7 +174,8 @@ Public Class EntryFormsBTests
         f.SUBMITCRTLSToolStripMenuItem.PerformClick()
         Assert.Contains("Cancelation Remarks is Mandatory", TestUtil.Boxes)
         Assert.Equal(8.0, Stock(1))
-        f.cmbsaleid.SelectedIndex = 0 ' picked again, this time without SHOW
+        f.cmbsaleid.SelectedIndex = 0 ' picked again, this time without SHOW, and Ctrl+S pressed in it
+        TestUtil.Type(f.cmbsaleid, ChrW(19))
         f.txtcancelremarks.Text = "Not sent"
         f.SUBMITCRTLSToolStripMenuItem.PerformClick()
         Assert.Contains("Challan Cancelled Successfully", TestUtil.Boxes)
