@@ -194,13 +194,14 @@ Public Class clsComn
 
 #Region "ComboBox Pick..."
     ' Mono's combo box is not Windows' in ways that the forms meet. Text typed or taken from the
-    ' suggestions selects no entry until the box is left, and the character of Enter or of a Ctrl key, which
-    ' types nothing, unselects it again, so SelectedValue is empty; here the box selects the entry it shows on Enter
-    ' and on leaving, as Windows' auto-complete does. Once the user typed in it, the box hands Enter to its
-    ' suggestions, shown or not, and the form never sees the key; here the suggestions are set aside for
-    ' the Enter key. An entry picked from the list that was selected already behind a blanked text is not
-    ' shown; here it is. And a click in the text of a box that has the focus moves the focus into the text
-    ' box inside it, so the box raises LostFocus as if it were left; such a click is kept from the text box.
+    ' suggestions selects no entry until the box is left, and the character of Enter or of a Ctrl key,
+    ' which types nothing, unselects it again, so SelectedValue is empty; here the box selects the entry
+    ' it shows on Enter and on leaving, as Windows' auto-complete does. Once the user typed in it, the box
+    ' hands Enter to its suggestions, shown or not, and the form never sees the key; here the suggestions
+    ' are set aside for the Enter key. An entry picked from the list that was selected already behind a
+    ' blanked text is not shown; here it is. And a click in the text of a box that has the focus moves the
+    ' focus into the text box inside it, so the box raises LostFocus as if it were left; such a click is
+    ' kept from the text box.
     Private Shared clickFilter As ComboClick
 
     Public Sub ComboPick(ByVal ctl As Control)
