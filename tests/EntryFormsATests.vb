@@ -15,20 +15,14 @@ Public Class EntryFormsATests
         Raise(c, "OnLostFocus", EventArgs.Empty)
     End Sub
 
-    ' The user picks a name from the combo's list.
-    Private Shared Sub Pick(ByVal c As ComboBox, ByVal name As String)
-        c.SelectedIndex = -1
-        c.SelectedIndex = c.FindStringExact(name)
-    End Sub
-
     Private Shared Function Stock(ByVal godown As Integer, ByVal prod As Integer) As Double
         Return Val(TestUtil.Rows("Select StockValue from StockMain where GodownID=" & godown & " and ProductID=" & prod).Rows(0)(0).ToString())
     End Function
 
     ' Godown and product are picked from their lists and taken with Enter, as a user does.
     Private Shared Sub PurchaseLine(ByVal f As PurchaseEntryAdd, ByVal prod As String, ByVal qty As String, ByVal price As String, ByVal igst As String)
-        Pick(f.cmbgodownid, "Main Godown") : TestUtil.Type(f.cmbgodownid, vbCr)
-        Pick(f.cmbprodname, prod) : TestUtil.Type(f.cmbprodname, vbCr)
+        TestUtil.PickFromList(f.cmbgodownid, "Main Godown") : TestUtil.Type(f.cmbgodownid, vbCr)
+        TestUtil.PickFromList(f.cmbprodname, prod) : TestUtil.Type(f.cmbprodname, vbCr)
         f.txtmrp.Text = "200"
         f.txtqty.Text = qty
         f.txtunitprice.Text = price
@@ -83,8 +77,8 @@ Public Class EntryFormsATests
     End Sub
 
     Private Shared Sub DamageLine(ByVal f As DamageItemAdd, ByVal prod As String, ByVal qty As String)
-        Pick(f.cmbgodownid, "Main Godown") : TestUtil.Type(f.cmbgodownid, vbCr)
-        Pick(f.cmbprodname, "Grocery - Tata - " & prod) : TestUtil.Type(f.cmbprodname, vbCr)
+        TestUtil.PickFromList(f.cmbgodownid, "Main Godown") : TestUtil.Type(f.cmbgodownid, vbCr)
+        TestUtil.PickFromList(f.cmbprodname, "Grocery - Tata - " & prod) : TestUtil.Type(f.cmbprodname, vbCr)
         f.txtquanity.Text = qty
         f.txtnaration.Text = "Wet"
         f.btnadd.PerformClick()
@@ -119,7 +113,7 @@ Public Class EntryFormsATests
 
     Private Shared Function Transfer(ByVal qty As String) As GodownTransfer
         Dim f = TestUtil.Open(Of GodownTransfer)()
-        Pick(f.cmbgodownid, "Main Godown") : TestUtil.Type(f.cmbgodownid, vbCr)
+        TestUtil.PickFromList(f.cmbgodownid, "Main Godown") : TestUtil.Type(f.cmbgodownid, vbCr)
         TestUtil.Type(f.cmbtrnsgodownid, "Shop Godown" & vbTab)
         f.btnshow.PerformClick()
         f.DataGridView.Rows(0).Cells(3).Value = True
@@ -132,7 +126,7 @@ Public Class EntryFormsATests
     Public Sub TransferMovesStockBetweenGodowns()
         Purchase("Sharma Traders", "INV-7", "10").btnsubmit.PerformClick()
         Dim f = TestUtil.Open(Of GodownTransfer)()
-        Pick(f.cmbgodownid, "Main Godown") : Leave(f.cmbgodownid)
+        TestUtil.PickFromList(f.cmbgodownid, "Main Godown") : Leave(f.cmbgodownid)
         f.btnshow.PerformClick()
         Assert.Contains("The To Godown Name not selected", TestUtil.Boxes)
         Assert.Equal(0, f.DataGridView.Rows.Count)
