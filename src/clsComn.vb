@@ -201,8 +201,12 @@ Public Class clsComn
     ' are set aside for the Enter key. An entry picked from the list that was selected already behind a
     ' blanked text is not shown; here it is. And a click in the text of a box that has the focus moves the
     ' focus into the text box inside it, so the box raises LostFocus as if it were left; such a click is
-    ' kept from the text box.
+    ' kept from the text box. A click in the text of a box that has no focus gives the focus to the box
+    ' and then to its text box, and Mono raises LostFocus when a window gives up the focus, even another
+    ' window after a form opens; here a click gives the box the focus and is kept from it when the focus
+    ' went elsewhere, and the form's own LostFocus handlers run when the focus has gone elsewhere.
     Private Shared clickFilter As ComboClick
+    Private Shared ReadOnly lostFocusKey As Reflection.FieldInfo = GetType(Control).GetField("LostFocusEvent", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)
 
     Public Sub ComboPick(ByVal ctl As Control)
         If clickFilter Is Nothing Then
@@ -215,8 +219,21 @@ Public Class clsComn
                 AddHandler c.Leave, Sub(s, e) PickShown(s)
                 AddHandler c.KeyPress, Sub(s, e) e.Handled = e.Handled Or (e.KeyChar < " "c And e.KeyChar <> vbBack)
                 AddHandler CType(c, ComboBox).SelectionChangeCommitted, Sub(s, e) PickListed(s)
+                If lostFocusKey IsNot Nothing Then LostOnLeave(c)
             End If
             ComboPick(c)
+        Next
+    End Sub
+
+    Private Sub LostOnLeave(ByVal cmb As ComboBox)
+        Dim key As Object = lostFocusKey.GetValue(Nothing)
+        Dim events As ComponentModel.EventHandlerList = GetType(ComponentModel.Component).GetProperty("Events", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(cmb)
+        If events(key) Is Nothing Then Return
+        For Each h As EventHandler In events(key).GetInvocationList()
+            If h.Target Is cmb.FindForm() Then
+                events.RemoveHandler(key, h)
+                AddHandler cmb.LostFocus, Sub(s, e) If Not cmb.ContainsFocus Then h(s, e)
+            End If
         Next
     End Sub
 
@@ -248,7 +265,11 @@ Public Class clsComn
         Implements IMessageFilter
         Public Function PreFilterMessage(ByRef m As Message) As Boolean Implements IMessageFilter.PreFilterMessage
             Dim c As Control = Control.FromHandle(m.HWnd)
-            Return m.Msg = &H201 AndAlso c IsNot Nothing AndAlso TypeOf c.Parent Is ComboBox AndAlso c.Parent.Focused
+            If m.Msg <> &H201 OrElse c Is Nothing Then Return False
+            Dim cmb As ComboBox = If(TypeOf c Is ComboBox, c, TryCast(c.Parent, ComboBox))
+            If cmb Is Nothing Then Return False
+            cmb.Focus()
+            Return c IsNot cmb OrElse Not cmb.Focused
         End Function
     End Class
 #End Region

@@ -126,7 +126,20 @@ Public Class EntryFormsATests
     Public Sub TransferMovesStockBetweenGodowns()
         Purchase("Sharma Traders", "INV-7", "10").btnsubmit.PerformClick()
         Dim f = TestUtil.Open(Of GodownTransfer)()
-        TestUtil.PickFromList(f.cmbgodownid, "Main Godown") : Leave(f.cmbgodownid)
+        ' The focus leaving the window (as another window's does after a form opens) leaves no godown; a
+        ' click into To's text or on its arrow with From empty shows one box and leaves To unheld, and a
+        ' click back into From lets one be chosen.
+        TestUtil.Boxes.Clear()
+        f.cmbgodownid.Focus() : TestUtil.Send(f.cmbgodownid, &H8, 0)
+        Assert.Empty(TestUtil.Boxes)
+        Dim text = Function(c As ComboBox) CType(GetType(ComboBox).GetField("textbox_ctrl", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(c), Control)
+        TestUtil.Click(text(f.cmbtrnsgodownid))
+        Assert.Equal({"From Godown Name Not selected"}, TestUtil.Boxes)
+        TestUtil.Click(f.cmbtrnsgodownid)
+        Assert.Equal(2, TestUtil.Boxes.Count)
+        Assert.False(f.cmbtrnsgodownid.Capture)
+        TestUtil.Click(text(f.cmbgodownid)) : TestUtil.Type(f.cmbgodownid, "Main Godown" & vbTab)
+        Assert.Equal(2, TestUtil.Boxes.Count)
         f.btnshow.PerformClick()
         Assert.Contains("The To Godown Name not selected", TestUtil.Boxes)
         Assert.Equal(0, f.DataGridView.Rows.Count)
