@@ -98,6 +98,8 @@ Public Class ChallanCancel
 
 
         sql = " SELECT ChallanID, ChallanMemoNumb fROM ChallanTableMain where YNSaleCreated=0 order by ChallanMemoNumb"
+        ' Blanked first: rebound to an empty list, the box keeps a cancelled challan's number under Mono.
+        cmbsaleid.Text = ""
         cmbsaleid.DataSource = cmn.load_datatable(sql)
         cmbsaleid.DisplayMember = "ChallanMemoNumb"
         cmbsaleid.ValueMember = "ChallanID"

@@ -110,6 +110,8 @@ Public Class SaleEntryCanceled
         cmbpartyid.Text = ""
 
         sqltext = " SELECT SaleID, CashMemoNumb fROM SaleTableMain order by CashMemoNumb"
+        ' Blanked first: rebound to an empty list, the box keeps a cancelled sale's number under Mono.
+        cmbsaleid.Text = ""
         cmbsaleid.DataSource = cmn.load_datatable(sqltext)
         cmbsaleid.DisplayMember = "CashMemoNumb"
         cmbsaleid.ValueMember = "SaleID"

@@ -119,6 +119,7 @@ Public Class EntryFormsBTests
         f.txtcancelremarks.Text = "Wrong party"
         f.btnsubmit.PerformClick()
         Assert.Contains("Sale Cancelled Successfully", TestUtil.Boxes)
+        Assert.Equal("", f.cmbsaleid.Text)
         Assert.Equal("Sale", TestUtil.Rows("Select CancelType from CancelledRecords where WhatCancelled=2").Rows(0)(0))
         Assert.Equal(10.0, Stock(1))
         Assert.Equal(20.0, Stock(2))
@@ -179,6 +180,9 @@ Public Class EntryFormsBTests
         f.txtcancelremarks.Text = "Not sent"
         f.SUBMITCRTLSToolStripMenuItem.PerformClick()
         Assert.Contains("Challan Cancelled Successfully", TestUtil.Boxes)
+        Assert.Equal("", f.cmbsaleid.Text) ' the list is empty now, and so is the box
+        f.btnshow.PerformClick()
+        Assert.Equal("Select Order from List", TestUtil.Boxes.Last())
         Assert.Equal(10.0, Stock(1))
         Assert.Equal(20.0, Stock(2))
         Assert.Equal(0, TestUtil.Rows("Select * from ChallanTableMain").Rows.Count)
