@@ -63,18 +63,25 @@ Public Class ProfitLossStatement
         MainFrm.Show()
     End Sub
 
-    ' Sale value is the taxable value (BillValue) of what was sold in the period; its cost is the
-    ' quantity sold at the product's average purchase unit price before GST.
+    ' Sale value is the taxable value (BillValue) of what was sold in the period, less the sale returns
+    ' dated in it at their sale lines' taxable value per unit; its cost is that net quantity at the
+    ' product's average purchase unit price before GST.
     Private Sub btnshow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnshow.Click
         Dim str As String
         Dim dt As DataTable
         Dim cost, totsale, totcost As Double
         If db.GetPermission(txtUsrId.Text, Moduleid, 4) = -1 Then
-            str = "SELECT GroupID, ProductCompanyID, ProductID, ProductItemID, Sum(Quantity) AS SumQty, Sum(BillValue) AS SumBill"
+            str = "SELECT GroupID, ProductCompanyID, ProductID, ProductItemID, Sum(Qty) AS SumQty, Sum(Bill) AS SumBill FROM"
+            str = str & " (SELECT GroupID, ProductCompanyID, ProductID, ProductItemID, Quantity AS Qty, BillValue AS Bill"
             str = str & " FROM SaleTableMain INNER JOIN SaleTableDetail ON SaleTableMain.SaleID = SaleTableDetail.SaleID"
             str = str & " WHERE CashMemoDate >= ? and CashMemoDate <= ?"
+            str = str & " UNION ALL SELECT SaleReturnTableDetail.GroupID, SaleReturnTableDetail.ProductCompanyID, SaleReturnTableDetail.ProductID, SaleReturnTableDetail.ProductItemID,"
+            str = str & " -SaleReturnTableDetail.Quantity, -SaleReturnTableDetail.Quantity * BillValue / SaleTableDetail.Quantity"
+            str = str & " FROM (SaleReturnTableMain INNER JOIN SaleReturnTableDetail ON SaleReturnTableMain.SaleReturnID = SaleReturnTableDetail.SaleReturnID)"
+            str = str & " INNER JOIN SaleTableDetail ON (SaleReturnTableMain.SaleID = SaleTableDetail.SaleID and SaleReturnTableDetail.SLno = SaleTableDetail.SLno)"
+            str = str & " WHERE SaleRetMemoDate >= ? and SaleRetMemoDate <= ?) AS Sold"
             str = str & " GROUP BY GroupID, ProductCompanyID, ProductID, ProductItemID ORDER BY GroupID, ProductCompanyID, ProductID, ProductItemID"
-            dt = cmn.load_datatable(str, New List(Of Object) From {dtfromdate.Value.Date, dttodate.Value.Date})
+            dt = cmn.load_datatable(str, New List(Of Object) From {dtfromdate.Value.Date, dttodate.Value.Date, dtfromdate.Value.Date, dttodate.Value.Date})
             DataGridView.Rows.Clear()
             totsale = 0
             totcost = 0

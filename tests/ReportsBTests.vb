@@ -79,7 +79,9 @@ Public Class ReportsBTests
     End Sub
 
     ' Cost is the quantity sold at the weighted average purchase price; a product never purchased
-    ' costs 0. Sales outside the range are left out.
+    ' costs 0. Sales outside the range are left out. A return dated in the range takes its quantity
+    ' off, and its value at the sale line's taxable value per unit (not its refund with GST); one
+    ' dated outside is left out.
     <Fact>
     Public Sub ProfitLossSetsSaleValueAgainstAveragePurchaseCost()
         db.insrtProduct(1, 1, 1, 1, 1, "Stationery", "Acme", "Pen", "Blue", 0, -1, 1, D0, "", 18)
@@ -88,12 +90,16 @@ Public Class ReportsBTests
         Sale(1, D1, 0, 0) : SaleLine(1, 1, 4, 50)
         Sale(2, D2, 0, 0) : SaleLine(2, 1, 2, 50) : SaleLine(2, 2, 3, 10)
         Sale(3, D0, 0, 0) : SaleLine(3, 1, 100, 50)
+        For Each r In {({1, 2, 1, D2}), ({2, 3, 50, D0})}
+            db.insrtsaleretmain(r(0), 1, "SLR/" & r(0), r(3), r(1), "SL/" & r(1), r(3), r(3), 1, "", 59 * r(2), 1, r(3))
+            db.insrtsalereturndetail(r(0), r(0), 1, 1, 1, 1, 1, 1, r(2), 59, 59 * r(2))
+        Next
         Dim f = TestUtil.Open(Of ProfitLossStatement)()
         f.dtfromdate.Value = New Date(2026, 4, 10)
         f.dttodate.Value = New Date(2026, 4, 11)
         f.btnshow.PerformClick()
-        Assert.Equal({"1|Pen - Blue|6|300.00|210.00|90.00", "2|Ink - Black|3|30.00|0.00|30.00"}, Cells(f.DataGridView))
-        Assert.Equal({"330.00", "210.00", "120.00"}, {f.txttotsale.Text, f.txttotcost.Text, f.txtprofit.Text})
+        Assert.Equal({"1|Pen - Blue|5|250.00|175.00|75.00", "2|Ink - Black|3|30.00|0.00|30.00"}, Cells(f.DataGridView))
+        Assert.Equal({"280.00", "175.00", "105.00"}, {f.txttotsale.Text, f.txttotcost.Text, f.txtprofit.Text})
         f.DataGridView.DrawToBitmap(New Drawing.Bitmap(f.DataGridView.Width, f.DataGridView.Height), f.DataGridView.ClientRectangle) ' the rows are drawn
     End Sub
 
