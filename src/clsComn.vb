@@ -201,10 +201,12 @@ Public Class clsComn
     ' are set aside for the Enter key. An entry picked from the list that was selected already behind a
     ' blanked text is not shown; here it is. And a click in the text of a box that has the focus moves the
     ' focus into the text box inside it, so the box raises LostFocus as if it were left; such a click is
-    ' kept from the text box. A click in the text of a box that has no focus gives the focus to the box
-    ' and then to its text box, and Mono raises LostFocus when a window gives up the focus, even another
-    ' window after a form opens; here a click gives the box the focus and is kept from it when the focus
-    ' went elsewhere, and the form's own LostFocus handlers run when the focus has gone elsewhere.
+    ' kept from the text box. A click in the text of a box that has no focus gives the focus to the box,
+    ' then to its text box, so the box raises LostFocus too; and Mono raises LostFocus when a window gives
+    ' up the focus, even when another window does so after a form opens. Here a click gives the box the
+    ' focus first and is kept from the box when a LostFocus handler sent that focus elsewhere, and the
+    ' form's own LostFocus handlers run only when the focus has gone elsewhere (they are found under
+    ' Mono's key of the event; Windows has none, and needs none).
     Private Shared clickFilter As ComboClick
     Private Shared ReadOnly lostFocusKey As Reflection.FieldInfo = GetType(Control).GetField("LostFocusEvent", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)
 
