@@ -64,17 +64,17 @@ Public Module TestUtil
         Raise(c, "OnSelectionChangeCommitted", EventArgs.Empty)
     End Sub
 
-    ' A left click on a control, handed on as the message loop hands it on: to the program's message
-    ' filters first, then to the control.
+    ' A left click on a control.
     Public Sub Click(ByVal c As Control)
-        Dim m As Message = Message.Create(c.Handle, &H201, IntPtr.Zero, IntPtr.Zero)
-        If Not Application.FilterMessage(m) Then GetType(Control).GetMethod("WndProc", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {m})
+        Send(c, &H201, 0)
         Application.DoEvents()
     End Sub
 
+    ' A message handed on as the message loop hands it on: to the program's message filters, to the
+    ' control's preprocessing, then to the control.
     Public Sub Send(ByVal c As Control, ByVal msg As Integer, ByVal wparam As Integer)
         Dim m As Message = Message.Create(c.Handle, msg, New IntPtr(wparam), IntPtr.Zero)
-        If c.PreProcessControlMessage(m) = PreProcessControlState.MessageProcessed Then Return
+        If Application.FilterMessage(m) OrElse c.PreProcessControlMessage(m) = PreProcessControlState.MessageProcessed Then Return
         Dim args() As Object = {m}
         GetType(Control).GetMethod("WndProc", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, args)
     End Sub
