@@ -298,6 +298,7 @@ Public Class ChallanCancel
             MsgBox("Cancelation Remarks is Mandatory", MsgBoxStyle.Information)
         ElseIf db.GetPermission(txtUsrId.Text, Moduleid, 4) = -1 Then
             btnshow_Click(Nothing, e)
+            If cmbsaleid.Text = "" Then Exit Sub
             If db.SelectData("Select count(CancelID) from CancelledRecords") = 0 Then
                 cnfirmid = 1
             Else
@@ -323,7 +324,7 @@ Public Class ChallanCancel
             MsgBox("You Do Not Have the Requisite Permission", MsgBoxStyle.Information, "Trader")
             btnclose_Click(Nothing, e)
         End If
-        ' Always runs, so a deleted challan drops out of the list and the remarks are cleared.
+        ' Runs unless no challan was chosen, so a deleted challan drops out of the list and the remarks are cleared.
         btncancel_Click(Nothing, e)
     End Sub
 End Class

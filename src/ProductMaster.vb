@@ -70,6 +70,7 @@ Public Class ProductMaster
     ''' permission comes back as -1. Without any of them the form closes and MainFrm is shown again.
     ''' </summary>
     Private Sub ProductMaster_Load(sender As System.Object, e As System.EventArgs) Handles Me.Load
+        cmn.ComboPick(Me)
         chk = 1
         Moduleid = 4
         Me.Text = db.getheader

@@ -249,6 +249,7 @@ Public Class SaleEntryCanceled
             Exit Sub
         End If
         btnshow_Click(Nothing, e)
+        If cmbsaleid.Text = "" Then Exit Sub
 
         Dim cancelid As Integer = 0
         Dim insrtdlvryitm As Integer = 0

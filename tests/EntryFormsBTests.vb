@@ -120,6 +120,10 @@ Public Class EntryFormsBTests
         f.btnsubmit.PerformClick()
         Assert.Contains("Sale Cancelled Successfully", TestUtil.Boxes)
         Assert.Equal("", f.cmbsaleid.Text)
+        f.txtcancelremarks.Text = "Wrong party" ' DELETE again, with no sale left to pick
+        f.btnsubmit.PerformClick()
+        Assert.Equal("Sale Number Not Selected", TestUtil.Boxes.Last())
+        Assert.Equal(1, TestUtil.Rows("Select * from CancelledRecords").Rows.Count)
         Assert.Equal("Sale", TestUtil.Rows("Select CancelType from CancelledRecords where WhatCancelled=2").Rows(0)(0))
         Assert.Equal(10.0, Stock(1))
         Assert.Equal(20.0, Stock(2))
@@ -181,7 +185,8 @@ Public Class EntryFormsBTests
         f.SUBMITCRTLSToolStripMenuItem.PerformClick()
         Assert.Contains("Challan Cancelled Successfully", TestUtil.Boxes)
         Assert.Equal("", f.cmbsaleid.Text) ' the list is empty now, and so is the box
-        f.btnshow.PerformClick()
+        f.txtcancelremarks.Text = "Not sent" ' DELETE again, with no challan left to pick
+        f.btnsubmit.PerformClick()
         Assert.Equal("Select Order from List", TestUtil.Boxes.Last())
         Assert.Equal(10.0, Stock(1))
         Assert.Equal(20.0, Stock(2))

@@ -80,8 +80,7 @@ Public Class MastersReportsTests
     End Sub
 
     Private Sub EnterProduct(ByVal f As ProductMaster, ByVal grp As String, ByVal comp As String, ByVal prod As String, ByVal item As String, ByVal hsn As String, ByVal gst As String)
-        Type(f.cmbgroupid, grp)
-        Raise(f.cmbgroupid, "OnLostFocus", EventArgs.Empty)
+        TestUtil.Type(f.cmbgroupid, grp & vbCr)
         Type(f.cmbcompid, comp)
         Raise(f.cmbcompid, "OnLostFocus", EventArgs.Empty)
         Type(f.cmbprodid, prod)
@@ -97,7 +96,7 @@ Public Class MastersReportsTests
         Dim f As ProductMaster = TestUtil.Open(Of ProductMaster)()
         EnterProduct(f, "fan", "usha", "ceiling", "48 INCH", "", "18")
         EnterProduct(f, "fan", "usha", "ceiling", "48 INCH", "8414", "18")
-        EnterProduct(f, "fan", "bajaj", "table", "16 INCH", Nothing, Nothing)
+        EnterProduct(f, "f", "bajaj", "table", "16 INCH", Nothing, Nothing)
         Assert.Equal({"1|1|1|1|1|FAN|USHA|CEILING|48 INCH|8414|18", "2|1|2|1|1|FAN|BAJAJ|TABLE|16 INCH|8414|18"},
                      TestUtil.Rows("Select MainProductID, GroupID, ProductCompanyID, ProductID, ProductItemID, GroupName, ProductCompanyName, ProductName, ItemName, HSNCode, GSTPerc from ProductMaster order by MainProductID").Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray)))
         ClickCell(f.DataGridView, 1, 14)
