@@ -403,6 +403,7 @@ Public Class CashBookLedgers
         T = T + 3
         Dim fntTitleFont As Font
         fntTitleFont = New Font("Times New Roman", 14, FontStyle.Bold)
+        fntTitleFont.Dispose()
         fntTitleFont = New Font("Arial", 12, FontStyle.Bold)
 
         txtstring = "Ledger Print"
@@ -438,6 +439,7 @@ Public Class CashBookLedgers
             T = T + 300
             drcred = 0
 
+            ArialFont.Dispose()
             ArialFont = New Font("Arial", 10, FontStyle.Bold)
             ' -1 means continue from recpointer, where the previous page stopped. Otherwise this
             ' is the first page and drawing starts at row 0.
@@ -531,10 +533,12 @@ Public Class CashBookLedgers
 
                     e.HasMorePages = True
                     T = T + norecords + 10
+                    ArialFont.Dispose()
                     ArialFont = New Font("Arial", 10, FontStyle.Bold)
                     txtstring = " Continued.... "
                     e.Graphics.DrawString(txtstring, ArialFont, Brushes.Black, L + 100, T)
 
+                    ArialFont.Dispose()
                     ArialFont = New Font("Arial", 10, FontStyle.Bold)
                     T = T + ArialFont.Height + 10
                     L = 0
@@ -544,6 +548,7 @@ Public Class CashBookLedgers
                     hasmorerecords = 0
 
                     e.HasMorePages = False
+                    ArialFont.Dispose()
                     ArialFont = New Font("Arial", 10, FontStyle.Bold)
                     txtstring = " TOTAL "
 
@@ -556,6 +561,7 @@ Public Class CashBookLedgers
                     ' under the debit (x 950) and credit (x 1100) columns.
                     e.Graphics.DrawString(txtstring, ArialFont, Brushes.Black, L + 100 + 850, T + 25, sf)
 
+                    ArialFont.Dispose()
                     ArialFont = New Font("Arial", 10, FontStyle.Bold)
                     txtstring = Format(Val(crdamt), "00.00")
                     labelSize = e.Graphics.MeasureString(txtstring, ArialFont)
@@ -578,6 +584,9 @@ Public Class CashBookLedgers
 
         ' Advances once per page and is reset by BeginPrint.
         RecordIndex = RecordIndex + 1
+        ArialFont.Dispose()
+        fntTitleFont.Dispose()
+        If headfont IsNot Nothing Then headfont.Dispose()
     End Sub
 
 End Class
