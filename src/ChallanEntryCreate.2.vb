@@ -34,7 +34,7 @@ Partial Public Class ChallanEntryCreate
     Private Sub cmbpartyid_TextChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cmbpartyid.KeyDown
         Select Case e.KeyCode
             Case Keys.Enter, Keys.Tab
-                If cmbpartyid.Text <> "" And db.SelectData("Select count(SellerPartyID) from SellerPartyMaster where Partyname ='" & cmbpartyid.Text.Replace("'", "''") & "'") > 0 Then
+                If cmbpartyid.Text <> "" And db.SelectData("Select count(SellerPartyID) from SellerPartyMaster where Partyname ='" & cmbpartyid.Text.Replace("'", "''") & "' and Companyid=" & txtofficeid.Text) > 0 Then
                     Dim dtp As DataTable = cmn.load_datatable("Select * from SellerPartyMaster where Partyname ='" & cmbpartyid.Text.Replace("'", "''") & "' and Companyid=" & txtofficeid.Text)
                     cmbpartyid.SelectedValue = dtp.Rows(0)("SellerPartyID")
                     txtpartyaddress.Text = dtp.Rows(0).Item("PartyAddress").ToString()
