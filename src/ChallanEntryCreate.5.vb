@@ -53,9 +53,9 @@ Partial Public Class ChallanEntryCreate
         centera.Alignment = StringAlignment.Center
 
         ' Every path through the body ends in Exit While, so this runs at most once per page.
-        ' RecordIndex grows by one per page, not per row, and when it equals the grid's row count
-        ' the body is skipped.
-        While RecordIndex <> PrintSalegrid.Rows.Count
+        ' RecordIndex grows by one per page, not per row; the body is skipped only when the grid
+        ' has no rows.
+        While PrintSalegrid.Rows.Count > 0
 
             Dim headx As Integer
             headx = ycoor
@@ -70,7 +70,7 @@ Partial Public Class ChallanEntryCreate
             ycoor = ycoor + f.Height + 1
 
             'print ORIGINAL DUPLICATE  here
-            If fpage = "O" Then
+            If fpage = "O" Or (fpage = "D" And recpointer > 0) Then
                 ' The label moves from "O" to "D" on the original and to "E" on anything else.
                 ' Only the reset at the top puts it back to "O". The check after the loop reads
                 ' this value to decide whether a duplicate still has to follow.
@@ -599,7 +599,7 @@ Partial Public Class ChallanEntryCreate
         RecordIndex = RecordIndex + 1
         ''''''''''''''''END MAIN BODY'''''''''''''''''
 
-        If fpage = "D" Then
+        If fpage = "D" And Not e.HasMorePages Then
             ' fpage "D" means the page just drawn carried the ORIGINAL label. The counters go back
             ' to 0 and one more page is requested, so the duplicate copy runs through the rows
             ' again from the first one. This overrides the False set just above.
@@ -613,10 +613,10 @@ Partial Public Class ChallanEntryCreate
 
             taxlabel = 0
         Else
-            ' Any other label value ends the job. isprinted -1 makes the next PrintPage call reset
-            ' the counters and set fpage back to "O", so a reprint starts again with ORIGINAL.
-            ' This also replaces the 0 set on the continuation path.
-            isprinted = -1
+            ' Any other case ends the job once no more pages are requested. isprinted -1 makes the
+            ' next PrintPage call reset the counters and set fpage back to "O", so a reprint starts
+            ' again with ORIGINAL. On the continuation path the 0 stays, so the next page carries on.
+            If Not e.HasMorePages Then isprinted = -1
 
         End If
 
