@@ -187,7 +187,7 @@ Partial Class ChallanEntryCreate
         'Label4
         '
         Me.Label4.AutoSize = True
-        Me.Label4.Location = New System.Drawing.Point(438, 385)
+        Me.Label4.Location = New System.Drawing.Point(438, 296)
         Me.Label4.Name = "Label4"
         Me.Label4.Size = New System.Drawing.Size(63, 15)
         Me.Label4.TabIndex = 42
