@@ -33,7 +33,7 @@ Partial Public Class ChallanEntryEdit
             Case 13, 9
                 Dim creditamt As Double
                 Dim creditlimitamt As Double : Dim dt2 As DataTable
-                If cmbpartyid.Text <> "" And db.SelectData("Select count(SellerPartyID) from SellerPartyMaster where Partyname ='" & cmbpartyid.Text.Replace("'", "''") & "'") > 0 Then
+                If cmbpartyid.Text <> "" And db.SelectData("Select count(SellerPartyID) from SellerPartyMaster where Partyname ='" & cmbpartyid.Text.Replace("'", "''") & "' and CompanyID=" & Me.txtofficeid.Text) > 0 Then
                     Dim dt As DataTable
                     dt = cmn.load_datatable("Select * from SellerPartyMaster where Partyname ='" & cmbpartyid.Text.Replace("'", "''") & "' and CompanyID=" & Me.txtofficeid.Text)
                     Me.cmbpartyid.SelectedValue = dt.Rows(0).Item("SellerPartyID").ToString
