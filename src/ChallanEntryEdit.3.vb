@@ -12,7 +12,7 @@ Partial Public Class ChallanEntryEdit
         Dim DA As DataTable, AvailableAmount As Double, PAMT As Double, SQL As String
 
 
-        If cmbpartyid.Text <> "" And db.SelectData("Select count(SellerPartyID) from SellerPartyMaster where Partyname ='" & Replace(cmbpartyid.Text, "'", "''") & "'") > 0 Then
+        If cmbpartyid.Text <> "" And db.SelectData("Select count(SellerPartyID) from SellerPartyMaster where Partyname ='" & Replace(cmbpartyid.Text, "'", "''") & "' and Companyid=" & txtofficeid.Text) > 0 Then
             DA = cmn.load_datatable("Select * from SellerPartyMaster where Partyname ='" & Replace(cmbpartyid.Text, "'", "''") & "' and Companyid=" & Long.Parse(txtofficeid.Text, Globalization.CultureInfo.InvariantCulture).ToString(Globalization.CultureInfo.InvariantCulture))
             cmbpartyid.SelectedValue = DA.Rows(0)("SellerPartyID").ToString
             txtpartyaddress.Text = DA.Rows(0)("PartyAddress").ToString
@@ -33,6 +33,7 @@ Partial Public Class ChallanEntryEdit
                 txtavailamt.TextAlign = HorizontalAlignment.Right
 
                 txtcreditamt.Text = Format(Val(DTC.Rows(0)("CreditAmount").ToString), "0.00")
+                txtcreditdays.Text = DTC.Rows(0)("CreditDays").ToString
                 SQL = "SELECT Sum(GrandtotalAmount) AS SumOfGrandtotalAmount, Sum(PaidAmount) AS SumOfPaidAmount, Sum(DiscountAmt) AS SumOfDiscountAmt, Sum(BalanceAmount) AS SumOfBalanceAmount"
                 ' If the party has no receipts, the sums come back null and Val reads them as 0.
                 ' The available amount is then the whole credit limit.
@@ -48,6 +49,9 @@ Partial Public Class ChallanEntryEdit
 
                 txtavailamt.Text = Format(Val(AvailableAmount), "0.00")
             Else
+                txtcreditamt.Text = ""
+                txtcreditdays.Text = ""
+                txtavailamt.Text = Format(Val(0), "0.00")
                 txtcreditamt.ReadOnly = False
                 txtcreditdays.ReadOnly = False
                 txtavailamt.ReadOnly = True
