@@ -42,21 +42,22 @@ Partial Public Class ChallanEntryEdit
         centeralign.Alignment = StringAlignment.Center
 
         ' Every path through the body ends in Exit Do, so at most one page is drawn per call.
-        ' RecordIndex advances by one per page, not per row, and the body is skipped entirely once
-        ' it equals the grid's row count.
-        Do Until RecordIndex = PrintSalegrid.Rows.Count
+        ' RecordIndex advances by one per page, not per row; the body is skipped only when the
+        ' grid has no rows.
+        Do Until PrintSalegrid.Rows.Count = 0
             'Print Here
             yp = ypos
             ypos = ypos + 8
-            printfont = New System.Drawing.Font("Arial", 12, FontStyle.Bold)
+            printfont = SwapFont(printfont, "Arial", 12, FontStyle.Bold)
             mdate = "CHALLAN"
             w = e.Graphics.MeasureString(mdate, printfont)
 
             e.Graphics.DrawString(mdate, printfont, Brushes.Purple, mlang, ypos, centeralign)
             ypos = ypos + printfont.Height + 1
-            ' fpage steps from O to D on the original and then to E on any later page, so only the
-            ' page drawn while it is "O" is headed ORIGINAL.
-            If fpage = "O" Then
+            ' fpage steps from O to D on the original and then to E on the duplicate. A continued
+            ' page of the original, drawn while it is "D" with rows already printed, is also headed
+            ' ORIGINAL.
+            If fpage = "O" Or (fpage = "D" And recfinished > 0) Then
                 mdate = "ORIGINAL"
                 fpage = "D"
             Else
@@ -72,23 +73,23 @@ Partial Public Class ChallanEntryEdit
             Dim invDate, invNo, mCST, orderno, officeid, despthru, MOBILENO, mpartyaddress, umobno, UmobNo1, mstate, mpanno, mtinno, mcompanyname As String
             Dim mDriverName, mWarranty, mDisclaimer As String
             Dim mlength, wlenght, clenght As Integer
-            printfont = New System.Drawing.Font("Times New Roman", 10, FontStyle.Bold)
+            printfont = SwapFont(printfont, "Times New Roman", 10, FontStyle.Bold)
 
             mdate = "Memo No. :"
             w = e.Graphics.MeasureString(mdate, printfont)
             e.Graphics.DrawString(mdate, printfont, Brushes.Black, xpos + 20, ypos)
             mdate = cmbchallanid.Text  'Invoiceid
-            printfont = New System.Drawing.Font("Times New Roman", 12, FontStyle.Underline)
+            printfont = SwapFont(printfont, "Times New Roman", 12, FontStyle.Underline)
             w = e.Graphics.MeasureString(mdate, printfont)
             e.Graphics.DrawString(mdate, printfont, Brushes.Black, xpos + 120, ypos)
 
-            printfont = New System.Drawing.Font("Times New Roman", 10, FontStyle.Bold)
+            printfont = SwapFont(printfont, "Times New Roman", 10, FontStyle.Bold)
 
             mdate = "Dated :"
             w = e.Graphics.MeasureString(mdate, printfont)
             e.Graphics.DrawString(mdate, printfont, Brushes.Black, xpos + 500, ypos)
             mdate = dtsaledate.Text   'invoicedate
-            printfont = New System.Drawing.Font("Times New Roman", 10, FontStyle.Underline)
+            printfont = SwapFont(printfont, "Times New Roman", 10, FontStyle.Underline)
             w = e.Graphics.MeasureString(mdate, printfont)
             e.Graphics.DrawString(mdate, printfont, Brushes.Black, xpos + 560, ypos)
 
@@ -109,14 +110,14 @@ Partial Public Class ChallanEntryEdit
             mpanno = db.SelectData("select CompPAN from CompanyMaster where Companyid=" & Val(txtofficeid.Text))
             mstate = db.SelectData("select CompTIN from CompanyMaster where Companyid=" & Val(txtofficeid.Text))
 
-            printfont = New System.Drawing.Font("Elephant", 12, FontStyle.Bold)
+            printfont = SwapFont(printfont, "Elephant", 12, FontStyle.Bold)
             mcompanyname = db.SelectData("Select CompanyName from CompanyMaster Where CompanyID=" & Val(txtofficeid.Text))
             mdate = mcompanyname
             w = e.Graphics.MeasureString(mdate, printfont)
             e.Graphics.DrawString(mdate, printfont, Brushes.Purple, mlang, ypos, centeralign)
             ypos = ypos + printfont.Height + 2
 
-            printfont = New System.Drawing.Font("Times New Roman", 10, FontStyle.Bold)
+            printfont = SwapFont(printfont, "Times New Roman", 10, FontStyle.Bold)
             ' The address and phone are joined by vbCrLf into two lines and centred as one string.
             mdate = officeid + vbCrLf + "Phone - " + umobno
             w = e.Graphics.MeasureString(mdate, printfont)
@@ -128,19 +129,19 @@ Partial Public Class ChallanEntryEdit
                 ' The rule above the order line is only drawn when an order number is given.
                 e.Graphics.DrawLine(Pens.Gray, xpos - 35, ypos, e.MarginBounds.Right - 34, ypos)
 
-                printfont = New System.Drawing.Font("Times New Roman", 10, FontStyle.Bold)
+                printfont = SwapFont(printfont, "Times New Roman", 10, FontStyle.Bold)
                 mdate = "Order No. "
                 w = e.Graphics.MeasureString(mdate, printfont)
                 e.Graphics.DrawString(mdate, printfont, Brushes.Black, xpos - 15, ypos)
-                printfont = New System.Drawing.Font("Times New Roman", 10, FontStyle.Regular)
+                printfont = SwapFont(printfont, "Times New Roman", 10, FontStyle.Regular)
                 mdate = txtorderno.Text
                 w = e.Graphics.MeasureString(mdate, printfont)
                 e.Graphics.DrawString(mdate, printfont, Brushes.Black, xpos + 55, ypos)
-                printfont = New System.Drawing.Font("Times New Roman", 10, FontStyle.Bold)
+                printfont = SwapFont(printfont, "Times New Roman", 10, FontStyle.Bold)
                 mdate = "Order Dt. "
                 w = e.Graphics.MeasureString(mdate, printfont)
                 e.Graphics.DrawString(mdate, printfont, Brushes.Black, xpos + 180, ypos)
-                printfont = New System.Drawing.Font("Times New Roman", 10, FontStyle.Regular)
+                printfont = SwapFont(printfont, "Times New Roman", 10, FontStyle.Regular)
                 mdate = dtorderdate.Text
                 w = e.Graphics.MeasureString(mdate, printfont)
                 e.Graphics.DrawString(mdate, printfont, Brushes.Black, xpos + 240, ypos)
@@ -151,11 +152,11 @@ Partial Public Class ChallanEntryEdit
             ' afterwards.
             If Not txtdespatchedthru.Text = "" Then
 
-                printfont = New System.Drawing.Font("Times New Roman", 10, FontStyle.Bold)
+                printfont = SwapFont(printfont, "Times New Roman", 10, FontStyle.Bold)
                 mdate = "Desp Thru. "
                 w = e.Graphics.MeasureString(mdate, printfont)
                 e.Graphics.DrawString(mdate, printfont, Brushes.Black, xpos + 320, ypos)
-                printfont = New System.Drawing.Font("Times New Roman", 10, FontStyle.Regular)
+                printfont = SwapFont(printfont, "Times New Roman", 10, FontStyle.Regular)
                 mdate = txtdespatchedthru.Text + "   Dated : " + dtdespatcheddate.Text
                 w = e.Graphics.MeasureString(mdate, printfont)
                 e.Graphics.DrawString(mdate, printfont, Brushes.Black, xpos + 400, ypos)
@@ -166,17 +167,17 @@ Partial Public Class ChallanEntryEdit
             ' block ran, that is still the 10-point bold font from the address lines.
             ypos = ypos + printfont.Height + 3
 
-            printfont = New System.Drawing.Font("Times New Roman", 10, FontStyle.Bold)
+            printfont = SwapFont(printfont, "Times New Roman", 10, FontStyle.Bold)
             mdate = "Driver Name "
             w = e.Graphics.MeasureString(mdate, printfont)
             e.Graphics.DrawString(mdate, printfont, Brushes.Black, xpos - 15, ypos)
-            printfont = New System.Drawing.Font("Times New Roman", 10, FontStyle.Regular)
+            printfont = SwapFont(printfont, "Times New Roman", 10, FontStyle.Regular)
             mdate = txtdrivername.Text
             w = e.Graphics.MeasureString(mdate, printfont)
             e.Graphics.DrawString(mdate, printfont, Brushes.Black, xpos + 80, ypos)
             ypos = ypos + printfont.Height + 3
 
-            printfont = New System.Drawing.Font("Times New Roman", 10, FontStyle.Bold)
+            printfont = SwapFont(printfont, "Times New Roman", 10, FontStyle.Bold)
             mdate = "Warranty : "
             w = e.Graphics.MeasureString(mdate, printfont)
             e.Graphics.DrawString(mdate, printfont, Brushes.Black, xpos - 15, ypos)
@@ -208,19 +209,19 @@ Partial Public Class ChallanEntryEdit
                 mDriverName = txtwarranty.Text.Substring(0, wlenght)
             End If
 
-            printfont = New System.Drawing.Font("Times New Roman", 10, FontStyle.Regular)
+            printfont = SwapFont(printfont, "Times New Roman", 10, FontStyle.Regular)
             mdate = mDriverName
             w = e.Graphics.MeasureString(mdate, printfont)
             e.Graphics.DrawString(mdate, printfont, Brushes.Black, xpos + 60, ypos)
             If Not mWarranty = "" Then
                 ypos = ypos + printfont.Height + 3
-                printfont = New System.Drawing.Font("Times New Roman", 10, FontStyle.Regular)
+                printfont = SwapFont(printfont, "Times New Roman", 10, FontStyle.Regular)
                 mdate = mWarranty
                 w = e.Graphics.MeasureString(mdate, printfont)
                 e.Graphics.DrawString(mdate, printfont, Brushes.Black, xpos + 60, ypos)
                 If Not mDisclaimer = "" Then
                     ypos = ypos + printfont.Height + 3
-                    printfont = New System.Drawing.Font("Times New Roman", 10, FontStyle.Regular)
+                    printfont = SwapFont(printfont, "Times New Roman", 10, FontStyle.Regular)
                     mdate = mDisclaimer
                     w = e.Graphics.MeasureString(mdate, printfont)
                     e.Graphics.DrawString(mdate, printfont, Brushes.Black, xpos + 60, ypos)
@@ -230,7 +231,7 @@ Partial Public Class ChallanEntryEdit
             ypos = ypos + printfont.Height + 15
             e.Graphics.DrawLine(Pens.Gray, xpos - 35, ypos, e.MarginBounds.Right - 34, ypos)
 
-            printfont = New System.Drawing.Font("Times New Roman", 14, FontStyle.Bold)
+            printfont = SwapFont(printfont, "Times New Roman", 14, FontStyle.Bold)
             mdate = cmbpartyid.Text
             mdate = "M/s. :  " & mdate
             w = e.Graphics.MeasureString(mdate, printfont)
@@ -238,7 +239,7 @@ Partial Public Class ChallanEntryEdit
             e.Graphics.DrawString(mdate, printfont, Brushes.Black, xpos + 20, ypos)
             ypos = ypos + printfont.Height + 2
 
-            printfont = New System.Drawing.Font("Times New Roman", 10, FontStyle.Bold)
+            printfont = SwapFont(printfont, "Times New Roman", 10, FontStyle.Bold)
 
             mdate = mpartyaddress + "   Phone - " + MOBILENO + "  Mob: - " + UmobNo1
             w = e.Graphics.MeasureString(mdate, printfont)
@@ -260,7 +261,7 @@ Partial Public Class ChallanEntryEdit
 
             ypos = ypos + printfont.Height + 2
 
-            printfont = New System.Drawing.Font("Times New Roman", 10, FontStyle.Bold)
+            printfont = SwapFont(printfont, "Times New Roman", 10, FontStyle.Bold)
 
             mdate = "DESCRIPTION"
             w = e.Graphics.MeasureString(mdate, printfont)
@@ -287,7 +288,7 @@ Partial Public Class ChallanEntryEdit
             ypos = ypos + (printfont.Height - 4)
             ' From here on, mlang is the y of the next item row.
             mlang = ypos
-            printfont = New System.Drawing.Font("Arial", 9, FontStyle.Regular)
+            printfont = SwapFont(printfont, "Arial", 9, FontStyle.Regular)
 
             ' When hasmorerecords is -1, drawing resumes from recpointer, the row after the last
             ' one drawn. Otherwise rows are drawn from row 0. The two branches draw each row
@@ -303,14 +304,14 @@ Partial Public Class ChallanEntryEdit
                     ' 9-point description, and column 3 is printed as text to the left of the
                     ' quantity column instead of as a price.
                     If PrintSalegrid.Rows(irow).Cells(1).Value = "Offers :" Then
-                        printfont = New System.Drawing.Font("Arial", 9, FontStyle.Bold)
+                        printfont = SwapFont(printfont, "Arial", 9, FontStyle.Bold)
                         e.Graphics.DrawString(PrintSalegrid.Rows(irow).Cells(1).Value, printfont, Brushes.Black, xpos - 10, mlang)
                     Else
-                        printfont = New System.Drawing.Font("Arial", 10, FontStyle.Regular)
+                        printfont = SwapFont(printfont, "Arial", 10, FontStyle.Regular)
                         e.Graphics.DrawString(PrintSalegrid.Rows(irow).Cells(1).Value, printfont, Brushes.Black, xpos - 10, mlang)
                     End If
 
-                    printfont = New System.Drawing.Font("Arial", 10, FontStyle.Regular)
+                    printfont = SwapFont(printfont, "Arial", 10, FontStyle.Regular)
                     e.Graphics.DrawString(PrintSalegrid.Rows(irow).Cells(2).Value, printfont, Brushes.Black, xpos + 655, mlang, rightalign)
 
                     If PrintSalegrid.Rows(irow).Cells(1).Value = "Offers :" Then
@@ -352,14 +353,14 @@ Partial Public Class ChallanEntryEdit
                     e.Graphics.DrawString(PrintSalegrid.Rows(irow).Cells(0).Value, printfont, Brushes.Black, xpos - 15, mlang, rightalign)
 
                     If PrintSalegrid.Rows(irow).Cells(1).Value = "Offers :" Then
-                        printfont = New System.Drawing.Font("Arial", 9, FontStyle.Bold)
+                        printfont = SwapFont(printfont, "Arial", 9, FontStyle.Bold)
                         e.Graphics.DrawString(PrintSalegrid.Rows(irow).Cells(1).Value, printfont, Brushes.Black, xpos - 10, mlang)
                     Else
-                        printfont = New System.Drawing.Font("Arial", 10, FontStyle.Regular)
+                        printfont = SwapFont(printfont, "Arial", 10, FontStyle.Regular)
                         e.Graphics.DrawString(PrintSalegrid.Rows(irow).Cells(1).Value, printfont, Brushes.Black, xpos - 10, mlang)
                     End If
 
-                    printfont = New System.Drawing.Font("Arial", 10, FontStyle.Regular)
+                    printfont = SwapFont(printfont, "Arial", 10, FontStyle.Regular)
                     e.Graphics.DrawString(PrintSalegrid.Rows(irow).Cells(2).Value, printfont, Brushes.Black, xpos + 655, mlang, rightalign)
 
                     If PrintSalegrid.Rows(irow).Cells(1).Value = "Offers :" Then
@@ -405,7 +406,7 @@ Partial Public Class ChallanEntryEdit
                     isprinted = -1
                     e.HasMorePages = False
                     e.Graphics.DrawLine(Pens.Gray, xpos - 35, mlang, e.MarginBounds.Right - 38, mlang)
-                    printfont = New System.Drawing.Font("Arial", 10, FontStyle.Bold)
+                    printfont = SwapFont(printfont, "Arial", 10, FontStyle.Bold)
                     xp = mlang
 
                     e.Graphics.DrawRectangle(Pens.Black, xpos - 35, yp, e.MarginBounds.Right - 50, xp - 180)
@@ -421,7 +422,7 @@ Partial Public Class ChallanEntryEdit
                     ' switch to the duplicate both set it to 0.
                     If taxlabel = -1 Then
                     Else
-                        printfont = New System.Drawing.Font("Arial", 10, FontStyle.Bold)
+                        printfont = SwapFont(printfont, "Arial", 10, FontStyle.Bold)
                         mdate = "VAT No."
                         w = e.Graphics.MeasureString(mdate, printfont)
                         e.Graphics.DrawString(mdate, printfont, Brushes.Black, xpos - 20, mlang)
@@ -440,7 +441,7 @@ Partial Public Class ChallanEntryEdit
                     ' absent numbers leave no gap. mstate holds CompTIN.
                     If Not mCST = "" Then
                         mlang = mlang + printfont.Height + 2
-                        printfont = New System.Drawing.Font("Arial", 10, FontStyle.Bold)
+                        printfont = SwapFont(printfont, "Arial", 10, FontStyle.Bold)
                         mdate = "CST No."
                         w = e.Graphics.MeasureString(mdate, printfont)
                         e.Graphics.DrawString(mdate, printfont, Brushes.Black, xpos - 20, mlang)
@@ -452,7 +453,7 @@ Partial Public Class ChallanEntryEdit
 
                     If Not mpanno = "" Then
                         mlang = mlang + printfont.Height + 2
-                        printfont = New System.Drawing.Font("Arial", 10, FontStyle.Bold)
+                        printfont = SwapFont(printfont, "Arial", 10, FontStyle.Bold)
                         mdate = "PAN No."
                         w = e.Graphics.MeasureString(mdate, printfont)
                         e.Graphics.DrawString(mdate, printfont, Brushes.Black, xpos - 20, mlang)
@@ -464,7 +465,7 @@ Partial Public Class ChallanEntryEdit
 
                     If Not mstate = "" Then
                         mlang = mlang + printfont.Height + 2
-                        printfont = New System.Drawing.Font("Arial", 10, FontStyle.Bold)
+                        printfont = SwapFont(printfont, "Arial", 10, FontStyle.Bold)
                         mdate = "TIN No."
                         w = e.Graphics.MeasureString(mdate, printfont)
                         e.Graphics.DrawString(mdate, printfont, Brushes.Black, xpos - 20, mlang)
@@ -476,7 +477,7 @@ Partial Public Class ChallanEntryEdit
 
                     If Not txtdisclaimer.Text = "" Then
                         mlang = mlang + printfont.Height + 2
-                        printfont = New System.Drawing.Font("Arial", 10, FontStyle.Bold)
+                        printfont = SwapFont(printfont, "Arial", 10, FontStyle.Bold)
                         mdate = "Disclaimer :"
                         w = e.Graphics.MeasureString(mdate, printfont)
                         e.Graphics.DrawString(mdate, printfont, Brushes.Black, xpos - 20, mlang)
@@ -505,19 +506,19 @@ Partial Public Class ChallanEntryEdit
                             mDriverName = txtdisclaimer.Text.Substring(0, mlength)
                         End If
 
-                        printfont = New System.Drawing.Font("Times New Roman", 10, FontStyle.Regular)
+                        printfont = SwapFont(printfont, "Times New Roman", 10, FontStyle.Regular)
                         mdate = mDriverName
                         w = e.Graphics.MeasureString(mdate, printfont)
                         e.Graphics.DrawString(mdate, printfont, Brushes.Black, xpos + 60, mlang)
                         If Not mWarranty = "" Then
                             mlang = mlang + printfont.Height + 3
-                            printfont = New System.Drawing.Font("Times New Roman", 10, FontStyle.Regular)
+                            printfont = SwapFont(printfont, "Times New Roman", 10, FontStyle.Regular)
                             mdate = mWarranty
                             w = e.Graphics.MeasureString(mdate, printfont)
                             e.Graphics.DrawString(mdate, printfont, Brushes.Black, xpos + 60, mlang)
                             If Not mDisclaimer = "" Then
                                 mlang = mlang + printfont.Height + 3
-                                printfont = New System.Drawing.Font("Times New Roman", 10, FontStyle.Regular)
+                                printfont = SwapFont(printfont, "Times New Roman", 10, FontStyle.Regular)
                                 mdate = mDisclaimer
                                 w = e.Graphics.MeasureString(mdate, printfont)
                                 e.Graphics.DrawString(mdate, printfont, Brushes.Black, xpos + 60, mlang)
@@ -532,12 +533,17 @@ Partial Public Class ChallanEntryEdit
             e.HasMorePages = False
             Exit Do
         Loop
+        If printfont IsNot Nothing Then printfont.Dispose()
+        CalibriFont.Dispose()
         RecordIndex = RecordIndex + 1
-        ' The page just drawn was headed ORIGINAL, so another page is requested and the row
+        ' A page that continues keeps the row counters. Otherwise, when the page just drawn was
+        ' headed ORIGINAL, another page is requested and the row
         ' counters go back to zero. The next call then starts the item list again from row 0 and
         ' heads it DUPLICATE. Setting isprinted to 0 keeps the start-of-job block from turning
         ' fpage back to "O".
-        If fpage = "D" Then
+        If e.HasMorePages Then
+            Exit Sub
+        ElseIf fpage = "D" Then
             e.HasMorePages = True
             isprinted = 0
             recfinished = 0
@@ -553,4 +559,9 @@ Partial Public Class ChallanEntryEdit
         End If
 
     End Sub
+
+    Private Function SwapFont(ByVal oldFont As System.Drawing.Font, ByVal family As String, ByVal size As Single, ByVal style As FontStyle) As System.Drawing.Font
+        If oldFont IsNot Nothing Then oldFont.Dispose()
+        Return New System.Drawing.Font(family, size, style)
+    End Function
 End Class
