@@ -99,9 +99,11 @@ Public Class ChallanReprintGST
         loadcombo()
         ' The logo drawn on the printed page is this 60 x 60 thumbnail. Each reset rebuilds it
         ' from the image already shown, not from the resource.
-        Dim newbmp As New Bitmap(Me.pctcomplogo.Image)
-        newbmp = newbmp.GetThumbnailImage(60, 60, Nothing, IntPtr.Zero)
-        Me.pctcomplogo.Image = newbmp
+        Dim oldlogo As Image = Me.pctcomplogo.Image
+        Dim newbmp As New Bitmap(oldlogo)
+        Me.pctcomplogo.Image = newbmp.GetThumbnailImage(60, 60, Nothing, IntPtr.Zero)
+        newbmp.Dispose()
+        oldlogo.Dispose()
     End Sub
 
 
@@ -607,10 +609,9 @@ Public Class ChallanReprintGST
                 e.Graphics.DrawString(myText, f, Brushes.Black, x + 90, StartX)
 
 
-                ' The bank block sits at a fixed y + 270 from the column headings, not after the
-                ' last printed row. The space kept for rows is the same whatever this page
-                ' printed.
-                y = y + 200
+                ' The bank block sits at least y + 270 from the column headings, and lower when
+                ' the rows and order lines reach past that point.
+                y = Math.Max(y + 200, StartX + f.Height + 2 - 70)
                 YofEnd = y
 
                 StartX = StartX + f.Height + 2
