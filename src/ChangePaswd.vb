@@ -62,10 +62,17 @@ Public Class ChangePaswd
             MsgBox("New Password and Confirm Password Do Not Match", MsgBoxStyle.Information, "Trader")
             inValidValue = -1
         End If
-        SelectStr = db.SelectData("Select LoginPassword from Logintbl where Loginid =" & cmbloginid.SelectedValue)
-        If txtpasswrd.Text <> SelectStr Then
-            MsgBox("Prev Password does not match", MsgBoxStyle.Information, "Trader")
+        If cmbloginid.SelectedValue Is Nothing Then
+            If cmbloginid.Text <> "" Then
+                MsgBox("User Name not selected", MsgBoxStyle.Information, "Trader")
+            End If
             inValidValue = -1
+        Else
+            SelectStr = db.SelectData("Select LoginPassword from Logintbl where Loginid =" & cmbloginid.SelectedValue)
+            If txtpasswrd.Text <> SelectStr Then
+                MsgBox("Prev Password does not match", MsgBoxStyle.Information, "Trader")
+                inValidValue = -1
+            End If
         End If
         verify = inValidValue
     End Function
