@@ -248,6 +248,7 @@ Public Class CostPriceReport
             str = str & " WHERE MainProductID=" & Val(CStr(cmbproductid.SelectedValue))
             str = str & " ORDER BY GroupName, ProductCompanyName, ProductName, ItemName"
             dt = cmn.load_datatable(str)
+            If dt.Rows.Count = 0 Then Exit Sub
 
             txtgroupid.Text = dt.Rows(0).Item("GroupID").ToString
             txtcompid.Text = dt.Rows(0).Item("ProductCompanyID").ToString
@@ -274,11 +275,13 @@ Public Class CostPriceReport
                     str = str & " ORDER BY GroupName, ProductCompanyName, ProductName, ItemName"
                     dt = cmn.load_datatable(str)
 
-                    txtgroupid.Text = dt.Rows(0).Item("GroupID").ToString
-                    txtcompid.Text = dt.Rows(0).Item("ProductCompanyID").ToString
-                    txtproductid.Text = dt.Rows(0).Item("ProductID").ToString
-                    txtproditmid.Text = dt.Rows(0).Item("ProductItemID").ToString
-                    txtprodmainid.Text = dt.Rows(0).Item("MainProductID").ToString
+                    If dt.Rows.Count > 0 Then
+                        txtgroupid.Text = dt.Rows(0).Item("GroupID").ToString
+                        txtcompid.Text = dt.Rows(0).Item("ProductCompanyID").ToString
+                        txtproductid.Text = dt.Rows(0).Item("ProductID").ToString
+                        txtproditmid.Text = dt.Rows(0).Item("ProductItemID").ToString
+                        txtprodmainid.Text = dt.Rows(0).Item("MainProductID").ToString
+                    End If
                 End If
                 btnshow.Focus()
         End Select
