@@ -149,9 +149,7 @@ Partial Public Class CreateSale_Challan
     Private Sub cmbpartyid_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbpartyid.LostFocus
         ' Apostrophes are doubled so that names like O'Neil stay inside the SQL string literal.
         Dim partyName As String = Replace(cmbpartyid.Text, "'", "''")
-        ' The count is taken across all companies, while the detail query below keeps only rows
-        ' for the current office.
-        If cmbpartyid.Text <> "" And db.SelectData("Select count(SellerPartyID) from SellerPartyMaster where Partyname ='" & partyName & "'") > 0 Then
+        If cmbpartyid.Text <> "" And db.SelectData("Select count(SellerPartyID) from SellerPartyMaster where Partyname ='" & partyName & "' and Companyid=" & txtofficeid.Text) > 0 Then
             Dim dt As DataTable
 
             dt = cmn.load_datatable("Select * from SellerPartyMaster where Partyname ='" + partyName & "' and Companyid=" & CLng(txtofficeid.Text).ToString() & "")
