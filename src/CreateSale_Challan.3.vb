@@ -72,8 +72,9 @@ Partial Public Class CreateSale_Challan
                 Dim unitprice As Double = 0
 
                 ' Cells 14 and 16 each hold half the product GST rate, so their sum is the full
-                ' rate used to strip tax from the price.
+                ' rate used to strip tax from the price. IGST lines use the IGST percent in cell 19.
                 GSTTot = Val(DataGridView.Rows(k).Cells(14).Value) + Val(DataGridView.Rows(k).Cells(16).Value)
+                If Val(DataGridView.Rows(k).Cells(19).Value) <> 0 Then GSTTot = Val(DataGridView.Rows(k).Cells(19).Value)
                 ' Backs the tax out of the tax-inclusive unit price in cell 4: price − price × g /
                 ' (100 + g). For example, 118 at 18% gives 118 − 118 × 18 / 118 = 100.
                 DataGridView.Rows(k).Cells(23).Value = Val(DataGridView.Rows(k).Cells(4).Value) - Val(DataGridView.Rows(k).Cells(4).Value) * Val(GSTTot) / (100 + Val(GSTTot))
