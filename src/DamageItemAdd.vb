@@ -102,12 +102,14 @@ Public Class DamageItemAdd
     Private Sub cmbprodname_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbprodname.LostFocus
         Dim dt As DataTable
         Dim prdsql As String
+        If cmbprodname.SelectedValue Is Nothing Then Exit Sub
         prdsql = "SELECT MainProductID, GroupName, ProductCompanyName, ProductName, ItemName, GroupID, ProductCompanyID, "
         prdsql = prdsql & " ProductID, ProductItemID, YNActive, BenchMark"
         prdsql = prdsql & " From ProductMaster"
         prdsql = prdsql & " WHERE MainProductID=" & cmbprodname.SelectedValue
         prdsql = prdsql & " ORDER BY GroupName, ProductCompanyName, ProductName, ItemName"
         dt = cmn.load_datatable(prdsql)
+        If dt.Rows.Count = 0 Then Exit Sub
 
         txtgodownid.Text = cmbgodownid.SelectedValue
         txtgroupid.Text = dt.Rows(0)("GroupID").ToString
@@ -260,7 +262,7 @@ Public Class DamageItemAdd
             MsgBox("Godown has to be taken from List")
             temp = -1
         End If
-        tmp = "SELECT count(MainProductID) From ProductMaster WHERE MainProductID=" & cmbprodname.SelectedValue
+        tmp = "SELECT count(MainProductID) From ProductMaster WHERE MainProductID=" & If(cmbprodname.SelectedValue, 0)
         If db.SelectData(tmp) = 0 Then
             MsgBox("Product has to be taken from List")
             temp = -1
@@ -454,7 +456,7 @@ errend:
         Select Case e.KeyCode
             Case Keys.Enter, Keys.Tab
                 Dim dt As DataTable
-                If cmbprodname.Text <> "" Then
+                If cmbprodname.Text <> "" AndAlso cmbprodname.SelectedValue IsNot Nothing Then
                     Dim prdsql As String
                     prdsql = "SELECT MainProductID, GroupName, ProductCompanyName, ProductName, ItemName, GroupID, ProductCompanyID, "
                     prdsql = prdsql & " ProductID, ProductItemID, YNActive, BenchMark"
