@@ -70,6 +70,7 @@ Public Class MainFrm
         ' the program exits.
         regKey = Registry.CurrentUser.CreateSubKey("Control Panel\International")
         regKey.SetValue("sShortDate", "dd-MM-yyyy")
+        regKey.Close()
 
         ' Docking fills the client area, so the stretched background image covers the whole window
         ' behind the menu.
