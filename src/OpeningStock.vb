@@ -251,7 +251,7 @@ Public Class OpeningStock
 
             ' Locked rows are checked as well. The loop keeps prompting for later rows after one
             ' is refused.
-            If DataGridView.Rows(i).Cells(12).Value = "" Then
+            If Convert.ToString(DataGridView.Rows(i).Cells(12).Value) = "" Then
                 MsgBox("No Op. Stock Entered for Sl. No. " + DataGridView.Rows(i).Cells(0).Value)
                 If MsgBox("Initiate Op. Stock to Zero?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                     DataGridView.Rows(i).Cells(12).Value = "0"
@@ -274,6 +274,7 @@ Public Class OpeningStock
                 Dim StockID As Double = 0
                 Dim StockTransID As Double = 0
                 Dim chkinsert As Integer = 0
+                Dim savefailed As Boolean = False
 
                 Dim sql As String = ""
                 Dim i As Integer
@@ -282,7 +283,7 @@ Public Class OpeningStock
                 Dim opnstock As Double
                 Dim transcode As String
                 Dim curopstock As Double
-                ' An exception ends the loop without any message.
+                ' An exception ends the loop and shows a message.
                 Try
 
                     For i = 0 To DataGridView.Rows.Count - 1
@@ -314,7 +315,7 @@ Public Class OpeningStock
                                     StockID = db.SelectData("Select max(StockId) as mid from StockMain")
                                     StockID = StockID + 1
                                 End If
-                                chkinsert = db.insrtstockmain(StockID, DataGridView.Rows(i).Cells(6).Value, DataGridView.Rows(i).Cells(7).Value, DataGridView.Rows(i).Cells(8).Value, DataGridView.Rows(i).Cells(9).Value, DataGridView.Rows(i).Cells(10).Value, DataGridView.Rows(i).Cells(11).Value, FormatDateTime(Now(), DateFormat.ShortDate), IIf(DataGridView.Rows(i).Cells(12).Value = "", 0, DataGridView.Rows(i).Cells(12).Value))
+                                chkinsert = db.insrtstockmain(StockID, DataGridView.Rows(i).Cells(6).Value, DataGridView.Rows(i).Cells(7).Value, DataGridView.Rows(i).Cells(8).Value, DataGridView.Rows(i).Cells(9).Value, DataGridView.Rows(i).Cells(10).Value, DataGridView.Rows(i).Cells(11).Value, FormatDateTime(Now(), DateFormat.ShortDate), IIf(Convert.ToString(DataGridView.Rows(i).Cells(12).Value) = "", 0, DataGridView.Rows(i).Cells(12).Value))
 
                                 If chkinsert = 0 Then
                                     curinttrnstock = 0
@@ -322,7 +323,7 @@ Public Class OpeningStock
                                     curopstock = 0
                                     transcode = db.getTransactioncode(1)
                                     ' A blank quantity is treated as 0.
-                                    curopstock = IIf(DataGridView.Rows(i).Cells(12).Value = "", 0, Val(DataGridView.Rows(i).Cells(12).Value))
+                                    curopstock = IIf(Convert.ToString(DataGridView.Rows(i).Cells(12).Value) = "", 0, Val(DataGridView.Rows(i).Cells(12).Value))
 
                                     transcode = db.getTransactioncode(1)
 
@@ -353,18 +354,18 @@ Public Class OpeningStock
                                 End If
                             End If
                         End If
+                        If chkinsert <> 0 Then savefailed = True
                     Next
 
-                    ' The message reflects chkinsert from the last row that reached a save step,
-                    ' not from every row.
-                    If chkinsert = 0 Then
+                    ' The message reports a failure if any row that reached a save step failed.
+                    If Not savefailed Then
                         MsgBox("Initial Stock Updated Successfully")
                     Else
                         MsgBox("Error in Initial Stock Updation")
                     End If
 
                 Catch ex As Exception
-
+                    MsgBox("Error in Initial Stock Updation" & vbCrLf & ex.Message)
                 End Try
             Else
                 MsgBox("You Do Not Have the Requisite Permission", MsgBoxStyle.Information, "Trader")
