@@ -38,7 +38,7 @@ Partial Public Class SaleEntryAdd
         Dim actOpenngBalance As Double
         Select Case e.KeyCode
             Case Keys.Enter, Keys.Tab
-                If cmbpartyid.Text <> "" And db.SelectData("Select count(SellerPartyID) from SellerPartyMaster where Partyname ='" & Replace(cmbpartyid.Text, "'", "''") & "'") > 0 Then
+                If cmbpartyid.Text <> "" And db.SelectData("Select count(SellerPartyID) from SellerPartyMaster where Partyname ='" & Replace(cmbpartyid.Text, "'", "''") & "' and Companyid=" & Me.txtofficeid.Text) > 0 Then
                     dt = cmn.load_datatable("Select * from SellerPartyMaster where Partyname ='" & Replace(cmbpartyid.Text, "'", "''") & "' and Companyid=" & Me.txtofficeid.Text)
                     cmbpartyid.SelectedValue = dt.Rows(0).Item("SellerPartyID")
                     txtpartyaddress.Text = dt.Rows(0).Item("PartyAddress").ToString()
