@@ -72,9 +72,10 @@ Partial Public Class SaleEntryAdd
                                         receiptdetailsid = db.SelectData("Select max(ReceiptDetailsID) as mid from ReceiptDetailsTable")
                                         receiptdetailsid = receiptdetailsid + 1
                                     End If
-                                    db.insrtReceiptDetailsTable(receiptdetailsid, receiptid, maxid, txtcashmemno.Text, dtsaledate.Text, dtsaledate.Text, txtofficeid.Text, Partyid, 1, "", "01/01/1900", "", "", "01/01/1900", "", txtUsrId.Text, FormatDateTime(Now, DateFormat.ShortDate))
+                                    J = db.insrtReceiptDetailsTable(receiptdetailsid, receiptid, maxid, txtcashmemno.Text, dtsaledate.Text, dtsaledate.Text, txtofficeid.Text, Partyid, 1, "", "01/01/1900", "", "", "01/01/1900", "", txtUsrId.Text, FormatDateTime(Now, DateFormat.ShortDate))
                                 End If
 
+                                If J = 0 Then
                                 For I = 0 To DataGridView.Rows.Count - 1
                                     ' Rows whose second cell is red are left out of the bill. SL
                                     ' numbers still use I + 1, so a skipped row leaves a gap in
@@ -112,6 +113,9 @@ Partial Public Class SaleEntryAdd
                                         End If
                                     End If
                                 Next
+                                Else
+                                    deletetrans(maxid)
+                                End If
                             Else
                                 deletetrans(maxid)
                             End If
