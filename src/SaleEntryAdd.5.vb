@@ -110,7 +110,11 @@ Partial Public Class SaleEntryAdd
                 End If
             End If
         Catch ex As Exception
-            ' Any exception is reported as -1; rows already written before it are not undone here.
+            ' Any exception is reported as -1; a StockMain row added by this call is removed so the
+            ' key is not left without a transaction.
+            If mid = 0 AndAlso res = 0 AndAlso scount > 0 Then
+                db.SelectData("Delete from StockMain Where StockID=" & scount)
+            End If
             res = -1
         End Try
 
