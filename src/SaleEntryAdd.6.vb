@@ -36,9 +36,8 @@ Partial Public Class SaleEntryAdd
 
         aligncenter.Alignment = StringAlignment.Center
         ' Every path through the body ends in Exit While, so it runs at most once per page. It is
-        ' skipped entirely once RecordIndex equals the grid row count, and RecordIndex advances on
-        ' every call.
-        While (RecordIndex <> PrintSalegrid.Rows.Count())
+        ' skipped only when the grid has no rows.
+        While PrintSalegrid.Rows.Count > 0
             Dim my As Integer = margintop
             margintop = margintop + 8
 
@@ -210,6 +209,7 @@ Partial Public Class SaleEntryAdd
             ' each row, while the other keeps the Arial 9 set above.
             If hasmorerecords = -1 Then
                 For i As Integer = recpointer To (PrintSalegrid.Rows.Count - 1)
+                    printfont.Dispose()
                     printfont = New Font("Arial", 10, FontStyle.Regular)
                     e.Graphics.DrawString(PrintSalegrid.Rows(i).Cells(0).Value, printfont, Brushes.Black, marginleft - 15, ffirstpos, alignright)
                     e.Graphics.DrawString(PrintSalegrid.Rows(i).Cells(1).Value, printfont, Brushes.Black, marginleft - 10, ffirstpos)
@@ -403,17 +403,20 @@ Partial Public Class SaleEntryAdd
 
         RecordIndex = RecordIndex + 1
 
-        ' Runs after every page. When the page just drawn was headed ORIGINAL, fpage is now D, so
+        ' Runs after every page. When the original continues, fpage goes back to O so the next
+        ' page is headed ORIGINAL too. When the original's last page was drawn, fpage is D, so
         ' this forces one more page and resets the row counters so the duplicate starts again from
         ' the first grid row. It overrides the HasMorePages = False set inside the loop.
-        If fpage = "D" Then
+        If fpage = "D" AndAlso e.HasMorePages Then
+            fpage = "O"
+        ElseIf fpage = "D" Then
             e.HasMorePages = True
             isprinted = 0
             recfinished = 0
             recpointer = 0
             totalamt = 0
             taxlabel = 0
-        Else
+        ElseIf recfinished >= totalrecords Then
             isprinted = -1
         End If
     End Sub
