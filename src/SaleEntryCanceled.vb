@@ -120,7 +120,7 @@ Public Class SaleEntryCanceled
     End Sub
 
     Private Sub cmbpartyid_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbpartyid.LostFocus
-        If cmbpartyid.Text <> "" And db.SelectData("Select count(SellerPartyID) from SellerPartyMaster where Partyname ='" & Replace(cmbpartyid.Text, "'", "''") & "'") > 0 Then
+        If cmbpartyid.Text <> "" And db.SelectData("Select count(SellerPartyID) from SellerPartyMaster where Partyname ='" & Replace(cmbpartyid.Text, "'", "''") & "' and Companyid=" & txtofficeid.Text) > 0 Then
             Dim SDataTable As DataTable
             SDataTable = cmn.load_datatable("Select * from SellerPartyMaster where Partyname ='" & Replace(cmbpartyid.Text, "'", "''") & "' and Companyid=" & txtofficeid.Text)
             cmbpartyid.SelectedValue = SDataTable.Rows(0)("SellerPartyID")
@@ -275,6 +275,7 @@ Public Class SaleEntryCanceled
         If insrtdlvryitm = 0 Then
             For i As Integer = 0 To DataGridView.Rows.Count - 1 Step 1
                 insrtdlvryitm = insrtstock(txtofficeid.Text, DataGridView.Rows(i).Cells(9).Value, DataGridView.Rows(i).Cells(10).Value, DataGridView.Rows(i).Cells(11).Value, DataGridView.Rows(i).Cells(12).Value, DataGridView.Rows(i).Cells(13).Value, FormatDateTime(Now, DateFormat.ShortDate), DataGridView.Rows(i).Cells(3).Value)
+                If insrtdlvryitm <> 0 Then Exit For
             Next
             If insrtdlvryitm = 0 Then
                 db.SelectData("Delete from ReceiptDetailsTable where CashMemoNumb = '" & Replace(cmbsaleid.Text, "'", "''") & "'")
