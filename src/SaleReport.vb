@@ -260,7 +260,7 @@ Public Class SaleReport
                     Else
                         ' For logins other than 1, the office is tested on
                         ' SaleTableDetail.CompanyID, so the detail table is joined in.
-                        str = "SELECT SaleTableMain.SaleID, CashMemoNumb, format(CashMemoDate,""dd/MM/yyyy"") as CashMemoDate1, PartyName, TotalSaleAmount, DiscountAmount,  " _
+                        str = "SELECT DISTINCT SaleTableMain.SaleID, CashMemoNumb, CashMemoDate, format(CashMemoDate,""dd/MM/yyyy"") as CashMemoDate1, PartyName, TotalSaleAmount, DiscountAmount,  " _
                         & " OfferDiscountAmount, BillVatAmount, GrandtotalAmount, PaidAmount, BalanceAmount" _
                         & " FROM (SaleTableMain INNER JOIN SellerPartyMaster ON SaleTableMain.SellerPartyID = SellerPartyMaster.SellerPartyID) INNER JOIN SaleTableDetail ON SaleTableMain.SaleID = SaleTableDetail.SaleID" _
                         + " WHERE SaleTableDetail.CompanyID=" + SqlId(txtofficeid.Text) + " and YNPermanent =-1 and (CashMemoDate >=#" & DateF & "# and CashMemoDate <=#" & DateT & "#)"
@@ -275,7 +275,7 @@ Public Class SaleReport
                         + " Where (CashMemoDate >=#" & DateF & "# and CashMemoDate <=#" & DateT & "#) and CreatedBy =" & SqlId(cmbuserid.SelectedValue)
                         str = str + " ORDER BY SaleTableMain.SaleID, CashMemoNumb, CashMemoDate, PartyName;"
                     Else
-                        str = "SELECT SaleID, CashMemoNumb, format(CashMemoDate,""dd/MM/yyyy"") as CashMemoDate1, PartyName, TotalSaleAmount, DiscountAmount,  " _
+                        str = "SELECT DISTINCT SaleTableMain.SaleID, CashMemoNumb, CashMemoDate, format(CashMemoDate,""dd/MM/yyyy"") as CashMemoDate1, PartyName, TotalSaleAmount, DiscountAmount,  " _
                         & " OfferDiscountAmount, BillVatAmount, GrandtotalAmount, PaidAmount, BalanceAmount" _
                         & " FROM (SaleTableMain INNER JOIN SellerPartyMaster ON SaleTableMain.SellerPartyID = SellerPartyMaster.SellerPartyID) INNER JOIN SaleTableDetail ON SaleTableMain.SaleID = SaleTableDetail.SaleID" _
                         + " Where SaleTableDetail.CompanyID=" + SqlId(txtofficeid.Text) + " and YNPermanent =-1 and (CashMemoDate >=#" & DateF & "# and CashMemoDate <=#" & DateT & "#) and CreatedBy =" & SqlId(cmbuserid.SelectedValue)
@@ -301,13 +301,13 @@ Public Class SaleReport
                         End If
 
                     Else
-                        str = "SELECT SaleTableMain.SaleID, CashMemoNumb, format(CashMemoDate,""dd/MM/yyyy"") as CashMemoDate1, PartyName, TotalSaleAmount, DiscountAmount,  " _
+                        str = "SELECT DISTINCT SaleTableMain.SaleID, CashMemoNumb, CashMemoDate, format(CashMemoDate,""dd/MM/yyyy"") as CashMemoDate1, PartyName, TotalSaleAmount, DiscountAmount,  " _
                         + " OfferDiscountAmount, BillVatAmount, GrandtotalAmount, PaidAmount, BalanceAmount" _
                         + " FROM (SaleTableMain INNER JOIN SellerPartyMaster ON SaleTableMain.SellerPartyID = SellerPartyMaster.SellerPartyID) INNER JOIN SaleTableDetail ON SaleTableMain.SaleID = SaleTableDetail.SaleID"
-                        ' With party "All", only YNPermanent is tested, whether or not a memo is
+                        ' With party "All", only the office and YNPermanent are tested, whether or not a memo is
                         ' chosen.
                         If cmbwholesaleid.Text = "All" And cmbcashmemoid.Text = "" Or (cmbwholesaleid.Text = "All" And cmbcashmemoid.Text <> "") Then
-                            str = str + " WHERE YNPermanent =-1 "
+                            str = str + " WHERE SaleTableDetail.CompanyID=" + SqlId(txtofficeid.Text) + " and YNPermanent =-1 "
                         ElseIf cmbwholesaleid.Text <> "All" And cmbcashmemoid.Text = "" Then
                             str = str + " WHERE SaleTableDetail.CompanyID=" + SqlId(txtofficeid.Text) + " and YNPermanent =-1 and SaleTableMain.SellerPartyID=" + SqlId(cmbwholesaleid.SelectedValue)
                         ElseIf cmbwholesaleid.Text <> "All" And cmbcashmemoid.Text <> "" Then
@@ -330,7 +330,7 @@ Public Class SaleReport
                         End If
 
                     Else
-                        str = "SELECT SaleTableMain.SaleID, CashMemoNumb, format(CashMemoDate,""dd/MM/yyyy"") as CashMemoDate1, PartyName, TotalSaleAmount, DiscountAmount,  " _
+                        str = "SELECT DISTINCT SaleTableMain.SaleID, CashMemoNumb, CashMemoDate, format(CashMemoDate,""dd/MM/yyyy"") as CashMemoDate1, PartyName, TotalSaleAmount, DiscountAmount,  " _
                         + " OfferDiscountAmount, BillVatAmount, GrandtotalAmount, PaidAmount, BalanceAmount, SaleTableDetail.CompanyID" _
                         + " FROM (SaleTableMain INNER JOIN SellerPartyMaster ON SaleTableMain.SellerPartyID = SellerPartyMaster.SellerPartyID) INNER JOIN SaleTableDetail ON SaleTableMain.SaleID = SaleTableDetail.SaleID"
                         If cmbwholesaleid.Text = "All" And cmbcashmemoid.Text = "" Then
@@ -378,6 +378,10 @@ Public Class SaleReport
                     txtbalamt.Text = Format(Val(Balamtt), "0.00")
                     txttotvatamt.Text = Format(Val(Totvatamtt), "0.00")
                 Else
+                    txttotamt.Text = Format(0, "0.00")
+                    txtpaidamt.Text = Format(0, "0.00")
+                    txtbalamt.Text = Format(0, "0.00")
+                    txttotvatamt.Text = Format(0, "0.00")
                     MsgBox("No Sale Records Found")
                 End If
             End If
@@ -453,7 +457,7 @@ Public Class SaleReport
                              + " FROM (SaleTableMain INNER JOIN SellerPartyMaster ON SaleTableMain.SellerPartyID = SellerPartyMaster.SellerPartyID) "
                         str = str + " INNER JOIN SaleTableDetail ON SaleTableMain.SaleID = SaleTableDetail.SaleID"
                         If cmbwholesaleid.Text = "All" And cmbcashmemoid.Text = "" Or (cmbwholesaleid.Text = "All" And cmbcashmemoid.Text <> "") Then
-                            str = str + " WHERE YNPermanent =-1"
+                            str = str + " WHERE SaleTableDetail.CompanyID=" + SqlId(txtofficeid.Text) + " and YNPermanent =-1"
                         ElseIf cmbwholesaleid.Text <> "All" And cmbcashmemoid.Text = "" Then
                             str = str + " WHERE SaleTableDetail.CompanyID=" + SqlId(txtofficeid.Text) + " and YNPermanent =-1 and SaleTableMain.SellerPartyID=" + SqlId(cmbwholesaleid.SelectedValue)
                         ElseIf cmbwholesaleid.Text <> "All" And cmbcashmemoid.Text <> "" Then
@@ -509,6 +513,7 @@ Public Class SaleReport
                     GenerateUniqueData()
 
                 Else
+                    txtunittotal.Text = Format(0, "0.00")
                     MsgBox("No Sale Records Found")
                 End If
             End If
