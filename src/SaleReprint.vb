@@ -201,8 +201,10 @@ Public Class SaleReprint
         ' The shrunk copy replaces the logo that PrintPage draws unscaled. Each Cancel thumbnails
         ' the current image again, so after the first time it stays 60 by 60.
         Dim bm1 As New Bitmap(pctcomplogo.Image)
-        bm1 = bm1.GetThumbnailImage(60, 60, Nothing, Nothing) ' invokes shrinking
-        pctcomplogo.Image = bm1
+        Dim oldlogo As Image = pctcomplogo.Image
+        pctcomplogo.Image = bm1.GetThumbnailImage(60, 60, Nothing, Nothing) ' invokes shrinking
+        bm1.Dispose()
+        oldlogo.Dispose()
     End Sub
     ''' <summary>
     ''' Returns 0 when both boxes have text and -1 otherwise. Both checks always run, so an empty
@@ -270,7 +272,7 @@ Public Class SaleReprint
                 Dim sgintotamt As Double = 0
                 Dim cgintotamt As Double = 0
                 Dim igintotamt As Double = 0
-                Dim discnt As Double = 0
+                Dim discnt As Double = Val(dtshow.Rows(0)("DiscountAmount").ToString)
                 Dim Grandtotal As Double = 0
                 For a As Integer = 0 To dtshow.Rows.Count - 1
                     slno = CDbl(slno) + 1
@@ -421,6 +423,7 @@ Public Class SaleReprint
 
             y = y + (prfont.Height + 6)
             Dim tempindex As Integer
+            prfont.Dispose()
             prfont = New Font("Arial", 16, FontStyle.Bold)
             cashheading = "TAX INVOICE"
             prsize = e.Graphics.MeasureString(cashheading, prfont)
@@ -434,6 +437,7 @@ Public Class SaleReprint
             e.Graphics.DrawImage(pctcomplogo.Image, x, y + 2)
             ' If this font isn't installed, the Font constructor substitutes a default family.
             ' That changes the name's width and the height added to y below.
+            prfont.Dispose()
             prfont = New Font("Adobe Devanagari", 34, FontStyle.Bold)
             PrintText = db.SelectData("Select CompanyName from CompanyMaster")
             cashheading = PrintText
@@ -441,18 +445,21 @@ Public Class SaleReprint
             e.Graphics.DrawString(cashheading, prfont, Brushes.Black, centerp, y, stringFormatcenter)
             y = y + (prfont.Height + 1)
 
+            prfont.Dispose()
             prfont = New Font("Times New Roman", 12, FontStyle.Bold)
             cashheading = "Manufactured By : All Kinds of Lifting Tackles Electrical & Manual"
             prsize = e.Graphics.MeasureString(cashheading, prfont)
             e.Graphics.DrawString(cashheading, prfont, Brushes.Black, centerp, y, stringFormatcenter)
             y = y + (prfont.Height + 5)
 
+            prfont.Dispose()
             prfont = New Font("Times New Roman", 12, FontStyle.Bold)
             cashheading = companyadd
             prsize = e.Graphics.MeasureString(cashheading, prfont)
             e.Graphics.DrawString(cashheading, prfont, Brushes.Black, centerp, y, stringFormatcenter)
             y = y + (prfont.Height + 5)
 
+            prfont.Dispose()
             prfont = New Font("Times New Roman", 12, FontStyle.Bold)
             cashheading = "Phone - " & companyph & ", Email : " & companyemail
             prsize = e.Graphics.MeasureString(cashheading, prfont)
@@ -461,6 +468,7 @@ Public Class SaleReprint
             ' With PageBounds.Left at 0, x is 50, so this rule runs from 15 to 820 − 34 = 786.
             e.Graphics.DrawLine(Pens.Gray, x - 35, y, e.MarginBounds.Right - 34, y)
 
+            prfont.Dispose()
             prfont = New Font("Times New Roman", 12, FontStyle.Bold)
             cashheading = "Invoice No. :"
             prsize = e.Graphics.MeasureString(cashheading, prfont)
@@ -561,6 +569,7 @@ Public Class SaleReprint
             prsize = e.Graphics.MeasureString(cashheading, prfont)
             e.Graphics.DrawString(cashheading, prfont, Brushes.Black, x - 23, y)
 
+            prfont.Dispose()
             prfont = New Font("Times New Roman", 10, FontStyle.Bold)
             ' DrawString breaks at vbNewLine, so the address and phone take two smaller lines at
             ' x+90 beside the STATE and CODE rows.
@@ -570,6 +579,7 @@ Public Class SaleReprint
             e.Graphics.DrawString(cashheading, prfont, Brushes.Black, x + 90, y)
 
 
+            prfont.Dispose()
             prfont = New Font("Times New Roman", 12, FontStyle.Bold)
             cashheading = "STATE"
             prsize = e.Graphics.MeasureString(cashheading, prfont)
@@ -599,6 +609,7 @@ Public Class SaleReprint
             ' Width is MarginBounds.Right − 50 = 770, so starting at 15 the box ends at 785, in
             ' step with the rules.
             e.Graphics.DrawRectangle(Pens.Black, x - 35, tempindex, e.MarginBounds.Right - 50, startingtableY - 80)
+            prfont.Dispose()
             prfont = New Font("Times New Roman", 10, FontStyle.Bold)
             cashheading = "SL."
             prsize = e.Graphics.MeasureString(cashheading, prfont)
@@ -608,6 +619,7 @@ Public Class SaleReprint
             e.Graphics.DrawString(cashheading, prfont, Brushes.Black, x + 410, y)
 
             y = y + (prfont.Height + 2)
+            prfont.Dispose()
             prfont = New Font("Times New Roman", 10, FontStyle.Bold)
             cashheading = "No."
             prsize = e.Graphics.MeasureString(cashheading, prfont)
@@ -631,6 +643,7 @@ Public Class SaleReprint
             e.Graphics.DrawLine(Pens.Gray, x - 35, y, e.MarginBounds.Right - 34, y)
             tempindex = y
             a = y
+            prfont.Dispose()
             prfont = New Font("Arial", 10, FontStyle.Regular)
             ' Page state lives in fields between PrintPage calls: recpointer is the next grid row,
             ' recfinished the rows drawn so far in this run, and norecords the rows on this page.
@@ -704,12 +717,10 @@ Public Class SaleReprint
                     startingtableY = y
                     e.Graphics.DrawRectangle(Pens.Black, x - 35, tempindex, e.MarginBounds.Right - 50, startingtableY + 165)
                     e.Graphics.DrawLine(Pens.Black, x - 12, tempindex, x - 12, y + 68)
-                    e.Graphics.DrawLine(Pens.Black, x + 260, tempindex, x + 260, y + 68)
-                    e.Graphics.DrawLine(Pens.Black, x + 324, tempindex, x + 324, y + 68)
-                    e.Graphics.DrawLine(Pens.Black, x + 396, tempindex, x + 396, y + 68)
-                    e.Graphics.DrawLine(Pens.Black, x + 482, tempindex, x + 482, y + 68)
-                    e.Graphics.DrawLine(Pens.Black, x + 597, tempindex, x + 597, y + 68)
-                    e.Graphics.DrawLine(Pens.Black, x + 666, tempindex, x + 666, y + 68)
+                    e.Graphics.DrawLine(Pens.Black, x + 400, tempindex, x + 400, y + 68)
+                    e.Graphics.DrawLine(Pens.Black, x + 472, tempindex, x + 472, y + 68)
+                    e.Graphics.DrawLine(Pens.Black, x + 532, tempindex, x + 532, y + 68)
+                    e.Graphics.DrawLine(Pens.Black, x + 628, tempindex, x + 628, y + 68)
 
                     e.Graphics.DrawString("Continued.....", prfont, Brushes.Black, x + 560, y + 300)
                     Exit While
@@ -725,6 +736,7 @@ Public Class SaleReprint
                     a = y + 70
                     Ammtble = a
                     e.Graphics.DrawLine(Pens.Gray, x - 34, a, e.MarginBounds.Right - 36, a)
+                    prfont.Dispose()
                     prfont = New Font("Times New Roman", 12, FontStyle.Bold)
                     cashheading = "Total Invoice Amount In Words :"
                     prsize = e.Graphics.MeasureString(cashheading, prfont)
@@ -739,6 +751,7 @@ Public Class SaleReprint
                     e.Graphics.DrawString(cashheading, prfont, Brushes.Black, x + 734, a, stringFormatright)
                     Ammtble = Ammtble + (prfont.Height + 2)
 
+                    prfont.Dispose()
                     prfont = New Font("Times New Roman", 10, FontStyle.Bold)
                     ' The words and the Total Invoice Amount figure both come from txtorderamt,
                     ' which holds the memo's GrandtotalAmount.
@@ -746,6 +759,7 @@ Public Class SaleReprint
                     prsize = e.Graphics.MeasureString(cashheading, prfont)
                     e.Graphics.DrawString(cashheading, prfont, Brushes.Black, x - 35, Ammtble)
 
+                    prfont.Dispose()
                     prfont = New Font("Times New Roman", 12, FontStyle.Bold)
                     If Val(txttotdiscamt.Text) > 0 Then
                         a = a + (prfont.Height + 2)
@@ -798,6 +812,7 @@ Public Class SaleReprint
                     bcode = db.SelectData("Select IFSC from BankDetails")
                     bbranch = db.SelectData("Select Branch from BankDetails")
 
+                    prfont.Dispose()
                     prfont = New Font("Times New Roman", 10, FontStyle.Bold)
                     cashheading = "Bank Name"
                     prsize = e.Graphics.MeasureString(cashheading, prfont)
@@ -866,8 +881,8 @@ Public Class SaleReprint
                     e.Graphics.DrawRectangle(Pens.Black, x - 35, tempindex, e.MarginBounds.Right - 50, startingtableY - 35)
                     ' The rule at x+400 sits left of the HSN heading. The rules at x+472, x+532
                     ' and x+628 sit just right of the right-aligned HSN, quantity and rate values,
-                    ' which end at x+470, x+530 and x+625. Continuation pages draw their own rules
-                    ' at other offsets, so moving a column means editing both sets and the
+                    ' which end at x+470, x+530 and x+625. Continuation pages draw these rules
+                    ' too, so moving a column means editing both sets and the
                     ' DrawString positions.
                     e.Graphics.DrawLine(Pens.Black, x - 12, tempindex, x - 12, y + 68)
                     e.Graphics.DrawLine(Pens.Black, x + 400, tempindex, x + 400, y + 68)
@@ -875,6 +890,7 @@ Public Class SaleReprint
                     e.Graphics.DrawLine(Pens.Black, x + 532, tempindex, x + 532, y + 68)
                     e.Graphics.DrawLine(Pens.Black, x + 628, tempindex, x + 628, y + 68)
                     a = a + (prfont.Height + 1)
+                    prfont.Dispose()
                     prfont = New Font("Times New Roman", 12, FontStyle.Bold)
                     ' PrintText still holds the company name read for the heading.
                     cashheading = "For : " & PrintText
@@ -885,6 +901,8 @@ Public Class SaleReprint
 
             End If
         End While
+        If prfont IsNot Nothing Then prfont.Dispose()
+        headfont.Dispose()
         ' Each page takes at least one row, so this page count stays below the row count while
         ' rows remain.
         RecordIndex += 1
