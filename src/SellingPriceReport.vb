@@ -89,7 +89,7 @@ Public Class SellingPriceReport
         End If
     End Sub
     Private Sub cmbproductid_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles cmbproductid.LostFocus
-        If cmbproductid.Text <> "" Then
+        If cmbproductid.Text <> "" AndAlso cmbproductid.SelectedValue IsNot Nothing Then
             Dim dt As DataTable, SQLstr As String
             SQLstr = "SELECT MainProductID, GroupID, ProductCompanyID, ProductID, ProductItemID"
             SQLstr = SQLstr + " From ProductMaster"
@@ -107,7 +107,7 @@ Public Class SellingPriceReport
     Private Sub cmbproductid_TextChanged(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles cmbproductid.KeyDown
         Select Case e.KeyCode
             Case Keys.Enter, Keys.Tab
-                If cmbproductid.Text <> "" Then
+                If cmbproductid.Text <> "" AndAlso cmbproductid.SelectedValue IsNot Nothing Then
                     Dim dt As DataTable, SQLstr As String
                     SQLstr = "SELECT MainProductID, GroupID, ProductCompanyID, ProductID, ProductItemID"
                     SQLstr = SQLstr + " From ProductMaster"
