@@ -117,7 +117,7 @@ Public Class UpdtReportgroup
     Private Sub DataGridView_CellClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView.CellClick
         ' Only a click on the Action column (index 4) copies the row's type into the radio
         ' buttons. Any other type text leaves them unchanged.
-        If DataGridView.CurrentRow.Cells(4).Selected Then 'clicked;
+        If DataGridView.CurrentRow IsNot Nothing AndAlso DataGridView.CurrentRow.Cells(4).Selected Then 'clicked;
             If DataGridView.CurrentRow.Cells(2).Value = "Reports General" Then
                 rdbtngeneral.Checked = True
             ElseIf DataGridView.CurrentRow.Cells(2).Value = "Reports Specific" Then
@@ -137,14 +137,15 @@ Public Class UpdtReportgroup
             End If
 
             ' If neither radio button is checked, nothing is written.
-            If reportType <> "" Then
+            If reportType <> "" AndAlso DataGridView.CurrentRow IsNot Nothing Then
                 db.SelectData("Update ReportNames set ReportType='" & reportType & "' where ReportID=" & CStr(DataGridView.CurrentRow.Cells(3).Value))
             End If
         Else
             MsgBox("You Do Not Have the Requisite Permission", MsgBoxStyle.Information, "Trader")
             btnclose_Click(Nothing, e)
+            Exit Sub
         End If
-        ' This runs on every path. It clears both radio buttons and reloads the grid.
+        ' This runs unless the form was closed above. It clears both radio buttons and reloads the grid.
         btncancel_Click(Nothing, e) 'refresh
     End Sub
 End Class
