@@ -43,13 +43,13 @@ Public Class clsDB
         Dim permis As Integer = 0
         Select Case whichpermission
             Case 1 'for new
-                permis = SelectData("Select Allow_Add from UserCntrlMaster where UserID =" & Usrid & " and Moduleid =" & moduleid)
+                permis = NumOrZero(SelectData("Select Allow_Add from UserCntrlMaster where UserID =" & Usrid & " and Moduleid =" & moduleid))
             Case 2 'for Update
-                permis = SelectData("Select Allow_Edit from UserCntrlMaster where UserID =" & Usrid & " and Moduleid =" & moduleid)
+                permis = NumOrZero(SelectData("Select Allow_Edit from UserCntrlMaster where UserID =" & Usrid & " and Moduleid =" & moduleid))
             Case 3 'for Delete
-                permis = SelectData("Select Allow_Delete from UserCntrlMaster where UserID =" & Usrid & " and Moduleid =" & moduleid)
+                permis = NumOrZero(SelectData("Select Allow_Delete from UserCntrlMaster where UserID =" & Usrid & " and Moduleid =" & moduleid))
             Case 4 'for View
-                permis = SelectData("Select Allow_View from UserCntrlMaster where UserID =" & Usrid & " and Moduleid =" & moduleid)
+                permis = NumOrZero(SelectData("Select Allow_View from UserCntrlMaster where UserID =" & Usrid & " and Moduleid =" & moduleid))
         End Select
 
         If (Usrid <> 1) Then
@@ -210,7 +210,7 @@ Public Class clsDB
                 End If
             Else
                 'here get the openning of previous day
-                backrec = "SELECT CashinHand FROM DailyCashEntryMain INNER JOIN (SELECT Max(CashDate) AS MaxOfCashDate FROM DailyCashEntryMain) as qry"
+                backrec = "SELECT CashinHand FROM DailyCashEntryMain INNER JOIN (SELECT Max(CashDate) AS MaxOfCashDate FROM DailyCashEntryMain WHERE CompanyID =" & compid & ") as qry"
                 backrec = backrec & " ON DailyCashEntryMain.CashDate = qry.MaxOfCashDate where CompanyID =" & compid
                 crntrec = SelectData(backrec)
                 If crntrec = "" Then
@@ -250,7 +250,7 @@ Public Class clsDB
                 End If
             Else
                 'here get the closing of previous day
-                backrec = "SELECT CashinHand FROM DailyCashEntryMain INNER JOIN (SELECT Max(CashDate) AS MaxOfCashDate FROM DailyCashEntryMain) as qry"
+                backrec = "SELECT CashinHand FROM DailyCashEntryMain INNER JOIN (SELECT Max(CashDate) AS MaxOfCashDate FROM DailyCashEntryMain WHERE CompanyID =" & compid & ") as qry"
                 backrec = backrec & " ON DailyCashEntryMain.CashDate = qry.MaxOfCashDate where CompanyID =" & compid
                 crntrec = SelectData(backrec)
                 If crntrec = "" Then
@@ -774,6 +774,7 @@ Public Class clsDB
             conn.Close()
             errorflag = 0
         Catch ex As Exception
+            conn.Close()
             MessageBox.Show("Exception : " & ex.Message, "")
             errorflag = -1
         End Try
@@ -797,6 +798,7 @@ Public Class clsDB
             conn.Close()
             errorflag = 0
         Catch ex As Exception
+            conn.Close()
             MessageBox.Show("Exception : " & ex.Message, "")
             errorflag = -1
         End Try
@@ -818,6 +820,7 @@ Public Class clsDB
             End While
             conn.Close()
         Catch ex As Exception
+            conn.Close()
             MessageBox.Show("Exception : " & ex.Message, "Trader")
             id = ""
         End Try
@@ -831,6 +834,11 @@ Public Class clsDB
             Return parsed
         End If
         Return value
+    End Function
+
+    Private Function NumOrZero(ByVal value As String) As Double
+        If value = "" Then Return 0
+        Return CDbl(value)
     End Function
 
     Function getProdShow(ByVal grpid As Integer, ByVal prodid As Integer, ByVal itmid As Integer, ByVal Prdtyp As Integer, ByVal forwhat As Integer) As String
@@ -856,7 +864,7 @@ Public Class clsDB
     End Function
     Function GetModuleid(ByVal RepType As String)
         Dim ModID As Integer
-        ModID = SelectDataParams("Select ModuleId from ModuleMaster where ModuleName = ?", RepType)
+        ModID = NumOrZero(SelectDataParams("Select ModuleId from ModuleMaster where ModuleName = ?", RepType))
         Return ModID
     End Function
 
@@ -890,7 +898,7 @@ Public Class clsDB
 
     Function getBillnumber(ByVal findwhat As Integer)
         Dim prefixes As Integer
-        prefixes = SelectData("Select BillNumber from BillMaster where ForWhat =" & findwhat)
+        prefixes = NumOrZero(SelectData("Select BillNumber from BillMaster where ForWhat =" & findwhat))
         Return prefixes
     End Function
 
@@ -918,7 +926,7 @@ Public Class clsDB
     End Function
     Function getvatperc(ByVal vatid As Integer)
         Dim vat As Double
-        vat = SelectData("Select VatPerc from VatMaster where VatId=" & vatid)
+        vat = NumOrZero(SelectData("Select VatPerc from VatMaster where VatId=" & vatid))
         Return vat
     End Function
 
@@ -972,7 +980,7 @@ Public Class clsDB
         Dim benchqry As String
         benchqry = "Select BenchMark"
         benchqry = benchqry & " from ProductMaster where GroupID =" & grpid & " and ProductCompanyID=" & compid & " and ProductID=" & prodid & " and ProductItemID=" & proditmid
-        benchmrk = SelectData(benchqry)
+        benchmrk = NumOrZero(SelectData(benchqry))
         Return benchmrk
     End Function
 
@@ -1051,6 +1059,7 @@ Public Class clsDB
             End While
             conn.Close()
         Catch ex As Exception
+            conn.Close()
             MessageBox.Show("Exception : " & ex.Message, "Trader")
             id = ""
         End Try
