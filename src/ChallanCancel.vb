@@ -110,7 +110,7 @@ Public Class ChallanCancel
     ''' are doubled to keep the SQL literal intact.
     ''' </summary>
     Private Sub cmbpartyid_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbpartyid.LostFocus
-        If cmbpartyid.Text <> "" And db.SelectData("Select count(SellerPartyID) from SellerPartyMaster where Partyname ='" & cmbpartyid.Text.Replace("'", "''") & "'") > 0 Then
+        If cmbpartyid.Text <> "" And db.SelectData("Select count(SellerPartyID) from SellerPartyMaster where Partyname ='" & cmbpartyid.Text.Replace("'", "''") & "' and Companyid=" & txtofficeid.Text) > 0 Then
             Dim dt As DataTable = cmn.load_datatable("Select * from SellerPartyMaster where Partyname ='" & cmbpartyid.Text.Replace("'", "''") & "' and Companyid=" & txtofficeid.Text)
             cmbpartyid.SelectedValue = dt.Rows(0).Item("SellerPartyID")
             txtpartyaddress.Text = dt.Rows(0).Item("PartyAddress").ToString()

@@ -47,7 +47,7 @@ Partial Public Class ChallanEntryCreate
         Dim taxdt As DataTable
 
         newparty = 0
-        If cmbpartyid.Text <> "" And db.SelectData("Select count(SellerPartyID) from SellerPartyMaster where Partyname ='" & Replace(cmbpartyid.Text, "'", "''") & "'") > 0 Then
+        If cmbpartyid.Text <> "" And db.SelectData("Select count(SellerPartyID) from SellerPartyMaster where Partyname ='" & Replace(cmbpartyid.Text, "'", "''") & "' and Companyid=" & txtofficeid.Text) > 0 Then
             Dim str As String
             str = "Select * from SellerPartyMaster where Partyname ='" & Replace(cmbpartyid.Text, "'", "''") & "' and Companyid=" & txtofficeid.Text
             Dim dt1 As DataTable
@@ -321,7 +321,7 @@ Partial Public Class ChallanEntryCreate
         ModifyID = 0
         newRRid = 0
         Try
-            If db.SelectData("Select count(*) from SellerPartyMaster where Partyname ='" & Replace(cmbpartyid.Text, "'", "''") & "'") > 0 Then
+            If db.SelectData("Select count(*) from SellerPartyMaster where Partyname ='" & Replace(cmbpartyid.Text, "'", "''") & "' and Companyid=" & txtofficeid.Text) > 0 Then
                 retval = db.updtsellerparty(cmbpartyid.SelectedValue, cmbpartyid.Text, txtpartyaddress.Text, txtcontactno.Text, txtgstno.Text, cmbstate.Text, txtstatecode.Text)
                 ModifyID = cmbpartyid.SelectedValue
             Else

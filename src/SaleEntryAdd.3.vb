@@ -311,7 +311,7 @@ Partial Public Class SaleEntryAdd
     Private Sub cmbpartyid_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles cmbpartyid.LostFocus
         ' A name that is not in the party master marks the entry as a new party. clearall resets
         ' the flag to 0.
-        If cmbpartyid.Text <> "" And db.SelectData("Select count(SellerPartyID) from SellerPartyMaster where Partyname ='" & Replace(cmbpartyid.Text, "'", "''") & "'") > 0 Then
+        If cmbpartyid.Text <> "" And db.SelectData("Select count(SellerPartyID) from SellerPartyMaster where Partyname ='" & Replace(cmbpartyid.Text, "'", "''") & "' and Companyid=" & txtofficeid.Text) > 0 Then
             Dim dtParty As DataTable
             dtParty = cmn.load_datatable("Select * from SellerPartyMaster where Partyname ='" & Replace(cmbpartyid.Text, "'", "''") & "' and Companyid=" & txtofficeid.Text)
             cmbpartyid.SelectedValue = dtParty.Rows(0)("SellerPartyID")

@@ -176,7 +176,7 @@ Partial Public Class SaleEntryAdd
         Try
 
             ' Quotes are doubled so a name such as O'Neil does not break the SQL string.
-            If db.SelectData("Select count(*) from SellerPartyMaster where Partyname ='" & Replace(cmbpartyid.Text, "'", "''") & "'") > 0 Then
+            If db.SelectData("Select count(*) from SellerPartyMaster where Partyname ='" & Replace(cmbpartyid.Text, "'", "''") & "' and Companyid=" & txtofficeid.Text) > 0 Then
                 J = db.updtsellerparty(cmbpartyid.SelectedValue, cmbpartyid.Text, txtpartyaddress.Text, txtcontactno.Text, txtgstno.Text, cmbstate.Text, txtstatecode.Text)
                 UpdtedPartyid = cmbpartyid.SelectedValue
             Else
