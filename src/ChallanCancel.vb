@@ -311,6 +311,7 @@ Public Class ChallanCancel
                 ' btnshow_Click, which filled the grid above whether or not Show was pressed.
                 For j As Integer = 0 To DataGridView.Rows.Count - 1
                     cnfirmmainid = insrtstock(txtofficeid.Text, DataGridView.Rows(j).Cells(12).Value, DataGridView.Rows(j).Cells(3).Value, DataGridView.Rows(j).Cells(4).Value, DataGridView.Rows(j).Cells(5).Value, DataGridView.Rows(j).Cells(6).Value, FormatDateTime(Now, DateFormat.ShortDate), DataGridView.Rows(j).Cells(2).Value)
+                    If cnfirmmainid <> 0 Then Exit For
                 Next
                 If cnfirmmainid = 0 Then
                     ' Detail rows go first, before the main row they join to.
