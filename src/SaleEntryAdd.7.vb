@@ -36,6 +36,7 @@ Partial Public Class SaleEntryAdd
             ' Rows whose cell 1 is red are deleted lines: not repriced and left out of the total.
             If DataGridView.Rows(k).Cells(1).Style.BackColor <> Color.Red Then
                 Dim GSTTot As Double = Val(DataGridView.Rows(k).Cells(14).Value) + Val(DataGridView.Rows(k).Cells(16).Value)
+                If Val(DataGridView.Rows(k).Cells(19).Value) <> 0 Then GSTTot = Val(DataGridView.Rows(k).Cells(19).Value)
                 Dim unitprice, SGSTAmount, CGSTAmount, IGSTAmount As Double
                 DataGridView.Rows(k).Cells(23).Value = Val(DataGridView.Rows(k).Cells(4).Value) - Val(DataGridView.Rows(k).Cells(4).Value) * GSTTot / (100 + GSTTot)
                 unitprice = Math.Round(Val(DataGridView.Rows(k).Cells(3).Value) * Val(DataGridView.Rows(k).Cells(23).Value), 3)
