@@ -208,7 +208,7 @@ Public Class ChallanReport
                         str = str & " ORDER BY ChallanTableMain.ChallanID, ChallanNumb, ChallanDate, PartyName;"
                     Else
 
-                        str = "SELECT ChallanTableMain.ChallanID, ChallanNumb, format(ChallanDate,""dd/MM/yyyy"") as ChallanDate1, PartyName, TotalSaleAmount, DiscountAmount,  " _
+                        str = "SELECT DISTINCT ChallanTableMain.ChallanID, ChallanNumb, ChallanDate, format(ChallanDate,""dd/MM/yyyy"") as ChallanDate1, PartyName, TotalSaleAmount, DiscountAmount,  " _
                             & " OfferDiscountAmount, BillVatAmount, GrandtotalAmount, PaidAmount, BalanceAmount"
                         str = str & " FROM (ChallanTableMain INNER JOIN SellerPartyMaster ON ChallanTableMain.SellerPartyID = SellerPartyMaster.SellerPartyID) INNER JOIN ChallanTableDetail ON ChallanTableMain.ChallanID = ChallanTableDetail.ChallanID"
                         str = str & " WHERE ChallanTableDetail.CompanyID=" & txtofficeid.Text & " and YNPermanent =-1" _
@@ -219,13 +219,13 @@ Public Class ChallanReport
 
                 If rdbtnall.Checked = True And rdbtnparticularuser.Checked = True Then
                     If CInt(txtUsrId.Text) = 1 Then
-                        str = "SELECT ChallanTableMain.ChallanID, ChallanNumb, format(ChallanDate,""dd/MM/yyyy"") as ChallanDate1, PartyName, TotalSaleAmount, DiscountAmount,  " _
+                        str = "SELECT DISTINCT ChallanTableMain.ChallanID, ChallanNumb, ChallanDate, format(ChallanDate,""dd/MM/yyyy"") as ChallanDate1, PartyName, TotalSaleAmount, DiscountAmount,  " _
                         & " OfferDiscountAmount, BillVatAmount, GrandtotalAmount, PaidAmount, BalanceAmount"
                         str = str & " FROM ChallanTableMain INNER JOIN SellerPartyMaster ON ChallanTableMain.SellerPartyID = SellerPartyMaster.SellerPartyID"
                         str = str & " Where (ChallanDate >=#" & stdate & "# and ChallanDate <=#" & endate & "#) and CreatedBy =" & cmbuserid.SelectedValue
                         str = str & " ORDER BY ChallanTableMain.ChallanID, ChallanNumb, ChallanDate, PartyName;"
                     Else
-                        str = "SELECT ChallanTableMain.ChallanID, ChallanNumb, format(ChallanDate,""dd/MM/yyyy"") as ChallanDate1, PartyName, TotalSaleAmount, DiscountAmount,  " _
+                        str = "SELECT DISTINCT ChallanTableMain.ChallanID, ChallanNumb, ChallanDate, format(ChallanDate,""dd/MM/yyyy"") as ChallanDate1, PartyName, TotalSaleAmount, DiscountAmount,  " _
                             & " OfferDiscountAmount, BillVatAmount, GrandtotalAmount, PaidAmount, BalanceAmount"
                         str = str & " FROM (ChallanTableMain INNER JOIN SellerPartyMaster ON ChallanTableMain.SellerPartyID = SellerPartyMaster.SellerPartyID) INNER JOIN ChallanTableDetail ON ChallanTableMain.ChallanID = ChallanTableDetail.ChallanID"
                         str = str & " Where ChallanTableDetail.CompanyID=" & txtofficeid.Text & " and YNPermanent =-1" _
@@ -247,11 +247,11 @@ Public Class ChallanReport
                             str = str & " WHERE ChallanTableMain.ChallanID=" & cmbcashmemoid.SelectedValue
                         End If
                     Else
-                        str = "SELECT ChallanTableMain.ChallanID, ChallanNumb, format(ChallanDate,""dd/MM/yyyy"") as ChallanDate1, PartyName, TotalSaleAmount, DiscountAmount,  " _
+                        str = "SELECT DISTINCT ChallanTableMain.ChallanID, ChallanNumb, ChallanDate, format(ChallanDate,""dd/MM/yyyy"") as ChallanDate1, PartyName, TotalSaleAmount, DiscountAmount,  " _
                            & " OfferDiscountAmount, BillVatAmount, GrandtotalAmount, PaidAmount, BalanceAmount"
                         str = str & " FROM (ChallanTableMain INNER JOIN SellerPartyMaster ON ChallanTableMain.SellerPartyID = SellerPartyMaster.SellerPartyID) INNER JOIN ChallanTableDetail ON ChallanTableMain.ChallanID = ChallanTableDetail.ChallanID"
                         If cmbwholesaleid.Text = "All" And cmbcashmemoid.Text = "" Or cmbwholesaleid.Text = "All" And cmbcashmemoid.Text <> "" Then
-                            str = str & " WHERE YNPermanent =-1 "
+                            str = str & " WHERE ChallanTableDetail.CompanyID=" & txtofficeid.Text & " and YNPermanent =-1 "
                         ElseIf cmbwholesaleid.Text <> "All" And cmbcashmemoid.Text = "" Then
                             str = str & " WHERE ChallanTableDetail.CompanyID=" & txtofficeid.Text & " and YNPermanent =-1" _
                                 & " and ChallanTableMain.SellerPartyID=" & cmbwholesaleid.SelectedValue
@@ -279,7 +279,7 @@ Public Class ChallanReport
                                 & " and CreatedBy =" & cmbuserid.SelectedValue
                         End If
                     Else
-                        str = "SELECT ChallanTableMain.ChallanID, ChallanNumb, format(ChallanDate,""dd/MM/yyyy"") as ChallanDate1, PartyName, TotalSaleAmount, DiscountAmount,  " _
+                        str = "SELECT DISTINCT ChallanTableMain.ChallanID, ChallanNumb, ChallanDate, format(ChallanDate,""dd/MM/yyyy"") as ChallanDate1, PartyName, TotalSaleAmount, DiscountAmount,  " _
                                 & " OfferDiscountAmount, BillVatAmount, GrandtotalAmount, PaidAmount, BalanceAmount, ChallanTableDetail.CompanyID"
                         str = str & " FROM (ChallanTableMain INNER JOIN SellerPartyMaster ON ChallanTableMain.SellerPartyID = SellerPartyMaster.SellerPartyID) INNER JOIN ChallanTableDetail ON ChallanTableMain.ChallanID = ChallanTableDetail.ChallanID"
                         If cmbwholesaleid.Text = "All" And cmbcashmemoid.Text = "" Then
@@ -336,6 +336,10 @@ Public Class ChallanReport
                     txtbalamt.Text = Format(Val(totbamt), "0.00")
                     txttotvatamt.Text = Format(Val(totvatamt), "0.00")
                 Else
+                    txttotamt.Text = Format(0, "0.00")
+                    txtpaidamt.Text = Format(0, "0.00")
+                    txtbalamt.Text = Format(0, "0.00")
+                    txttotvatamt.Text = Format(0, "0.00")
                     MsgBox("No Sale Records Found")
                 End If
             End If
@@ -407,7 +411,7 @@ Public Class ChallanReport
                         str = str & " FROM (ChallanTableMain INNER JOIN SellerPartyMaster ON ChallanTableMain.SellerPartyID = SellerPartyMaster.SellerPartyID) " _
                         & " INNER JOIN ChallanTableDetail ON ChallanTableMain.ChallanID = ChallanTableDetail.ChallanID"
                         If cmbwholesaleid.Text = "All" And cmbcashmemoid.Text = "" Or cmbwholesaleid.Text = "All" And cmbcashmemoid.Text <> "" Then
-                            str = str & " WHERE YNPermanent =-1"
+                            str = str & " WHERE ChallanTableDetail.CompanyID=" & txtofficeid.Text & " and YNPermanent =-1"
                         ElseIf cmbwholesaleid.Text <> "All" And cmbcashmemoid.Text = "" Then
                             str = str & " WHERE ChallanTableDetail.CompanyID=" & txtofficeid.Text & " and YNPermanent =-1" _
                                 & " and ChallanTableMain.SellerPartyID=" & cmbwholesaleid.SelectedValue
@@ -479,6 +483,7 @@ Public Class ChallanReport
                     txtunittotal.Text = Format(Val(vatamt), "0.00")
                     GenerateUniqueData()
                 Else
+                    txtunittotal.Text = Format(0, "0.00")
                     MsgBox("No Sale Records Found")
                 End If
             End If
