@@ -382,6 +382,9 @@ Public Class SaleEntryCanceled
                 End If
             End If
         Catch ex As Exception
+            If chkst = 0 AndAlso trID = 0 AndAlso stid > 0 Then
+                db.SelectData("Delete from StockMain Where StockID=" & stid)
+            End If
             trID = -1
         End Try
         Return trID
