@@ -106,6 +106,11 @@ Public Class EntryFormsATests
     <Fact>
     Public Sub DamageOfProductWithoutStockIsRefused()
         Dim f = TestUtil.Open(Of DamageItemAdd)()
+        TestUtil.PickFromList(f.cmbgodownid, "Main Godown") : TestUtil.Type(f.cmbgodownid, vbCr)
+        TestUtil.Type(f.cmbprodname, "Sugar" & vbCr) ' not in the list
+        f.txtquanity.Text = "3"
+        f.btnadd.PerformClick()
+        Assert.Contains("Product has to be taken from List", TestUtil.Boxes)
         DamageLine(f, "Salt - 1kg", "3")
         Assert.Contains("Initial Stock Not Inserted. Cannot Add this product for Damage", TestUtil.Boxes)
         Assert.Equal(0, f.DataGridView.Rows.Count)

@@ -73,6 +73,47 @@ Public Class EntryFormsBTests
         Assert.True(pages >= 2) ' the original and the duplicate copy
     End Sub
 
+    ' One line prints the original and the duplicate with no blank page between; 40 lines take two
+    ' pages a copy, the original's second page carrying on from line 32.
+    <Fact>
+    Public Sub SaleAdd_BillPrintsEachCopyWhole()
+        Dim f = TestUtil.Open(Of SaleEntryAdd)()
+        f.cmbpartyid.Text = "RAMESH TRADERS"
+        Leave(f.cmbpartyid)
+        f.txtpartyaddress.Text = "Park Street"
+        SaleLine(f, Soap, "118", "2")
+        f.txtamountpaid.Text = "236"
+        Dim pages As Integer = 0, drawn As Boolean = False
+        AddHandler f.Pdcreport.EndPrint, Sub() drawn = True
+        AddHandler f.Pdcreport.PrintPage, Sub() If Not drawn Then pages += 1
+        TestUtil.Answer(DialogResult.OK, DialogResult.OK)
+        f.btnsubmit.PerformClick()
+        Assert.Equal(2, pages)
+        f.PrintSalegrid.Rows.Clear()
+        For i = 1 To 40
+            f.PrintSalegrid.Rows.Add(i, "SOAP BAR", "3401", "1", "100", "100", "9", "9", "9", "9", "118")
+        Next
+        pages = 0 : drawn = False
+        f.Pdcreport.PrintController = New Drawing.Printing.PreviewPrintController()
+        f.Pdcreport.Print()
+        Assert.Equal(4, pages)
+    End Sub
+
+    ' An IGST line: the tax is taken out of the MRP by the IGST percent, not added on top of it.
+    <Fact>
+    Public Sub SaleAdd_IGSTLine_TotalIsTheMrpTimesQuantity()
+        Dim f = TestUtil.Open(Of SaleEntryAdd)()
+        TestUtil.Type(f.cmbgodownid, vbCr)
+        TestUtil.Type(f.cmbprodname, Soap & vbCr)
+        f.cmbigstid.Text = "18"
+        Leave(f.cmbigstid)
+        f.txtmrp.Text = "118"
+        f.txtqty.Text = "2"
+        Key(f.txtqty, Keys.Enter)
+        Assert.Equal("236|36", f.DataGridView.Rows(0).Cells(5).Value & "|" & f.DataGridView.Rows(0).Cells(20).Value)
+        Assert.Equal("236.00", f.txtsaletotalvalue.Text)
+    End Sub
+
     ' A sale of SOAP 2 and OIL 3 (payable 551) with the amount paid given; the bill print is cancelled.
     Private Shared Sub Sale(ByVal paid As String)
         Dim f = SaleForm()

@@ -165,6 +165,23 @@ Public Class MastersReportsTests
         Assert.Equal({"Select Party"}, TestUtil.Boxes)
     End Sub
 
+    ' A login other than 1 sees each memo once, whatever its lines, and an empty range clears the totals.
+    <Fact>
+    Public Sub SaleReportForAnotherLoginShowsEachMemoOnce()
+        Entries()
+        db.insrtUsr(2, "clerk", "clerk", "Clerk", -1, 1)
+        db.UsrCrtlEntr(100, 2, 19, -1, -1, -1, -1)
+        Dim f As New SaleReport With {.PassedText = "2", .PassedcompText = "1"}
+        f.Show()
+        Range(f.dtfromdate, f.dttodate, 10, 25)
+        f.btnshow.PerformClick()
+        Assert.Equal({"1|SL/1|1416.00", "2|SL/2|590.00"}, Cells(f.SummaryGrid, 0, 3, 9))
+        Assert.Equal("2006.00", f.txttotamt.Text)
+        Range(f.dtfromdate, f.dttodate, 1, 5)
+        f.btnshow.PerformClick()
+        Assert.Equal("0.00", f.txttotamt.Text)
+    End Sub
+
     <Fact>
     Public Sub CostPriceReportListsPurchasePricesByDateAndProduct()
         Entries()
@@ -175,6 +192,9 @@ Public Class MastersReportsTests
         f.rdbtnparticular.Checked = True
         Type(f.cmbproductid, "")
         f.btnshow.PerformClick()
+        Type(f.cmbproductid, "NO SUCH") ' not in the list: left as it is
+        Raise(f.cmbproductid, "OnLostFocus", EventArgs.Empty)
+        Raise(f.cmbproductid, "OnKeyDown", New KeyEventArgs(Keys.Enter))
         Type(f.cmbproductid, "FAN - BAJAJ - TABLE - 16 INCH")
         Raise(f.cmbproductid, "OnLostFocus", EventArgs.Empty)
         f.btnshow.PerformClick()
@@ -192,6 +212,9 @@ Public Class MastersReportsTests
         f.rdbtnparticular.Checked = True
         Type(f.cmbproductid, "")
         f.btnshow.PerformClick()
+        Type(f.cmbproductid, "NO SUCH") ' not in the list: left as it is
+        Raise(f.cmbproductid, "OnLostFocus", EventArgs.Empty)
+        Raise(f.cmbproductid, "OnKeyDown", New KeyEventArgs(Keys.Enter))
         Type(f.cmbproductid, "FAN - USHA - CEILING - 48 INCH")
         Raise(f.cmbproductid, "OnLostFocus", EventArgs.Empty)
         f.btnshow.PerformClick()
@@ -243,13 +266,14 @@ Public Class MastersReportsTests
     <Fact>
     Public Sub SaleReprintShowsTheSaleAgainAndPrintsItToPreview()
         Entries()
+        db.SelectDataParams("Update SaleTableMain set DiscountAmount=? where SaleID=1", 16)
         Dim f As SaleReprint = TestUtil.Open(Of SaleReprint)()
         f.btnshow.PerformClick()
         Type(f.cmbpartyid, "Ram Stores")
         Raise(f.cmbpartyid, "OnLostFocus", EventArgs.Empty)
         f.btnshow.PerformClick()
         Assert.Equal({"1|CEILING 48 INCH|2|500|1000|8414", "2|TABLE 16 INCH|1|200|200|8414"}, Cells(f.PrintINVGrid, 0, 1, 4, 5, 6, 15))
-        Assert.Equal({"1416", "1200", "108", "108"}, {f.txtorderamt.Text, f.txtbillvall.Text, f.txttotsgstamt.Text, f.txttotcgstamt.Text})
+        Assert.Equal({"1416", "1200", "108", "108", "16"}, {f.txtorderamt.Text, f.txtbillvall.Text, f.txttotsgstamt.Text, f.txttotcgstamt.Text, f.txttotdiscamt.Text})
         Assert.NotEqual(0, PrintToPreview(f.btnPrint, f.Pdcreport))
         Assert.Equal({"Cash Memo Cannot be blank", "DialogForm", "PrintPreviewDialog"}, TestUtil.Boxes.Take(3))
     End Sub
