@@ -157,8 +157,6 @@ Public Class ReportsBTests
     End Sub
 
     ' The permission comes through each report's ReportNames row: a user who may view "Reports
-    ' General" (19) but not "Reports Specific" (20) gets only the general ones.
-    ' The permission comes through each report's ReportNames row: a user who may view "Reports
     ' General" (19) but not "Reports Specific" (20) gets only the general ones. (A LockTable row keeps
     ' the MainFrm that a refused report brings back from starting the demo period.)
     <Fact>
