@@ -85,9 +85,9 @@ Public Class clsComn
     Public Sub AutoCode(ByVal txt As TextBox, ByVal fld As String, ByVal tbl As String, ByVal cond As String)
         Try
             sql = "select max(" & fld & ") from " & tbl & " " & cond
-            Dim command As OleDbDataAdapter = New OleDbDataAdapter(sql, Conn)
+            Dim da As OleDbDataAdapter = New OleDbDataAdapter(sql, Conn)
             dt.Clear()
-            command.Fill(dt)
+            da.Fill(dt)
             If dt.Rows.Count > 0 AndAlso Not dt.Rows(0).IsNull(0) Then
                 txt.Tag = dt.Rows(0)(0)
                 txt.Tag = Val(txt.Tag) + 1

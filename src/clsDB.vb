@@ -7,13 +7,13 @@ Public Class clsDB
     Dim dr As OleDbDataReader
     Dim da As New OleDbDataAdapter
     Dim ds As New DataSet
-    Dim con As New clsComn
+    Dim cmn As New clsComn
 
     Function GetConnection() As String
-        Return con.Conn()
+        Return cmn.Conn()
     End Function
     Function GetIMP_EXP_Connection() As String
-        Return con.Connect()
+        Return cmn.Connect()
     End Function
 
     Sub MastDel(ByVal tbl As String, ByVal cond As String)
