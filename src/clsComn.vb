@@ -147,9 +147,7 @@ Public Class clsComn
 
             sql = "select " & fld & " from " & tbl & " " & cond
 
-            Dim con As String = Conn()
-
-            Dim con1 As New OleDbConnection(con)
+            Dim con1 As New OleDbConnection(Conn())
             Dim ds As New DataSet
             Dim Da As New OleDbDataAdapter(sql, con1)
             Da.Fill(ds, tbl)
@@ -173,9 +171,7 @@ Public Class clsComn
 
             sql = "select " & fld & " from " & tbl & " " & cond
 
-            Dim con As String = Conn()
-
-            Dim con1 As New OleDbConnection(con)
+            Dim con1 As New OleDbConnection(Conn())
             Dim ds As New DataSet
             Dim Da As New OleDbDataAdapter(sql, con1)
 
@@ -278,10 +274,10 @@ Public Class clsComn
 
 #Region "Number Only Allow..."
     Function onlynumber(ByVal frm As System.Windows.Forms.Form, ByVal tx As System.Windows.Forms.TextBox, ByVal pstrchar As String) As Boolean
-        If (Convert.ToString(pstrchar) = "." And InStr(tx.Text, ".")) Then
+        If (pstrchar = "." And InStr(tx.Text, ".")) Then
             Return True
         End If
-        onlynumber = (Convert.ToString(pstrchar) <> ".") And (pstrchar <> Chr(8)) _
+        onlynumber = (pstrchar <> ".") And (pstrchar <> vbBack) _
                          AndAlso CBool(IIf(IsNumeric(pstrchar), False, True))
     End Function
 
@@ -308,8 +304,7 @@ Public Class clsComn
         Dim Connection As OleDbConnection
         Connection = New OleDbConnection(connobj.GetConnection)
         Dim data As New DataTable
-        Dim str As String = sql
-        dataAdapter = New OleDbDataAdapter(str, Connection)
+        dataAdapter = New OleDbDataAdapter(sql, Connection)
         cmb.DataSource = Nothing
 
         Try
@@ -332,8 +327,7 @@ Public Class clsComn
         Dim Connection As OleDbConnection
         Connection = New OleDbConnection(connobj.GetConnection)
         Dim data As New DataTable
-        Dim str As String = sql
-        dataAdapter = New OleDbDataAdapter(str, Connection)
+        dataAdapter = New OleDbDataAdapter(sql, Connection)
         cmb.DataSource = Nothing
 
         Try
@@ -362,13 +356,12 @@ Public Class clsComn
         Dim Conn As OleDbConnection
         Conn = New OleDbConnection(connobj.GetConnection)
         Dim data As New DataTable
-        Dim str As String = sql
-        DataA = New OleDbDataAdapter(str, Conn)
+        DataA = New OleDbDataAdapter(sql, Conn)
         Try
             data.Clear()
             DataA.Fill(data)
         Catch ex As Exception
-            MsgBox(ex.Message.ToString)
+            MsgBox(ex.Message)
         End Try
         Return data
     End Function
@@ -383,7 +376,7 @@ Public Class clsComn
         Try
             DataA.Fill(data)
         Catch ex As Exception
-            MsgBox(ex.Message.ToString)
+            MsgBox(ex.Message)
         End Try
         Return data
     End Function
@@ -394,13 +387,12 @@ Public Class clsComn
         Dim Conn As OleDbConnection
         Conn = New OleDbConnection(connobj.GetIMP_EXP_Connection)
         Dim data As New DataTable
-        Dim str As String = sql
-        DataA = New OleDbDataAdapter(str, Conn)
+        DataA = New OleDbDataAdapter(sql, Conn)
         Try
             data.Clear()
             DataA.Fill(data)
         Catch ex As Exception
-            MsgBox(ex.Message.ToString)
+            MsgBox(ex.Message)
         End Try
         Return data
     End Function

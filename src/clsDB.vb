@@ -784,7 +784,7 @@ Public Class clsDB
 
     Private Sub AddParameters(ByVal command As OleDbCommand, ByVal values() As Object)
         For Each value As Object In values
-            command.Parameters.AddWithValue("?", If(value, CObj(String.Empty)))
+            command.Parameters.AddWithValue("?", If(value, String.Empty))
         Next
     End Sub
 
