@@ -80,7 +80,7 @@ Public Class ChallanReprintGST
         End Set
     End Property
 
-    Private Sub SaleReprint_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub ChallanReprintGST_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' The reset handler does not read sender, so Nothing can be passed here.
         btnreset_Click(Nothing, e)
         cmbchallnid.Focus()

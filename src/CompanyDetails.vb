@@ -98,7 +98,7 @@ Public Class CompanyDetails
     ''' This is wired to CellClick, so one click is enough. Only a click in column 13, the image
     ''' column, offers an edit.
     ''' </summary>
-    Private Sub DataGridView_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView.CellClick
+    Private Sub DataGridView_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView.CellClick
         If DataGridView.CurrentRow.Cells(13).Selected = True Then
             If MsgBox("Do you want to Edit this record", MsgBoxStyle.YesNo, "Trader") = MsgBoxResult.Yes Then
                 ' Mode 2 makes verify skip the company limit and sends submit down the update

@@ -259,10 +259,9 @@ Public Class CostPriceReport
     End Sub
 
     ''' <summary>
-    ''' Despite its name, this handles KeyDown. Tab or Enter does the same id lookup as LostFocus,
-    ''' then moves focus to Show.
+    ''' Tab or Enter does the same id lookup as LostFocus, then moves focus to Show.
     ''' </summary>
-    Private Sub cmbproductid_TextChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cmbproductid.KeyDown
+    Private Sub cmbproductid_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cmbproductid.KeyDown
         Select Case e.KeyCode
             Case Keys.Tab, Keys.Enter
 

@@ -104,7 +104,7 @@ Public Class SellingPriceReport
             txtprodmainid.Text = dt.Rows(0).Item("MainProductID").ToString()
         End If
     End Sub
-    Private Sub cmbproductid_TextChanged(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles cmbproductid.KeyDown
+    Private Sub cmbproductid_KeyDown(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles cmbproductid.KeyDown
         Select Case e.KeyCode
             Case Keys.Enter, Keys.Tab
                 If cmbproductid.Text <> "" AndAlso cmbproductid.SelectedValue IsNot Nothing Then
