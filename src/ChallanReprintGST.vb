@@ -269,16 +269,16 @@ Public Class ChallanReprintGST
         Dim f As Font
         Dim sizeOfString As SizeF
         Dim myText As String
-        Dim rightaligh As StringFormat
-        Dim StringFormat As StringFormat
+        Dim rightalign As StringFormat
+        Dim centeralign As StringFormat
         Dim x As Integer
         Dim center As Double
         Dim y As Integer
-        Dim street As String
-        Dim city As String
+        Dim partyaddress As String
+        Dim compemail As String
         Dim compname As String
         Dim compmobile As String
-        Dim compemail As String
+        Dim compaddress As String
         Dim compGST As String
         Dim compSTATE As String
         Dim compSTATECODE As String
@@ -286,7 +286,7 @@ Public Class ChallanReprintGST
         Dim partySTATE As String
         Dim partySTATECODE As String
         Dim YofEnd As Integer
-        Dim straddress As String
+        Dim partyphone As String
         Dim StartX As Integer
         Dim Starty As Integer
         Dim Starty1 As Integer
@@ -298,14 +298,14 @@ Public Class ChallanReprintGST
 
         PageNumber = PageNumber + 1
         f = New Font("Arial", 10, FontStyle.Regular)
-        rightaligh = New StringFormat
-        rightaligh.Alignment = StringAlignment.Far
-        StringFormat = New StringFormat
+        rightalign = New StringFormat
+        rightalign.Alignment = StringAlignment.Far
+        centeralign = New StringFormat
         norecords = 0
         ' AllowUserToAddRows is False, so RowCount holds no blank new-row entry and equals the
         ' number of challan lines.
         totalrecords = PrintINVGrid.RowCount ' Get count of records from grid used in the case of multipage
-        StringFormat.Alignment = StringAlignment.Center
+        centeralign.Alignment = StringAlignment.Center
 
         ' RecordIndex only counts pages and never selects rows. When the grid is empty it already
         ' equals Rows.Count, so the page is left blank.
@@ -314,19 +314,17 @@ Public Class ChallanReprintGST
             y = y + 10
 
             ' These queries run again for every page, so every page repeats the full header.
-            street = db.SelectData("Select PartyAddress from SellerPartyMaster where partyName ='" & Replace(cmbpartyid.Text, "'", "''") & "'")
-            straddress = db.SelectData("Select PartyContactNo from SellerPartyMaster where partyName ='" & Replace(cmbpartyid.Text, "'", "''") & "'")
+            partyaddress = db.SelectData("Select PartyAddress from SellerPartyMaster where partyName ='" & Replace(cmbpartyid.Text, "'", "''") & "'")
+            partyphone = db.SelectData("Select PartyContactNo from SellerPartyMaster where partyName ='" & Replace(cmbpartyid.Text, "'", "''") & "'")
             compmobile = db.SelectData("Select PartyMobileNo from SellerPartyMaster where partyName ='" & Replace(cmbpartyid.Text, "'", "''") & "'")
             partyGST = db.SelectData("Select PartyGSTNo from SellerPartyMaster where partyName ='" & Replace(cmbpartyid.Text, "'", "''") & "'")
             partySTATE = db.SelectData("Select PartyState from SellerPartyMaster where partyName ='" & Replace(cmbpartyid.Text, "'", "''") & "'")
             partySTATECODE = db.SelectData("Select StateCode from SellerPartyMaster where partyName ='" & Replace(cmbpartyid.Text, "'", "''") & "'")
 
-            compemail = db.SelectData("select CompanyAddress from CompanyMaster ")
+            compaddress = db.SelectData("select CompanyAddress from CompanyMaster ")
             ' compmobile is assigned again here, so the company phone is what gets printed.
-            ' compemail holds CompanyAddress and is printed as the address line, and city holds
-            ' the email column.
             compmobile = db.SelectData("select CompanyPh from CompanyMaster ")
-            city = db.SelectData("select email from CompanyMaster ")
+            compemail = db.SelectData("select email from CompanyMaster ")
 
             compGST = db.SelectData("select CompGST from CompanyMaster ")
             compSTATE = db.SelectData("select CompSTATE from CompanyMaster ")
@@ -335,13 +333,13 @@ Public Class ChallanReprintGST
             myText = "Original Buyer's Copy / Seller's Copy / Extra Copy"
             sizeOfString = e.Graphics.MeasureString(myText, f)
 
-            e.Graphics.DrawString(myText, f, Brushes.Black, x + 735, y, rightaligh)
+            e.Graphics.DrawString(myText, f, Brushes.Black, x + 735, y, rightalign)
             y = y + f.Height + 6
 
             f = New Font("Arial", 16, FontStyle.Bold)
             myText = "TAX INVOICE"
             sizeOfString = e.Graphics.MeasureString(myText, f)
-            e.Graphics.DrawString(myText, f, Brushes.Purple, center, y, StringFormat)
+            e.Graphics.DrawString(myText, f, Brushes.Purple, center, y, centeralign)
             y = y + f.Height + 4
             Starty = y
             ' The logo is drawn at the thumbnail's own size, top-left of the header box.
@@ -350,25 +348,25 @@ Public Class ChallanReprintGST
             compname = db.SelectData("Select CompanyName from CompanyMaster")
             myText = compname
             sizeOfString = e.Graphics.MeasureString(myText, f)
-            e.Graphics.DrawString(myText, f, Brushes.Black, center, y, StringFormat)
+            e.Graphics.DrawString(myText, f, Brushes.Black, center, y, centeralign)
             y = y + f.Height + 1
 
             f = New Font("Times New Roman", 12, FontStyle.Bold)
             myText = "Manufactured By : All Kinds of Lifting Tackles Electrical & Manual"
             sizeOfString = e.Graphics.MeasureString(myText, f)
-            e.Graphics.DrawString(myText, f, Brushes.Black, center, y, StringFormat)
+            e.Graphics.DrawString(myText, f, Brushes.Black, center, y, centeralign)
             y = y + f.Height + 5
 
             f = New Font("Times New Roman", 12, FontStyle.Bold)
-            myText = compemail
+            myText = compaddress
             sizeOfString = e.Graphics.MeasureString(myText, f)
-            e.Graphics.DrawString(myText, f, Brushes.Black, center, y, StringFormat)
+            e.Graphics.DrawString(myText, f, Brushes.Black, center, y, centeralign)
             y = y + f.Height + 5
 
             f = New Font("Times New Roman", 12, FontStyle.Bold)
-            myText = "Phone - " + compmobile + ", Email : " + city
+            myText = "Phone - " + compmobile + ", Email : " + compemail
             sizeOfString = e.Graphics.MeasureString(myText, f)
-            e.Graphics.DrawString(myText, f, Brushes.Black, center, y, StringFormat)
+            e.Graphics.DrawString(myText, f, Brushes.Black, center, y, centeralign)
             y = y + f.Height + 5
 
             e.Graphics.DrawLine(Pens.Gray, x - 35, y, e.MarginBounds.Right - 34, y)
@@ -445,7 +443,7 @@ Public Class ChallanReprintGST
             sizeOfString = e.Graphics.MeasureString(myText, f)
             e.Graphics.DrawString(myText, f, Brushes.Black, x - 23, y)
             f = New Font("Times New Roman", 10, FontStyle.Bold)
-            myText = street + vbCrLf + "Phone - " + straddress
+            myText = partyaddress + vbCrLf + "Phone - " + partyphone
             sizeOfString = e.Graphics.MeasureString(myText, f)
             e.Graphics.DrawString(myText, f, Brushes.Black, x + 90, y)
 
@@ -507,11 +505,11 @@ Public Class ChallanReprintGST
                 ' branch carries on from recpointer. Example: with 32 rows, pages hold rows 0-14,
                 ' 15-29 and 30-31.
                 For i = recpointer To (PrintINVGrid.Rows.Count - 1)
-                    e.Graphics.DrawString(PrintINVGrid.Rows.Item(i).Cells(0).Value, f, Brushes.Black, x - 15, StartX, rightaligh)
+                    e.Graphics.DrawString(PrintINVGrid.Rows.Item(i).Cells(0).Value, f, Brushes.Black, x - 15, StartX, rightalign)
                     e.Graphics.DrawString(PrintINVGrid.Rows.Item(i).Cells(1).Value, f, Brushes.Black, x - 5, StartX)
 
 
-                    e.Graphics.DrawString(PrintINVGrid.Rows.Item(i).Cells(4).Value, f, Brushes.Black, x + 700, StartX, rightaligh)
+                    e.Graphics.DrawString(PrintINVGrid.Rows.Item(i).Cells(4).Value, f, Brushes.Black, x + 700, StartX, rightalign)
 
                     StartX = StartX + f.Height + 2
                     norecords = norecords + 1 ' Increment number of records printed
@@ -533,9 +531,9 @@ Public Class ChallanReprintGST
             Else
                 ' First run since the form opened: rows start at 0.
                 For i = 0 To (PrintINVGrid.Rows.Count - 1)
-                    e.Graphics.DrawString(PrintINVGrid.Rows.Item(i).Cells(0).Value, f, Brushes.Black, x - 15, StartX, rightaligh)
+                    e.Graphics.DrawString(PrintINVGrid.Rows.Item(i).Cells(0).Value, f, Brushes.Black, x - 15, StartX, rightalign)
                     e.Graphics.DrawString(PrintINVGrid.Rows.Item(i).Cells(1).Value, f, Brushes.Black, x - 5, StartX)
-                    e.Graphics.DrawString(PrintINVGrid.Rows.Item(i).Cells(4).Value, f, Brushes.Black, x + 700, StartX, rightaligh)
+                    e.Graphics.DrawString(PrintINVGrid.Rows.Item(i).Cells(4).Value, f, Brushes.Black, x + 700, StartX, rightalign)
 
                     StartX = StartX + f.Height + 2
                     norecords = norecords + 1 ' Increment number of records printed
@@ -623,13 +621,13 @@ Public Class ChallanReprintGST
                 StartX = StartX + f.Height + 2
                 e.Graphics.DrawLine(Pens.Gray, x - 35, StartX, e.MarginBounds.Right - 34, StartX)
 
-                Dim banklist As String
-                Dim bankaddress As String
+                Dim bankaccount As String
+                Dim bankname As String
                 Dim ifsccode As String
                 Dim branch As String
 
-                bankaddress = db.SelectData("Select BankName from BankDetails")
-                banklist = db.SelectData("Select Account from BankDetails")
+                bankname = db.SelectData("Select BankName from BankDetails")
+                bankaccount = db.SelectData("Select Account from BankDetails")
                 ifsccode = db.SelectData("Select IFSC from BankDetails")
                 branch = db.SelectData("Select Branch from BankDetails")
 
@@ -640,7 +638,7 @@ Public Class ChallanReprintGST
                 myText = " : "
                 sizeOfString = e.Graphics.MeasureString(myText, f)
                 e.Graphics.DrawString(myText, f, Brushes.Black, x + 50, StartX)
-                myText = bankaddress
+                myText = bankname
                 sizeOfString = e.Graphics.MeasureString(myText, f)
                 e.Graphics.DrawString(myText, f, Brushes.Black, x + 60, StartX)
                 StartX = StartX + f.Height + 2
@@ -651,7 +649,7 @@ Public Class ChallanReprintGST
                 myText = " : "
                 sizeOfString = e.Graphics.MeasureString(myText, f)
                 e.Graphics.DrawString(myText, f, Brushes.Black, x + 50, StartX)
-                myText = banklist
+                myText = bankaccount
                 sizeOfString = e.Graphics.MeasureString(myText, f)
                 e.Graphics.DrawString(myText, f, Brushes.Black, x + 60, StartX)
 
