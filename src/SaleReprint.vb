@@ -268,7 +268,7 @@ Public Class SaleReprint
 
                 ' slno is a String stepped through CDbl, so rows get "1", "2", "3" in the SLno
                 ' order of the query.
-                Dim slno As String = 0, sgintotpct As Double = 0
+                Dim slno As String = 0, taxablevalue As Double = 0
                 Dim sgintotamt As Double = 0
                 Dim cgintotamt As Double = 0
                 Dim igintotamt As Double = 0
@@ -292,11 +292,11 @@ Public Class SaleReprint
                     ' Only the last row's CGST percentage survives the loop. PrintPage shows that
                     ' one figure in both the SGST and CGST total labels.
                     txtsgcgperc.Text = dtshow.Rows(a)("CGSTPERC").ToString
-                    sgintotpct = sgintotpct + Val(dtshow.Rows(a)("BillValue").ToString)
+                    taxablevalue = taxablevalue + Val(dtshow.Rows(a)("BillValue").ToString)
                 Next
                 ' The taxable value is the sum of BillValue rounded to 2 places, e.g. 100.125 +
                 ' 50.004 = 150.129 gives 150.13.
-                txtbillvall.Text = Math.Round(sgintotpct, 2)
+                txtbillvall.Text = Math.Round(taxablevalue, 2)
                 txttotcgstamt.Text = cgintotamt
                 txttotsgstamt.Text = sgintotamt
                 txttotigstamt.Text = igintotamt
@@ -372,7 +372,7 @@ Public Class SaleReprint
         Dim prsize As Drawing.SizeF
         Dim cashheading As String
 
-        Dim PrintText As String
+        Dim companyname As String
         Dim a As Integer
         Dim x As Integer = e.PageBounds.Left
         Dim y As Integer = e.PageBounds.Top + 10
@@ -405,11 +405,11 @@ Public Class SaleReprint
             ' for the SQL literal. These queries run again for every page.
             Dim partyname As String = Replace(cmbpartyid.Text, "'", "''")
             Dim partyaddress As String = db.SelectData("Select PartyAddress from SellerPartyMaster where partyName ='" + partyname + "'")
-            Dim paertycode As String = db.SelectData("Select PartyContactNo from SellerPartyMaster where partyName ='" + partyname + "'")
+            Dim partyphone As String = db.SelectData("Select PartyContactNo from SellerPartyMaster where partyName ='" + partyname + "'")
             Dim partygsmno As String = db.SelectData("Select PartyMobileNo from SellerPartyMaster where partyName ='" + partyname + "'")
             PartyGSTno = db.SelectData("Select PartyGSTNo from SellerPartyMaster where partyName ='" + partyname + "'")
             partystate = db.SelectData("Select PartyState from SellerPartyMaster where partyName ='" + partyname + "'")
-            Dim pincode As String = db.SelectData("Select StateCode from SellerPartyMaster where partyName ='" + partyname + "'")
+            Dim partystatecode As String = db.SelectData("Select StateCode from SellerPartyMaster where partyName ='" + partyname + "'")
             companyadd = db.SelectData("select CompanyAddress from CompanyMaster ")
             Dim companyph As String = db.SelectData("select CompanyPh from CompanyMaster ")
             companyemail = db.SelectData("select email from CompanyMaster ")
@@ -439,8 +439,8 @@ Public Class SaleReprint
             ' That changes the name's width and the height added to y below.
             prfont.Dispose()
             prfont = New Font("Adobe Devanagari", 34, FontStyle.Bold)
-            PrintText = db.SelectData("Select CompanyName from CompanyMaster")
-            cashheading = PrintText
+            companyname = db.SelectData("Select CompanyName from CompanyMaster")
+            cashheading = companyname
             prsize = e.Graphics.MeasureString(cashheading, prfont)
             e.Graphics.DrawString(cashheading, prfont, Brushes.Black, centerp, y, stringFormatcenter)
             y = y + (prfont.Height + 1)
@@ -573,7 +573,7 @@ Public Class SaleReprint
             prfont = New Font("Times New Roman", 10, FontStyle.Bold)
             ' DrawString breaks at vbNewLine, so the address and phone take two smaller lines at
             ' x+90 beside the STATE and CODE rows.
-            cashheading = partyaddress & vbNewLine & "Phone - " & paertycode
+            cashheading = partyaddress & vbNewLine & "Phone - " & partyphone
 
             prsize = e.Graphics.MeasureString(cashheading, prfont)
             e.Graphics.DrawString(cashheading, prfont, Brushes.Black, x + 90, y)
@@ -598,8 +598,7 @@ Public Class SaleReprint
             cashheading = ":"
             prsize = e.Graphics.MeasureString(cashheading, prfont)
             e.Graphics.DrawString(cashheading, prfont, Brushes.Black, x + 425, y)
-            ' pincode holds the party's StateCode column.
-            cashheading = pincode
+            cashheading = partystatecode
             prsize = e.Graphics.MeasureString(cashheading, prfont)
             e.Graphics.DrawString(cashheading, prfont, Brushes.Black, x + 435, y)
             y = y + (prfont.Height + 35)
@@ -892,8 +891,7 @@ Public Class SaleReprint
                     a = a + (prfont.Height + 1)
                     prfont.Dispose()
                     prfont = New Font("Times New Roman", 12, FontStyle.Bold)
-                    ' PrintText still holds the company name read for the heading.
-                    cashheading = "For : " & PrintText
+                    cashheading = "For : " & companyname
                     prsize = e.Graphics.MeasureString(cashheading, prfont)
                     e.Graphics.DrawString(cashheading, prfont, Brushes.Black, x + 470, a)
                     Exit While
