@@ -65,8 +65,8 @@ Partial Public Class SaleEntryAdd
             e.Graphics.DrawString(printext, printfont, Brushes.Black, marginleft + 600, margintop)
 
             margintop = margintop + printfont.Height + 4
-            Dim ChallanNo As Integer
-            ChallanNo = margintop
+            Dim boxtop As Integer
+            boxtop = margintop
 
             printfont = New Font("Times New Roman", 10, FontStyle.Bold)
             printext = "Memo No. :"
@@ -88,32 +88,31 @@ Partial Public Class SaleEntryAdd
             e.Graphics.DrawString(printext, printfont, Brushes.Black, marginleft + 560, margintop)
             margintop = margintop + printfont.Height + 10
 
-            Dim Companyaddress, PartyAddress As String
-            ' Companyaddress receives the buyer's PartyAddress and PartyAddress receives
-            ' PartyContactNo; both print under the buyer name. Doubling single quotes keeps a name
-            ' containing an apostrophe inside the SQL literal.
-            Companyaddress = db.SelectData("Select PartyAddress from SellerPartyMaster where Partyname ='" & cmbpartyid.Text.Replace("'", "''") & "'")
-            PartyAddress = db.SelectData("Select PartyContactNo from SellerPartyMaster where Partyname ='" & cmbpartyid.Text.Replace("'", "''") & "'")
-            Dim sllerph As String = db.SelectData("Select PartyMobileNo from SellerPartyMaster where Partyname ='" & cmbpartyid.Text.Replace("'", "''") & "'")
+            Dim buyeraddress, buyerphone As String
+            ' The buyer's address and phone print under the buyer name. Doubling single quotes keeps
+            ' a name containing an apostrophe inside the SQL literal.
+            buyeraddress = db.SelectData("Select PartyAddress from SellerPartyMaster where Partyname ='" & cmbpartyid.Text.Replace("'", "''") & "'")
+            buyerphone = db.SelectData("Select PartyContactNo from SellerPartyMaster where Partyname ='" & cmbpartyid.Text.Replace("'", "''") & "'")
+            Dim buyermobile As String = db.SelectData("Select PartyMobileNo from SellerPartyMaster where Partyname ='" & cmbpartyid.Text.Replace("'", "''") & "'")
 
 
-            Dim Ptl, PTL1, pts1 As String
+            Dim companyaddress, companyname, companyphone As String
             ' Val turns a blank or non-numeric office id into 0, so the CompanyID clause is always
             ' a number.
-            Ptl = db.SelectData("select CompanyAddress from CompanyMaster Where CompanyID=" & Val(txtofficeid.Text))
-            pts1 = db.SelectData("select CompanyPh from CompanyMaster Where CompanyID=" & Val(txtofficeid.Text))
+            companyaddress = db.SelectData("select CompanyAddress from CompanyMaster Where CompanyID=" & Val(txtofficeid.Text))
+            companyphone = db.SelectData("select CompanyPh from CompanyMaster Where CompanyID=" & Val(txtofficeid.Text))
             Dim GST As String = db.SelectData("select CompGST from CompanyMaster Where CompanyID=" & Val(txtofficeid.Text))
             printfont = New Font("Elephant", 12, FontStyle.Bold)
 
-            PTL1 = db.SelectData("Select CompanyName from CompanyMaster Where CompanyID=" & Val(txtofficeid.Text))
+            companyname = db.SelectData("Select CompanyName from CompanyMaster Where CompanyID=" & Val(txtofficeid.Text))
 
-            printext = PTL1
+            printext = companyname
             sizemeasure = e.Graphics.MeasureString(printext, printfont)
             e.Graphics.DrawString(printext, printfont, Brushes.Purple, centercolumn, margintop, aligncenter)
             margintop = margintop + printfont.Height + 2
 
             printfont = New Font("Times New Roman", 10, FontStyle.Bold)
-            printext = Ptl & "  Phone - " & pts1
+            printext = companyaddress & "  Phone - " & companyphone
             sizemeasure = e.Graphics.MeasureString(printext, printfont)
             e.Graphics.DrawString(printext, printfont, Brushes.Purple, centercolumn, margintop, aligncenter)
             margintop = margintop + printfont.Height + 5
@@ -127,7 +126,7 @@ Partial Public Class SaleEntryAdd
             margintop = margintop + printfont.Height + 2
 
             printfont = New Font("Times New Roman", 10, FontStyle.Bold)
-            printext = Companyaddress & vbNewLine & "Phone - " & PartyAddress & "  Mob: - " & sllerph
+            printext = buyeraddress & vbNewLine & "Phone - " & buyerphone & "  Mob: - " & buyermobile
             sizemeasure = e.Graphics.MeasureString(printext, printfont)
             e.Graphics.DrawString(printext, printfont, Brushes.Black, marginleft + 20, margintop)
 
@@ -191,13 +190,13 @@ Partial Public Class SaleEntryAdd
             Dim boxheight As Integer
             boxheight = margintop
 
-            ' The header box spans from the memo line (ChallanNo) down to the column headings.
-            ' ChallanNo then moves to the table top, so the later boxes and column lines start
+            ' The header box spans from the memo line (boxtop) down to the column headings.
+            ' boxtop then moves to the table top, so the later boxes and column lines start
             ' there.
-            e.Graphics.DrawRectangle(Pens.Black, marginleft - 35, ChallanNo, e.MarginBounds.Right - 50, boxheight - 60)
+            e.Graphics.DrawRectangle(Pens.Black, marginleft - 35, boxtop, e.MarginBounds.Right - 50, boxheight - 60)
 
-            ' From here on, ChallanNo marks the table top rather than the memo line.
-            ChallanNo = margintop
+            ' From here on, boxtop marks the table top rather than the memo line.
+            boxtop = margintop
             margintop = margintop + printfont.Height - 4
 
             Dim ffirstpos As Integer
@@ -292,7 +291,7 @@ Partial Public Class SaleEntryAdd
                     ' Example: rows ending at ffirstpos 700 give a box 700 - 150 - 40 = 510 high
                     ' from the table top.
                     boxheight = ffirstpos - 150
-                    e.Graphics.DrawRectangle(Pens.Black, marginleft - 35, ChallanNo, e.MarginBounds.Right - 50, boxheight - 40)
+                    e.Graphics.DrawRectangle(Pens.Black, marginleft - 35, boxtop, e.MarginBounds.Right - 50, boxheight - 40)
                     e.Graphics.DrawString("Continued.....", printfont, Brushes.Black, marginleft + 560, margintop + 680)
 
                     ' Leaving here skips the HasMorePages = False below, so the True set above
@@ -365,14 +364,14 @@ Partial Public Class SaleEntryAdd
                     ' The box height is ffirstpos - 230, measured from the table top. The vertical
                     ' lines at offsets 323 to 655 split the columns down to just below the due
                     ' amount.
-                    e.Graphics.DrawRectangle(Pens.Black, marginleft - 35, ChallanNo, e.MarginBounds.Right - 50, boxheight - 230)
-                    e.Graphics.DrawLine(Pens.Black, marginleft + 323, ChallanNo, marginleft + 323, ffirstpos + 18)
-                    e.Graphics.DrawLine(Pens.Black, marginleft + 383, ChallanNo, marginleft + 383, ffirstpos + 18)
-                    e.Graphics.DrawLine(Pens.Black, marginleft + 435, ChallanNo, marginleft + 435, ffirstpos + 18)
-                    e.Graphics.DrawLine(Pens.Black, marginleft + 482, ChallanNo, marginleft + 482, ffirstpos + 18)
-                    e.Graphics.DrawLine(Pens.Black, marginleft + 545, ChallanNo, marginleft + 545, ffirstpos + 18)
-                    e.Graphics.DrawLine(Pens.Black, marginleft + 590, ChallanNo, marginleft + 590, ffirstpos + 18)
-                    e.Graphics.DrawLine(Pens.Black, marginleft + 655, ChallanNo, marginleft + 655, ffirstpos + 18)
+                    e.Graphics.DrawRectangle(Pens.Black, marginleft - 35, boxtop, e.MarginBounds.Right - 50, boxheight - 230)
+                    e.Graphics.DrawLine(Pens.Black, marginleft + 323, boxtop, marginleft + 323, ffirstpos + 18)
+                    e.Graphics.DrawLine(Pens.Black, marginleft + 383, boxtop, marginleft + 383, ffirstpos + 18)
+                    e.Graphics.DrawLine(Pens.Black, marginleft + 435, boxtop, marginleft + 435, ffirstpos + 18)
+                    e.Graphics.DrawLine(Pens.Black, marginleft + 482, boxtop, marginleft + 482, ffirstpos + 18)
+                    e.Graphics.DrawLine(Pens.Black, marginleft + 545, boxtop, marginleft + 545, ffirstpos + 18)
+                    e.Graphics.DrawLine(Pens.Black, marginleft + 590, boxtop, marginleft + 590, ffirstpos + 18)
+                    e.Graphics.DrawLine(Pens.Black, marginleft + 655, boxtop, marginleft + 655, ffirstpos + 18)
                     ' Leaves a 50-unit gap below the totals for the GST number and the signature
                     ' line.
                     ffirstpos = ffirstpos + printfont.Height + 50
