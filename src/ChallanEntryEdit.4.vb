@@ -70,8 +70,8 @@ Partial Public Class ChallanEntryEdit
             ypos = ypos + printfont.Height + 4
 
             yp = ypos
-            Dim invDate, invNo, mCST, orderno, officeid, despthru, MOBILENO, mpartyaddress, umobno, UmobNo1, mstate, mpanno, mtinno, mcompanyname As String
-            Dim mDriverName, mWarranty, mDisclaimer As String
+            Dim invDate, invNo, mCST, orderno, companyaddress, despthru, partyphone, mpartyaddress, companyphone, partymobile, companytinno, mpanno, companyvatno, mcompanyname As String
+            Dim line1, line2, line3 As String
             Dim mlength, wlenght, clenght As Integer
             printfont = SwapFont(printfont, "Times New Roman", 10, FontStyle.Bold)
 
@@ -98,17 +98,17 @@ Partial Public Class ChallanEntryEdit
             ' Single quotes in the party name are doubled so the name stays one SQL string
             ' literal. The three lookups match on the displayed name, not on an id.
             mpartyaddress = db.SelectData("Select PartyAddress from SellerPartyMaster where Partyname ='" + cmbpartyid.Text.Replace("'", "''") + "'")
-            MOBILENO = db.SelectData("Select PartyContactNo from SellerPartyMaster where Partyname ='" + cmbpartyid.Text.Replace("'", "''") + "'")
-            UmobNo1 = db.SelectData("Select PartyMobileNo from SellerPartyMaster where Partyname ='" + cmbpartyid.Text.Replace("'", "''") + "'")
+            partyphone = db.SelectData("Select PartyContactNo from SellerPartyMaster where Partyname ='" + cmbpartyid.Text.Replace("'", "''") + "'")
+            partymobile = db.SelectData("Select PartyMobileNo from SellerPartyMaster where Partyname ='" + cmbpartyid.Text.Replace("'", "''") + "'")
 
             ' Val turns the office id text into a number, so non-numeric text queries CompanyID 0.
             ' These lookups run again on every page drawn.
-            officeid = db.SelectData("select CompanyAddress from CompanyMaster Where CompanyID=" & Val(txtofficeid.Text))
-            umobno = db.SelectData("select CompanyPh from CompanyMaster Where CompanyID=" & Val(txtofficeid.Text))
-            mtinno = db.SelectData("select CompVAT from CompanyMaster Where CompanyID=" & Val(txtofficeid.Text))
+            companyaddress = db.SelectData("select CompanyAddress from CompanyMaster Where CompanyID=" & Val(txtofficeid.Text))
+            companyphone = db.SelectData("select CompanyPh from CompanyMaster Where CompanyID=" & Val(txtofficeid.Text))
+            companyvatno = db.SelectData("select CompVAT from CompanyMaster Where CompanyID=" & Val(txtofficeid.Text))
             mCST = db.SelectData("select CompCST from CompanyMaster where Companyid=" & Val(txtofficeid.Text))
             mpanno = db.SelectData("select CompPAN from CompanyMaster where Companyid=" & Val(txtofficeid.Text))
-            mstate = db.SelectData("select CompTIN from CompanyMaster where Companyid=" & Val(txtofficeid.Text))
+            companytinno = db.SelectData("select CompTIN from CompanyMaster where Companyid=" & Val(txtofficeid.Text))
 
             printfont = SwapFont(printfont, "Elephant", 12, FontStyle.Bold)
             mcompanyname = db.SelectData("Select CompanyName from CompanyMaster Where CompanyID=" & Val(txtofficeid.Text))
@@ -119,7 +119,7 @@ Partial Public Class ChallanEntryEdit
 
             printfont = SwapFont(printfont, "Times New Roman", 10, FontStyle.Bold)
             ' The address and phone are joined by vbCrLf into two lines and centred as one string.
-            mdate = officeid + vbCrLf + "Phone - " + umobno
+            mdate = companyaddress + vbCrLf + "Phone - " + companyphone
             w = e.Graphics.MeasureString(mdate, printfont)
             e.Graphics.DrawString(mdate, printfont, Brushes.Purple, mlang, ypos, centeralign)
             ypos = ypos + printfont.Height + 15
@@ -182,47 +182,46 @@ Partial Public Class ChallanEntryEdit
             w = e.Graphics.MeasureString(mdate, printfont)
             e.Graphics.DrawString(mdate, printfont, Brushes.Black, xpos - 15, ypos)
 
-            mDriverName = ""
-            mWarranty = ""
-            mDisclaimer = ""
+            line1 = ""
+            line2 = ""
+            line3 = ""
             ' The warranty text is cut into at most three printed lines: 106 characters, 106
             ' characters, and whatever remains, which may be longer than 106. A 250-character text
             ' gives 106, 106 and 38; a 150-character text gives 106 and 44; 106 or fewer stays on
-            ' one line. mDriverName, mWarranty and mDisclaimer hold these three pieces here, not
-            ' their own values.
+            ' one line, held in line1, line2 and line3.
             wlenght = txtwarranty.Text.Length
             If wlenght > 106 Then
-                mDriverName = txtwarranty.Text.Substring(0, 106)
+                line1 = txtwarranty.Text.Substring(0, 106)
                 clenght = 0
-                clenght = wlenght - mDriverName.Length
+                clenght = wlenght - line1.Length
 
                 If clenght > 106 Then
-                    mWarranty = txtwarranty.Text.Substring(106, 106)
-                    clenght = wlenght - (mDriverName.Length + mWarranty.Length)
+                    line2 = txtwarranty.Text.Substring(106, 106)
+                    clenght = wlenght - (line1.Length + line2.Length)
                     If clenght > 0 Then
-                        mDisclaimer = txtwarranty.Text.Substring(mDriverName.Length + mWarranty.Length, clenght)
+                        line3 = txtwarranty.Text.Substring(line1.Length + line2.Length, clenght)
                     End If
                 Else
-                    mWarranty = txtwarranty.Text.Substring(106, clenght)
+                    line2 = txtwarranty.Text.Substring(106, clenght)
                 End If
             Else
-                mDriverName = txtwarranty.Text.Substring(0, wlenght)
+                line1 = txtwarranty.Text.Substring(0, wlenght)
             End If
 
             printfont = SwapFont(printfont, "Times New Roman", 10, FontStyle.Regular)
-            mdate = mDriverName
+            mdate = line1
             w = e.Graphics.MeasureString(mdate, printfont)
             e.Graphics.DrawString(mdate, printfont, Brushes.Black, xpos + 60, ypos)
-            If Not mWarranty = "" Then
+            If Not line2 = "" Then
                 ypos = ypos + printfont.Height + 3
                 printfont = SwapFont(printfont, "Times New Roman", 10, FontStyle.Regular)
-                mdate = mWarranty
+                mdate = line2
                 w = e.Graphics.MeasureString(mdate, printfont)
                 e.Graphics.DrawString(mdate, printfont, Brushes.Black, xpos + 60, ypos)
-                If Not mDisclaimer = "" Then
+                If Not line3 = "" Then
                     ypos = ypos + printfont.Height + 3
                     printfont = SwapFont(printfont, "Times New Roman", 10, FontStyle.Regular)
-                    mdate = mDisclaimer
+                    mdate = line3
                     w = e.Graphics.MeasureString(mdate, printfont)
                     e.Graphics.DrawString(mdate, printfont, Brushes.Black, xpos + 60, ypos)
                 End If
@@ -241,7 +240,7 @@ Partial Public Class ChallanEntryEdit
 
             printfont = SwapFont(printfont, "Times New Roman", 10, FontStyle.Bold)
 
-            mdate = mpartyaddress + "   Phone - " + MOBILENO + "  Mob: - " + UmobNo1
+            mdate = mpartyaddress + "   Phone - " + partyphone + "  Mob: - " + partymobile
             w = e.Graphics.MeasureString(mdate, printfont)
             e.Graphics.DrawString(mdate, printfont, Brushes.Black, xpos + 20, ypos)
 
@@ -427,7 +426,7 @@ Partial Public Class ChallanEntryEdit
                         w = e.Graphics.MeasureString(mdate, printfont)
                         e.Graphics.DrawString(mdate, printfont, Brushes.Black, xpos - 20, mlang)
 
-                        mdate = mtinno
+                        mdate = companyvatno
                         w = e.Graphics.MeasureString(mdate, printfont)
                         e.Graphics.DrawString(mdate, printfont, Brushes.Black, xpos + 40, mlang)
                     End If
@@ -438,7 +437,7 @@ Partial Public Class ChallanEntryEdit
                     e.Graphics.DrawString(mdate, printfont, Brushes.Black, xpos + 550, mlang)
 
                     ' Each of CST, PAN and TIN adds a line only when its value is non-empty, so
-                    ' absent numbers leave no gap. mstate holds CompTIN.
+                    ' absent numbers leave no gap.
                     If Not mCST = "" Then
                         mlang = mlang + printfont.Height + 2
                         printfont = SwapFont(printfont, "Arial", 10, FontStyle.Bold)
@@ -463,14 +462,14 @@ Partial Public Class ChallanEntryEdit
                         e.Graphics.DrawString(mdate, printfont, Brushes.Black, xpos + 40, mlang)
                     End If
 
-                    If Not mstate = "" Then
+                    If Not companytinno = "" Then
                         mlang = mlang + printfont.Height + 2
                         printfont = SwapFont(printfont, "Arial", 10, FontStyle.Bold)
                         mdate = "TIN No."
                         w = e.Graphics.MeasureString(mdate, printfont)
                         e.Graphics.DrawString(mdate, printfont, Brushes.Black, xpos - 20, mlang)
 
-                        mdate = mstate
+                        mdate = companytinno
                         w = e.Graphics.MeasureString(mdate, printfont)
                         e.Graphics.DrawString(mdate, printfont, Brushes.Black, xpos + 40, mlang)
                     End If
@@ -482,44 +481,44 @@ Partial Public Class ChallanEntryEdit
                         w = e.Graphics.MeasureString(mdate, printfont)
                         e.Graphics.DrawString(mdate, printfont, Brushes.Black, xpos - 20, mlang)
 
-                        mDriverName = ""
-                        mWarranty = ""
-                        mDisclaimer = ""
+                        line1 = ""
+                        line2 = ""
+                        line3 = ""
                         ' The disclaimer is cut with the same 106-character rule as the warranty,
                         ' reusing the same three variables as line buffers.
                         mlength = txtdisclaimer.Text.Length
                         If mlength > 106 Then
-                            mDriverName = txtdisclaimer.Text.Substring(0, 106)
+                            line1 = txtdisclaimer.Text.Substring(0, 106)
                             clenght = 0
-                            clenght = mlength - mDriverName.Length
+                            clenght = mlength - line1.Length
 
                             If clenght > 106 Then
-                                mWarranty = txtdisclaimer.Text.Substring(106, 106)
-                                clenght = mlength - (mDriverName.Length + mWarranty.Length)
+                                line2 = txtdisclaimer.Text.Substring(106, 106)
+                                clenght = mlength - (line1.Length + line2.Length)
                                 If clenght > 0 Then
-                                    mDisclaimer = txtdisclaimer.Text.Substring(mDriverName.Length + mWarranty.Length, clenght)
+                                    line3 = txtdisclaimer.Text.Substring(line1.Length + line2.Length, clenght)
                                 End If
                             Else
-                                mWarranty = txtdisclaimer.Text.Substring(106, clenght)
+                                line2 = txtdisclaimer.Text.Substring(106, clenght)
                             End If
                         Else
-                            mDriverName = txtdisclaimer.Text.Substring(0, mlength)
+                            line1 = txtdisclaimer.Text.Substring(0, mlength)
                         End If
 
                         printfont = SwapFont(printfont, "Times New Roman", 10, FontStyle.Regular)
-                        mdate = mDriverName
+                        mdate = line1
                         w = e.Graphics.MeasureString(mdate, printfont)
                         e.Graphics.DrawString(mdate, printfont, Brushes.Black, xpos + 60, mlang)
-                        If Not mWarranty = "" Then
+                        If Not line2 = "" Then
                             mlang = mlang + printfont.Height + 3
                             printfont = SwapFont(printfont, "Times New Roman", 10, FontStyle.Regular)
-                            mdate = mWarranty
+                            mdate = line2
                             w = e.Graphics.MeasureString(mdate, printfont)
                             e.Graphics.DrawString(mdate, printfont, Brushes.Black, xpos + 60, mlang)
-                            If Not mDisclaimer = "" Then
+                            If Not line3 = "" Then
                                 mlang = mlang + printfont.Height + 3
                                 printfont = SwapFont(printfont, "Times New Roman", 10, FontStyle.Regular)
-                                mdate = mDisclaimer
+                                mdate = line3
                                 w = e.Graphics.MeasureString(mdate, printfont)
                                 e.Graphics.DrawString(mdate, printfont, Brushes.Black, xpos + 60, mlang)
                             End If
