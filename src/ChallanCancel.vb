@@ -234,8 +234,8 @@ Public Class ChallanCancel
                 End If
             Else
 
-                Dim clsgstk As Double = 0
-                Dim opnstk As Double = 0
+                Dim openingstock As Double = 0
+                Dim closingstock As Double = 0
                 Dim transcod As String = db.getTransactioncode(8)
                 Dim qutty As Double = quantity
 
@@ -247,13 +247,13 @@ Public Class ChallanCancel
                 strg = strg & " And StockTransaction.ProductID =" & prdid
                 strg = strg & " And ProductItemID =" & prditmid
                 strg = strg & " GROUP BY StockTransaction.ClosingStock ORDER BY Max(StockTransactionID) "
-                clsgstk = db.SelectData(strg)
+                openingstock = db.SelectData(strg)
                 transcod = db.getTransactioncode(8)
                 Select Case transcod
                     Case "INI", "PUR", "SALE-RET", "PROD", "REP", "CANCELED", "TRANS-FROM", "REV"
-                        opnstk = clsgstk + qutty
+                        closingstock = openingstock + qutty
                     Case "PUR-RET", "SALE", "CONS", "ISS", "REPL", "DMG", "TRANS-TO", "WRNG-ENTR"
-                        opnstk = clsgstk - qutty
+                        closingstock = openingstock - qutty
                 End Select
                 If db.SelectData("Select count(StockTransactionid) from StockTransaction") = 0 Then
                     stocktranactionid = 1
@@ -261,16 +261,14 @@ Public Class ChallanCancel
                     stocktranactionid = db.SelectData("Select max(StockTransactionid) as mid from StockTransaction")
                     stocktranactionid = stocktranactionid + 1
                 End If
-                ' clsgstk is the previous closing stock and is written as the opening, while
-                ' opnstk is the new closing; e.g. 40 on hand, 5 returned and an adding code gives
-                ' 45.
-                insrt3 = db.insrtstocktransact(stocktranactionid, officeid, godwnid, grpid, cmpid, prdid, prditmid, transdate, clsgstk, qutty, opnstk, transcod)
+                ' e.g. 40 on hand, 5 returned and an adding code gives a closing stock of 45.
+                insrt3 = db.insrtstocktransact(stocktranactionid, officeid, godwnid, grpid, cmpid, prdid, prditmid, transdate, openingstock, qutty, closingstock, transcod)
                 If insrt3 = 0 Then
-                    insrt3 = db.Updatestockmain_whenCorrect(officeid, godwnid, grpid, cmpid, prdid, prditmid, transdate, opnstk)
+                    insrt3 = db.Updatestockmain_whenCorrect(officeid, godwnid, grpid, cmpid, prdid, prditmid, transdate, closingstock)
                 Else
                     ' On a failed transaction insert, StockMain is set back to the previous
                     ' closing stock.
-                    db.Updatestockmain_whenerror(officeid, godwnid, grpid, cmpid, prdid, prditmid, clsgstk)
+                    db.Updatestockmain_whenerror(officeid, godwnid, grpid, cmpid, prdid, prditmid, openingstock)
                     insrt3 = -1
                 End If
 
