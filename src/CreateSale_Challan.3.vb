@@ -63,10 +63,10 @@ Partial Public Class CreateSale_Challan
             If DataGridView.Rows(k).Cells(1).Style.BackColor <> Color.Red Then  'Do not recalculate rejected items
                 Dim GSTTot As Double = 0
                 Dim valtot As Double = 0
-                Dim CGSTTot As Double = 0
-                Dim CGSTAmount As Double = 0
                 Dim SGSTTot As Double = 0
                 Dim SGSTAmount As Double = 0
+                Dim CGSTTot As Double = 0
+                Dim CGSTAmount As Double = 0
                 Dim IGSTTot As Double = 0
                 Dim IGSTAmount As Double = 0
                 Dim unitprice As Double = 0
@@ -84,40 +84,40 @@ Partial Public Class CreateSale_Challan
                 ' Cell 19 holds the IGST percent. When it is 0, the line is taxed as CGST plus
                 ' SGST. Otherwise the whole tax is IGST and both halves are zeroed.
                 If Val(DataGridView.Rows(k).Cells(19).Value) = 0 Then '0 IGST, add CGST and SGST
-                    CGSTTot = Val(DataGridView.Rows(k).Cells(14).Value)
-                    SGSTTot = Val(DataGridView.Rows(k).Cells(16).Value)
+                    SGSTTot = Val(DataGridView.Rows(k).Cells(14).Value)
+                    CGSTTot = Val(DataGridView.Rows(k).Cells(16).Value)
                     ' For quantity 2 at 118 with 9% + 9%, the pre-tax value is 200 and each half
                     ' is 18, so the line total is 236.
-                    CGSTAmount = unitprice * Val(CGSTTot) / 100
                     SGSTAmount = unitprice * Val(SGSTTot) / 100
+                    CGSTAmount = unitprice * Val(CGSTTot) / 100
                     IGSTAmount = 0
                     IGSTTot = DataGridView.Rows(k).Cells(19).Value
                     ' Tax amounts are kept to 3 decimals and the line total to 2. The challan
                     ' total is rounded to whole units only after summing.
-                    CGSTAmount = Math.Round(CGSTAmount, 3)
                     SGSTAmount = Math.Round(SGSTAmount, 3)
+                    CGSTAmount = Math.Round(CGSTAmount, 3)
                     unitprice = Math.Round(unitprice, 3)
-                    unitprice = unitprice + CGSTAmount + SGSTAmount + IGSTAmount
+                    unitprice = unitprice + SGSTAmount + CGSTAmount + IGSTAmount
                     unitprice = Math.Round(unitprice, 2)
-                    DataGridView.Rows(k).Cells(15).Value = CGSTAmount
-                    DataGridView.Rows(k).Cells(17).Value = SGSTAmount
+                    DataGridView.Rows(k).Cells(15).Value = SGSTAmount
+                    DataGridView.Rows(k).Cells(17).Value = CGSTAmount
                     DataGridView.Rows(k).Cells(20).Value = IGSTAmount
                     DataGridView.Rows(k).Cells(5).Value = unitprice
                 Else
                     'IGST added CGST SGST 0
-                    SGSTTot = 0
                     CGSTTot = 0
-                    CGSTAmount = 0
+                    SGSTTot = 0
                     SGSTAmount = 0
+                    CGSTAmount = 0
                     ' For a pre-tax value of 100 at 12% IGST, this gives 12 and a line total of
                     ' 112.
                     IGSTAmount = unitprice * (DataGridView.Rows(k).Cells(19).Value / 100)
                     IGSTAmount = Math.Round(IGSTAmount, 3)
                     unitprice = Math.Round(unitprice, 3)
-                    unitprice = unitprice + CGSTAmount + SGSTAmount + IGSTAmount
+                    unitprice = unitprice + SGSTAmount + CGSTAmount + IGSTAmount
                     unitprice = Math.Round(unitprice, 2)
-                    DataGridView.Rows(k).Cells(15).Value = CGSTAmount
-                    DataGridView.Rows(k).Cells(17).Value = SGSTAmount
+                    DataGridView.Rows(k).Cells(15).Value = SGSTAmount
+                    DataGridView.Rows(k).Cells(17).Value = CGSTAmount
                     DataGridView.Rows(k).Cells(20).Value = IGSTAmount
                     DataGridView.Rows(k).Cells(5).Value = unitprice
                 End If
