@@ -119,7 +119,7 @@ Partial Public Class ChallanEntryCreate
         End Select
     End Sub
 
-    Private Sub SaleEntryAdd_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub ChallanEntryCreate_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         cmn.ComboPick(Me)
         chk = 1
         Me.Text = db.getheader()

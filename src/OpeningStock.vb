@@ -64,7 +64,7 @@ Public Class OpeningStock
     End Property
 
 
-    Private Sub ProductEditDelete_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub OpeningStock_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
 
         chk = 1

@@ -118,7 +118,7 @@ Partial Public Class SaleEntryAdd
         End Select
     End Sub
 
-    Private Sub cmbigstid_Keydown(sender As System.Object, e As System.EventArgs) Handles cmbigstid.LostFocus
+    Private Sub cmbigstid_LostFocus(sender As System.Object, e As System.EventArgs) Handles cmbigstid.LostFocus
         Dim igstPerc As Double
         ' A blank or zero rate clears the IGST flag without a lookup.
         If Val(cmbigstid.Text) > 0 Then

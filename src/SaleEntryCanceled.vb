@@ -51,7 +51,7 @@ Public Class SaleEntryCanceled
             txtofficeid.Text = _PassedCompText
         End Set
     End Property
-    Private Sub ChallanEntryCancel_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub SaleEntryCanceled_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         cmn.ComboPick(Me)
         chk = 1
         Text = db.getheader
