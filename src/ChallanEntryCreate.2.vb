@@ -231,8 +231,8 @@ Partial Public Class ChallanEntryCreate
 
         End If
 
-        Dim dtProduct As DataTable = cmn.load_datatable(strMainProductSQL)
-        cmbpartyid.DataSource = dtProduct
+        Dim dtParty As DataTable = cmn.load_datatable(strMainProductSQL)
+        cmbpartyid.DataSource = dtParty
         cmbpartyid.DisplayMember = "PartyName"
         cmbpartyid.ValueMember = "SellerPartyID"
         cmbpartyid.Text = ""
@@ -248,8 +248,8 @@ Partial Public Class ChallanEntryCreate
         cmbprodname.ValueMember = "MainProductID"
         cmbprodname.Text = ""
 
-        Dim main As DataTable = cmn.load_datatable("Select GodownID, GodownName from GodownMaster order by GodownName")
-        cmbgodownid.DataSource = main
+        Dim dtGodown As DataTable = cmn.load_datatable("Select GodownID, GodownName from GodownMaster order by GodownName")
+        cmbgodownid.DataSource = dtGodown
         cmbgodownid.DisplayMember = "GodownName"
         cmbgodownid.ValueMember = "Godownid"
         cmbgodownid.Text = ""

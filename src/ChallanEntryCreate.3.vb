@@ -41,10 +41,10 @@ Partial Public Class ChallanEntryCreate
 #End Region
 #Region " Combo Focus and Change Starts"
     Private Sub cmbpartyid_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbpartyid.LostFocus
-        Dim postqty As Double
+        Dim outstanding As Double
         Dim totprevsale As Double
         Dim str2 As String
-        Dim taxdt As DataTable
+        Dim dtReceipt As DataTable
 
         newparty = 0
         If cmbpartyid.Text <> "" And db.SelectData("Select count(SellerPartyID) from SellerPartyMaster where Partyname ='" & Replace(cmbpartyid.Text, "'", "''") & "' and Companyid=" & txtofficeid.Text) > 0 Then
@@ -60,19 +60,19 @@ Partial Public Class ChallanEntryCreate
             txtgstno.Text = dt1.Rows(0)("PartyGSTNo").ToString
             cmbstate_AfterUpdate(Nothing, e)
             totprevsale = 0
-            postqty = 0
+            outstanding = 0
             str2 = "select count(SellerPartyid) FROM ReceiptTable WHERE SellerPartyid =" & cmbpartyid.SelectedValue
             If db.SelectData(str2) > 0 Then
                 str2 = "SELECT Sum(GrandtotalAmount) AS SumOfGrandtotalAmount, Sum(PaidAmount) AS SumOfPaidAmount, Sum(DiscountAmt) AS SumOfDiscountAmt, Sum(BalanceAmount) AS SumOfBalanceAmount"
                 str2 = str2 & " FROM ReceiptTable WHERE SellerPartyid =" & cmbpartyid.SelectedValue
-                taxdt = cmn.load_datatable(str2)
-                If taxdt.Rows.Count > 0 Then totprevsale = taxdt.Rows(0)("SumOfGrandtotalAmount").ToString() - (Val(taxdt.Rows(0)("SumOfPaidAmount").ToString()) + Val(taxdt.Rows(0)("SumOfDiscountAmt").ToString()))
+                dtReceipt = cmn.load_datatable(str2)
+                If dtReceipt.Rows.Count > 0 Then totprevsale = dtReceipt.Rows(0)("SumOfGrandtotalAmount").ToString() - (Val(dtReceipt.Rows(0)("SumOfPaidAmount").ToString()) + Val(dtReceipt.Rows(0)("SumOfDiscountAmt").ToString()))
 
-                postqty = totprevsale
-                txtoutstanding.Text = Format(Val(postqty), "0.00")
+                outstanding = totprevsale
+                txtoutstanding.Text = Format(Val(outstanding), "0.00")
             Else
-                postqty = Val(0)
-                txtoutstanding.Text = Format(Val(postqty), "0.00")
+                outstanding = Val(0)
+                txtoutstanding.Text = Format(Val(outstanding), "0.00")
             End If
         Else
             newparty = -1

@@ -5,14 +5,14 @@ Partial Public Class ChallanEntryCreate
 
     Private Sub btnsubmit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnsubmit.Click
         Dim k As Integer
-        Dim Slno As Integer
+        Dim detailid As Integer
         Dim challanid As Integer
         Dim partyid As Integer
         Dim stockresult As Integer
         Dim consignorid As Integer
         If (fullverify() = 0) Then
             challanid = 0
-            Slno = 0
+            detailid = 0
             stockresult = 0
             partyid = 0
             consignorid = 0
@@ -51,15 +51,15 @@ Partial Public Class ChallanEntryCreate
                                 ' saved or applied to stock.
                                 If DataGridView.Rows(k).Cells(1).Style.BackColor <> Color.Red Then
                                     If db.SelectData("Select count(ChallanDetailID) from ChallanTableDetail") = 0 Then
-                                        Slno = 1
+                                        detailid = 1
                                     Else
-                                        Slno = db.SelectData("Select max(ChallanDetailID) as mid from ChallanTableDetail")
-                                        Slno = Slno + 1
+                                        detailid = db.SelectData("Select max(ChallanDetailID) as mid from ChallanTableDetail")
+                                        detailid = detailid + 1
                                     End If
                                     ' Grid columns used here: 12 godown, 3 group, 4 product
                                     ' company, 5 product, 6 product item, 2 quantity, 11
                                     ' description.
-                                    stockresult = db.insrtChallandetail(Slno, challanid, k + 1, CInt(DataGridView.Rows(k).Cells(12).Value), CInt(DataGridView.Rows(k).Cells(3).Value), CInt(DataGridView.Rows(k).Cells(4).Value), CInt(DataGridView.Rows(k).Cells(5).Value), CInt(DataGridView.Rows(k).Cells(6).Value), CDbl(DataGridView.Rows(k).Cells(2).Value), CStr(DataGridView.Rows(k).Cells(11).Value))
+                                    stockresult = db.insrtChallandetail(detailid, challanid, k + 1, CInt(DataGridView.Rows(k).Cells(12).Value), CInt(DataGridView.Rows(k).Cells(3).Value), CInt(DataGridView.Rows(k).Cells(4).Value), CInt(DataGridView.Rows(k).Cells(5).Value), CInt(DataGridView.Rows(k).Cells(6).Value), CDbl(DataGridView.Rows(k).Cells(2).Value), CStr(DataGridView.Rows(k).Cells(11).Value))
                                     ' A failed detail insert calls deletetrans for the whole
                                     ' challan, then skips every remaining row.
                                     If stockresult = -1 Then

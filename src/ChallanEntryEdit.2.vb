@@ -30,7 +30,7 @@ Partial Public Class ChallanEntryEdit
 
     Private Sub cmbpartyid_TextChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
         Select Case e.KeyCode
-            Case 13, 9
+            Case Keys.Enter, Keys.Tab
                 Dim creditamt As Double
                 Dim creditlimitamt As Double : Dim dt2 As DataTable
                 If cmbpartyid.Text <> "" And db.SelectData("Select count(SellerPartyID) from SellerPartyMaster where Partyname ='" & cmbpartyid.Text.Replace("'", "''") & "' and CompanyID=" & Me.txtofficeid.Text) > 0 Then
@@ -75,7 +75,7 @@ Partial Public Class ChallanEntryEdit
 
     Private Sub txtcreditamt_TextChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtcreditamt.KeyDown
         Select Case e.KeyCode
-            Case 13, 9
+            Case Keys.Enter, Keys.Tab
                 If newparty = -1 Then
                     Me.txtavailamt.Text = Me.txtcreditamt.Text
                 End If

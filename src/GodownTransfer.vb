@@ -307,7 +307,7 @@ Public Class GodownTransfer
         Dim stockid As Double
         Dim Transtockid As Integer
         Dim tostockid As Integer
-        Dim prevqty As Integer
+        Dim transqty As Integer
         Dim electclosingstock As Double
         Dim newopenstock As Double
         Dim newCLOSSINGSTOCK As Double
@@ -328,7 +328,7 @@ Public Class GodownTransfer
                         openingstock = 0
                         stktransid = 0
                         stockid = 0
-                        prevqty = 0
+                        transqty = 0
                         electclosingstock = 0
                         Transtockid = 0
                         tostockid = 0
@@ -356,21 +356,21 @@ Public Class GodownTransfer
                                     stktransid = stktransid + 1
                                 End If
                                 openingstock = 0
-                                prevqty = 0
+                                transqty = 0
                                 ' Opening and quantity are both 0 here, so the closing is 0
                                 ' whichever code getTransactioncode(1) returns.
                                 Movementcode = db.getTransactioncode(1)
 
                                 Select Case Movementcode
                                     Case "INI", "PUR", "SALE-RET", "STK-IN", "REV", "CANCELED"
-                                        electclosingstock = openingstock + prevqty
+                                        electclosingstock = openingstock + transqty
                                     Case "PUR-RET", "SALE", "CONS", "ISS"
-                                        electclosingstock = openingstock - prevqty
+                                        electclosingstock = openingstock - transqty
                                 End Select
 
                                 result = db.insrtstocktransact(stktransid, CInt(DataGridView.Rows(ij).Cells(5).Value), CInt(DataGridView.Rows(ij).Cells(7).Value), CInt(DataGridView.Rows(ij).Cells(8).Value), CInt(DataGridView.Rows(ij).Cells(9).Value), _
                                                                CInt(DataGridView.Rows(ij).Cells(10).Value), CInt(DataGridView.Rows(ij).Cells(11).Value), dtsaledate.Text, _
-                                                               openingstock, prevqty, electclosingstock, Movementcode)
+                                                               openingstock, transqty, electclosingstock, Movementcode)
                             End If
                         End If
 
@@ -413,16 +413,16 @@ Public Class GodownTransfer
                                 ' CInt rounds the quantity to a whole number, with halves going to
                                 ' the even neighbour: 2.5 books 2 and 3.5 books 4. finalverify
                                 ' compared the unrounded Val.
-                                prevqty = CInt(Val(DataGridView.Rows(ij).Cells(4).Value))
+                                transqty = CInt(Val(DataGridView.Rows(ij).Cells(4).Value))
                                 Movementcode = db.getTransactioncode(9)
                                 ' With an opening of 50 and a quantity of 8, a code in the first
                                 ' list gives 58 and one in the second gives 42. A code in neither
                                 ' list leaves electclosingstock at 0.
                                 Select Case Movementcode
                                     Case "INI", "PUR", "SALE-RET", "STK-IN", "REP", "CANCELED", "TRANS-FROM"
-                                        electclosingstock = openingstock + prevqty
+                                        electclosingstock = openingstock + transqty
                                     Case "PUR-RET", "SALE", "CONS", "ISS", "REPL", "DMG", "TRANS-TO"
-                                        electclosingstock = openingstock - prevqty
+                                        electclosingstock = openingstock - transqty
                                     Case Else
 
                                 End Select
@@ -431,7 +431,7 @@ Public Class GodownTransfer
                                 ' The stock-out is booked on the source godown, cell 6. The
                                 ' stock-in below uses cell 7.
                                 result = db.insrtstocktransact(stktransid, CInt(DataGridView.Rows(ij).Cells(5).Value), CInt(DataGridView.Rows(ij).Cells(6).Value), CInt(DataGridView.Rows(ij).Cells(8).Value), CInt(DataGridView.Rows(ij).Cells(9).Value), _
-                                                               CInt(DataGridView.Rows(ij).Cells(10).Value), CInt(DataGridView.Rows(ij).Cells(11).Value), dtsaledate.Text, openingstock, prevqty, electclosingstock, _
+                                                               CInt(DataGridView.Rows(ij).Cells(10).Value), CInt(DataGridView.Rows(ij).Cells(11).Value), dtsaledate.Text, openingstock, transqty, electclosingstock, _
                                                                 Movementcode)
                                 ' A failed insert ends the loop without a message.
                                 If result = 0 Then
@@ -471,18 +471,18 @@ Public Class GodownTransfer
                                 theSQLstring = theSQLstring + " and GroupID = " + CStr(DataGridView.Rows(ij).Cells(8).Value) + " and ProductCompanyID=" + CStr(DataGridView.Rows(ij).Cells(9).Value)
                                 theSQLstring = theSQLstring + " and ProductID =" + CStr(DataGridView.Rows(ij).Cells(10).Value) + " and ProductItemID =" + CStr(DataGridView.Rows(ij).Cells(11).Value)
                                 openingstock = CDbl(db.SelectData(theSQLstring))
-                                prevqty = CInt(Val(DataGridView.Rows(ij).Cells(4).Value))
+                                transqty = CInt(Val(DataGridView.Rows(ij).Cells(4).Value))
                                 Movementcode = db.getTransactioncode(10)
                                 Select Case Movementcode
                                     Case "INI", "PUR", "SALE-RET", "STK-IN", "REP", "CANCELED", "TRANS-FROM"
-                                        electclosingstock = openingstock + prevqty
+                                        electclosingstock = openingstock + transqty
                                     Case "PUR-RET", "SALE", "CONS", "ISS", "REPL", "DMG", "TRANS-TO"
-                                        electclosingstock = openingstock - prevqty
+                                        electclosingstock = openingstock - transqty
 
 
                                 End Select
                                 result = db.insrtstocktransact(stktransid, CInt(DataGridView.Rows(ij).Cells(5).Value), CInt(DataGridView.Rows(ij).Cells(7).Value), CInt(DataGridView.Rows(ij).Cells(8).Value), CInt(DataGridView.Rows(ij).Cells(9).Value), _
-                                                               CInt(DataGridView.Rows(ij).Cells(10).Value), CInt(DataGridView.Rows(ij).Cells(11).Value), dtsaledate.Text, openingstock, prevqty, electclosingstock, Movementcode)
+                                                               CInt(DataGridView.Rows(ij).Cells(10).Value), CInt(DataGridView.Rows(ij).Cells(11).Value), dtsaledate.Text, openingstock, transqty, electclosingstock, Movementcode)
 
                                 If result = 0 Then
                                     result = db.Updatestockmain_whenCorrect(CInt(DataGridView.Rows(ij).Cells(5).Value), CInt(DataGridView.Rows(ij).Cells(7).Value), CInt(DataGridView.Rows(ij).Cells(8).Value), CInt(DataGridView.Rows(ij).Cells(9).Value), CInt(DataGridView.Rows(ij).Cells(10).Value), CInt(DataGridView.Rows(ij).Cells(11).Value), dtsaledate.Text, electclosingstock)

@@ -280,7 +280,7 @@ Public Class OpeningStock
                 Dim i As Integer
                 Dim curoldstock As Double = 0
                 Dim curinttrnstock As Double
-                Dim opnstock As Double
+                Dim closingstock As Double
                 Dim transcode As String
                 Dim curopstock As Double
                 ' An exception ends the loop and shows a message.
@@ -319,7 +319,7 @@ Public Class OpeningStock
 
                                 If chkinsert = 0 Then
                                     curinttrnstock = 0
-                                    opnstock = 0
+                                    closingstock = 0
                                     curopstock = 0
                                     transcode = db.getTransactioncode(1)
                                     ' A blank quantity is treated as 0.
@@ -329,12 +329,12 @@ Public Class OpeningStock
 
                                     ' curinttrnstock is always 0 here, so a quantity of 25 gives
                                     ' 25 for inflow codes and -25 for outflow codes. Any other
-                                    ' code leaves opnstock at 0.
+                                    ' code leaves closingstock at 0.
                                     Select Case transcode
                                         Case "INI", "PUR", "SALE-RET", "PROD", "REP", "CANCELED", "TRANS-FROM", "REV"
-                                            opnstock = curinttrnstock + curopstock
+                                            closingstock = curinttrnstock + curopstock
                                         Case "PUR-RET", "SALE", "CONS", "ISS", "REPL", "DMG", "TRANS-TO", "WRNG-ENTR"
-                                            opnstock = curinttrnstock - curopstock
+                                            closingstock = curinttrnstock - curopstock
                                     End Select
                                     ' The same numbering rule applies to StockTransaction ids.
                                     If db.SelectData("Select count(StockTransactionid) from StockTransaction") = 0 Then
@@ -344,7 +344,7 @@ Public Class OpeningStock
                                         StockTransID = StockTransID + 1
                                     End If
 
-                                    chkinsert = db.insrtstocktransact(StockTransID, DataGridView.Rows(i).Cells(6).Value, DataGridView.Rows(i).Cells(7).Value, DataGridView.Rows(i).Cells(8).Value, DataGridView.Rows(i).Cells(9).Value, DataGridView.Rows(i).Cells(10).Value, DataGridView.Rows(i).Cells(11).Value, FormatDateTime(Now(), DateFormat.ShortDate), curinttrnstock, curopstock, opnstock, transcode)
+                                    chkinsert = db.insrtstocktransact(StockTransID, DataGridView.Rows(i).Cells(6).Value, DataGridView.Rows(i).Cells(7).Value, DataGridView.Rows(i).Cells(8).Value, DataGridView.Rows(i).Cells(9).Value, DataGridView.Rows(i).Cells(10).Value, DataGridView.Rows(i).Cells(11).Value, FormatDateTime(Now(), DateFormat.ShortDate), curinttrnstock, curopstock, closingstock, transcode)
                                     ' Delete the StockMain row inserted just above, so that no
                                     ' balance is left without its opening transaction.
                                     If chkinsert = -1 Then

@@ -362,8 +362,8 @@ Partial Public Class PurchaseEntryAdd
         Else
             ' The party name is rejected if any character is a digit. Exit For keeps it to one
             ' message.
-            Dim str As Integer = cmbpartyid.Text.Length
-            For i As Integer = 0 To str - 1
+            Dim namelength As Integer = cmbpartyid.Text.Length
+            For i As Integer = 0 To namelength - 1
                 If IsNumeric(cmbpartyid.Text.Substring(i, 1)) Then
                     MsgBox("Name Cannot have Numbers")
                     chk = -1

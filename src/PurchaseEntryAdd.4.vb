@@ -120,7 +120,7 @@ Partial Public Class PurchaseEntryAdd
         Dim oprid As Double
         Dim pmid As Double
         Dim pvid As Integer
-        Dim prodavailflg As Double
+        Dim paymentid As Double
         Dim tstr As String
         Dim chkchk As Integer
         Dim lprice As Double
@@ -136,7 +136,7 @@ Partial Public Class PurchaseEntryAdd
                 pmid = 0
                 prid = 0
                 chkchk = 0
-                prodavailflg = 0
+                paymentid = 0
                 qty = 0
                 oprid = 0
                 delcnt = 0
@@ -161,15 +161,14 @@ Partial Public Class PurchaseEntryAdd
                         chkchk = db.insrtpurchmain(pmid, txtcashmemno.Text, dtsaledate.Text, pvid, txtinvnumb.Text, dtinvdate.Text, dtsystemdate.Text, txtpurchtotalvalue.Text, txtUsrId.Text, FormatDateTime(Now, DateFormat.ShortDate))
                         If chkchk = 0 Then
                             If db.SelectData("Select count(PaymentID) from PaymentTable") = 0 Then
-                                prodavailflg = 1
+                                paymentid = 1
                             Else
-                                ' prodavailflg holds the new PaymentID here.
-                                prodavailflg = db.SelectData("Select max(PaymentID) as mid from PaymentTable")
-                                prodavailflg = prodavailflg + 1
+                                paymentid = db.SelectData("Select max(PaymentID) as mid from PaymentTable")
+                                paymentid = paymentid + 1
                             End If
                             ' The payment row takes the full purchase total in two places, with
                             ' zeros in between.
-                            chkchk = db.insrtPaymentTable(prodavailflg, pmid, txtinvnumb.Text, dtinvdate.Text, dtsystemdate.Text, txtofficeid.Text, pvid, txtpurchtotalvalue.Text, 0, 0, txtpurchtotalvalue.Text, txtUsrId.Text, FormatDateTime(Now, DateFormat.ShortDate))
+                            chkchk = db.insrtPaymentTable(paymentid, pmid, txtinvnumb.Text, dtinvdate.Text, dtsystemdate.Text, txtofficeid.Text, pvid, txtpurchtotalvalue.Text, 0, 0, txtpurchtotalvalue.Text, txtUsrId.Text, FormatDateTime(Now, DateFormat.ShortDate))
                             If chkchk = 0 Then
                                 For cnt = 0 To DataGridView.Rows.Count - 1
                                     'SAVES ALL THE DATA EXCEPT THE DELETED LINES

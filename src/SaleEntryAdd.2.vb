@@ -33,9 +33,9 @@ Partial Public Class SaleEntryAdd
 
     Private Sub cmbpartyid_TextChanged(sender As Object, e As KeyEventArgs) Handles cmbpartyid.KeyDown
         Dim dt As DataTable
-        Dim partyid2 As String
+        Dim partysql As String
         Dim sumgrand As Double
-        Dim actOpenngBalance As Double
+        Dim outstanding As Double
         Select Case e.KeyCode
             Case Keys.Enter, Keys.Tab
                 If cmbpartyid.Text <> "" And db.SelectData("Select count(SellerPartyID) from SellerPartyMaster where Partyname ='" & Replace(cmbpartyid.Text, "'", "''") & "' and Companyid=" & Me.txtofficeid.Text) > 0 Then
@@ -50,21 +50,21 @@ Partial Public Class SaleEntryAdd
                     cmbstate_AfterUpdate(Nothing, e)
 
                     sumgrand = 0
-                    actOpenngBalance = 0
-                    partyid2 = "select count(SellerPartyid) FROM ReceiptTable WHERE SellerPartyid =" & cmbpartyid.SelectedValue
-                    If db.SelectData(partyid2) > 0 Then
+                    outstanding = 0
+                    partysql = "select count(SellerPartyid) FROM ReceiptTable WHERE SellerPartyid =" & cmbpartyid.SelectedValue
+                    If db.SelectData(partysql) > 0 Then
 
-                        partyid2 = "SELECT Sum(GrandtotalAmount) AS SumOfGrandtotalAmount, Sum(PaidAmount) AS SumOfPaidAmount, Sum(DiscountAmt) AS SumOfDiscountAmt, Sum(BalanceAmount) AS SumOfBalanceAmount"
-                        partyid2 = partyid2 + " FROM ReceiptTable WHERE SellerPartyid =" & cmbpartyid.SelectedValue
-                        dt = cmn.load_datatable(partyid2)
+                        partysql = "SELECT Sum(GrandtotalAmount) AS SumOfGrandtotalAmount, Sum(PaidAmount) AS SumOfPaidAmount, Sum(DiscountAmt) AS SumOfDiscountAmt, Sum(BalanceAmount) AS SumOfBalanceAmount"
+                        partysql = partysql + " FROM ReceiptTable WHERE SellerPartyid =" & cmbpartyid.SelectedValue
+                        dt = cmn.load_datatable(partysql)
                         If dt.Rows.Count > 0 Then
                             sumgrand = dt.Rows(0).Item("SumOfGrandtotalAmount").ToString() - (Val(dt.Rows(0).Item("SumOfPaidAmount").ToString()) + Val(dt.Rows(0).Item("SumOfDiscountAmt").ToString()))
                         End If
-                        actOpenngBalance = sumgrand
-                        txtoutstanding.Text = Format(Val(actOpenngBalance), "0.00")
+                        outstanding = sumgrand
+                        txtoutstanding.Text = Format(Val(outstanding), "0.00")
                     Else
-                        actOpenngBalance = Val(0)
-                        txtoutstanding.Text = Format(Val(actOpenngBalance), "0.00")
+                        outstanding = Val(0)
+                        txtoutstanding.Text = Format(Val(outstanding), "0.00")
                     End If
                 Else
                     newparty = -1
