@@ -279,31 +279,31 @@ Public Class CashBookEntry
             If verify() = 0 Then
                 If chk = 1 Then
                     Dim Cashamt, pCashamt As Double
-                    Dim cshqty As Integer
-                    Dim loced As Integer
-                    cshqty = 0
-                    loced = 0
+                    Dim res As Integer
+                    Dim voucherledgerid As Integer
+                    res = 0
+                    voucherledgerid = 0
                     Cashamt = 0.0
                     pCashamt = 0.0
                     Cashamt = Val(txtclosingbal.Text)
                     pCashamt = Val(txtclosingbal.Text)
                     Try
                         If db.SelectData("Select count(Ledgerid) from LedgerMaster") = 0 Then
-                            loced = 1
-                            cshqty = db.insrtledger(loced, cmbledgerid.Text, txtofficeid.Text)
-                            If cshqty = -1 Then
+                            voucherledgerid = 1
+                            res = db.insrtledger(voucherledgerid, cmbledgerid.Text, txtofficeid.Text)
+                            If res = -1 Then
                                 Exit Sub
                             End If
                         Else
                             If db.SelectData("Select count(LedgerName) from LedgerMaster where LedgerName ='" & Replace(cmbledgerid.Text, "'", "''") & "'") = 0 Then
-                                loced = db.SelectData("Select max(Ledgerid) as mid from LedgerMaster")
-                                loced = loced + 1
-                                cshqty = db.insrtledger(loced, cmbledgerid.Text, txtofficeid.Text)
-                                If cshqty = -1 Then
+                                voucherledgerid = db.SelectData("Select max(Ledgerid) as mid from LedgerMaster")
+                                voucherledgerid = voucherledgerid + 1
+                                res = db.insrtledger(voucherledgerid, cmbledgerid.Text, txtofficeid.Text)
+                                If res = -1 Then
                                     Exit Sub
                                 End If
                             Else
-                                loced = db.SelectData("Select Ledgerid from LedgerMaster where LedgerName ='" & Replace(cmbledgerid.Text, "'", "''") & "'")
+                                voucherledgerid = db.SelectData("Select Ledgerid from LedgerMaster where LedgerName ='" & Replace(cmbledgerid.Text, "'", "''") & "'")
                             End If
                         End If
                     Catch ex As Exception
@@ -312,46 +312,46 @@ Public Class CashBookEntry
                     End Try
 
                     Dim rtrnval1 As Integer = 0
-                    Dim dcreate As Integer = 0
-                    Dim crcash As Double = 0
+                    Dim cashmode As Integer = 0
+                    Dim dailycashid As Double = 0
                     Dim dailytransid As Double = 0
                     Dim closebal As Double = 0
                     Dim d1, wherecls As String
 
                     If rdbtnreceipt.Checked = True Then
                         txtclosingbal.Text = Val(txtclosingbal.Text) + Val(txtamount.Text)
-                        dcreate = 1
+                        cashmode = 1
                     End If
                     If rdbtnpayment.Checked = True Then
                         txtclosingbal.Text = Val(txtclosingbal.Text) - Val(txtamount.Text)
-                        dcreate = 2
+                        cashmode = 2
                     End If
 
 
                     d1 = dttodaysdate.Text.Substring(3, 2) & "/" & dttodaysdate.Text.Substring(0, 2) & "/" & dttodaysdate.Text.Substring(6, 4)
 
                     If db.SelectData("Select count(DailyCashID) from DailyCashEntryMain") = 0 Then
-                        crcash = 1
+                        dailycashid = 1
                     Else
                         wherecls = "Select count(DailyCashID) from DailyCashEntryMain where CompanyID=" & txtofficeid.Text & " and CashDate =#" & d1 & "#"
                         If db.SelectData(wherecls) = 0 Then
-                            crcash = db.SelectData("Select max(DailyCashID) as mid from DailyCashEntryMain")
-                            crcash = crcash + 1
+                            dailycashid = db.SelectData("Select max(DailyCashID) as mid from DailyCashEntryMain")
+                            dailycashid = dailycashid + 1
                         Else
                             rtrnval1 = -1
                             wherecls = "Select DailyCashID from DailyCashEntryMain where CompanyID=" & txtofficeid.Text & " and CashDate =#" & d1 & "#"
-                            crcash = db.SelectData(wherecls)
+                            dailycashid = db.SelectData(wherecls)
                         End If
                     End If
 
                     Try
                         If rtrnval1 = 0 Then
-                            cshqty = db.InsertCashMain(crcash, dttodaysdate.Text, txtofficeid.Text, txtopeningbal.Text, txtclosingbal.Text)
+                            res = db.InsertCashMain(dailycashid, dttodaysdate.Text, txtofficeid.Text, txtopeningbal.Text, txtclosingbal.Text)
                         Else
-                            cshqty = db.UpdtCashMain(crcash, d1, txtopeningbal.Text, txtclosingbal.Text)
+                            res = db.UpdtCashMain(dailycashid, d1, txtopeningbal.Text, txtclosingbal.Text)
                         End If
 
-                        If cshqty = 0 Then
+                        If res = 0 Then
                             Try
                                 If db.SelectData("Select count(DailyCashTransid) from DailyCashTransaction") = 0 Then
                                     dailytransid = 1
@@ -360,30 +360,30 @@ Public Class CashBookEntry
                                     dailytransid = dailytransid + 1
                                 End If
 
-                                cshqty = db.insertCashTrans(dailytransid, crcash, txtcashmemno.Text, dttodaysdate.Text, txtofficeid.Text, loced, dcreate, Val(txtamount.Text), txtnaration.Text, Val(txtUsrId.Text), dttodaysdate.Text)
+                                res = db.insertCashTrans(dailytransid, dailycashid, txtcashmemno.Text, dttodaysdate.Text, txtofficeid.Text, voucherledgerid, cashmode, Val(txtamount.Text), txtnaration.Text, Val(txtUsrId.Text), dttodaysdate.Text)
 
-                                If cshqty = 0 Then
+                                If res = 0 Then
                                     Dim Billnumber1 As Integer = db.getBillnumber(6)
                                     Billnumber1 = Billnumber1 + 1
                                     db.updtbillnumber(Billnumber1, dttodaysdate.Text, 6)
                                     MsgBox("Cash Voucher Generated Successfully", MsgBoxStyle.Information, "Trader")
                                 Else
                                     closebal = Cashamt
-                                    db.updtcsh(crcash, dttodaysdate.Text, closebal)
+                                    db.updtcsh(dailycashid, dttodaysdate.Text, closebal)
                                     MsgBox("Error Generating Cash Voucher", MsgBoxStyle.Information, "Trader")
                                 End If
                             Catch ex As Exception
                                 db.SelectData("Delete from DailyCashTransaction where DailyCashTransid=" & dailytransid)
                                 closebal = Val(txtclosingbal.Text)
                                 closebal = closebal - Val(txtamount.Text)
-                                db.updtcsh(crcash, dttodaysdate.Text, closebal)
+                                db.updtcsh(dailycashid, dttodaysdate.Text, closebal)
                             End Try
                         Else
                             MsgBox("Error Generating Cash Voucher", MsgBoxStyle.Information, "Trader")
                         End If
                     Catch ex As Exception
-                        If cshqty = -1 And rtrnval1 = 0 Then
-                            db.SelectData("Delete from DailyCashEntryMain where DailyCashID=" & crcash)
+                        If res = -1 And rtrnval1 = 0 Then
+                            db.SelectData("Delete from DailyCashEntryMain where DailyCashID=" & dailycashid)
                         End If
                     End Try
                     btncancel_Click(Nothing, e)
@@ -391,20 +391,20 @@ Public Class CashBookEntry
 
                 ElseIf chk = 2 Then
 
-                    Dim dcreate As Integer
-                    Dim loced As Integer
+                    Dim cashmode As Integer
+                    Dim voucherledgerid As Integer
                     Dim rtrnval As Integer
                     Dim dailycashid, dailytransid As Double
                     Dim pvalue As Double
-                    Dim vnum As String
+                    Dim d1 As String
                     Dim prevamt, Cashamt, pCashamt As Double
                     pvalue = DataGridView.CurrentRow.Cells(5).Value
-                    vnum = dttodaysdate.Text.Substring(3, 2) & "/" & dttodaysdate.Text.Substring(0, 2) & "/" & dttodaysdate.Text.Substring(6, 4)
+                    d1 = dttodaysdate.Text.Substring(3, 2) & "/" & dttodaysdate.Text.Substring(0, 2) & "/" & dttodaysdate.Text.Substring(6, 4)
                     dailycashid = DataGridView.CurrentRow.Cells(8).Value
                     dailytransid = DataGridView.CurrentRow.Cells(7).Value
                     prevamt = 0
-                    dcreate = 0
-                    loced = 0
+                    cashmode = 0
+                    voucherledgerid = 0
                     rtrnval = 0
                     Cashamt = 0.0
                     pCashamt = 0.0
@@ -413,21 +413,21 @@ Public Class CashBookEntry
                     pCashamt = Val(txtclosingbal.Text)
                     If db.SelectData("Select count(LedgerName) from LedgerMaster where LedgerName ='" & Replace(cmbledgerid.Text, "'", "''") & "'") = 0 Then
                         If db.SelectData("Select count(Ledgerid) from LedgerMaster") = 0 Then
-                            loced = 1
-                            rtrnval = db.insrtledger(loced, cmbledgerid.Text, txtofficeid.Text)
+                            voucherledgerid = 1
+                            rtrnval = db.insrtledger(voucherledgerid, cmbledgerid.Text, txtofficeid.Text)
                             If rtrnval = -1 Then
                                 Exit Sub
                             End If
                         Else
-                            loced = db.SelectData("Select max(Ledgerid) as mid from LedgerMaster")
-                            loced = loced + 1
-                            rtrnval = db.insrtledger(loced, cmbledgerid.Text, txtofficeid.Text)
+                            voucherledgerid = db.SelectData("Select max(Ledgerid) as mid from LedgerMaster")
+                            voucherledgerid = voucherledgerid + 1
+                            rtrnval = db.insrtledger(voucherledgerid, cmbledgerid.Text, txtofficeid.Text)
                             If rtrnval = -1 Then
                                 Exit Sub
                             End If
                         End If
                     Else
-                        loced = db.SelectData("Select Ledgerid from LedgerMaster where LedgerName ='" & Replace(cmbledgerid.Text, "'", "''") & "'")
+                        voucherledgerid = db.SelectData("Select Ledgerid from LedgerMaster where LedgerName ='" & Replace(cmbledgerid.Text, "'", "''") & "'")
                     End If
 
                     If rdbtnreceipt.Checked = True Then
@@ -495,23 +495,23 @@ Public Class CashBookEntry
                             End If
                         End If
                     End If
-                    db.updtcsh(dailycashid, vnum, pCashamt)
+                    db.updtcsh(dailycashid, d1, pCashamt)
 
                     If rdbtnreceipt.Checked = True Then
-                        dcreate = 1
+                        cashmode = 1
                     End If
                     If rdbtnpayment.Checked = True Then
-                        dcreate = 2
+                        cashmode = 2
                     End If
 
                     If rdbtnreceipt.Checked = True Then
-                        dcreate = 1
+                        cashmode = 1
                     End If
                     If rdbtnpayment.Checked = True Then
-                        dcreate = 2
+                        cashmode = 2
                     End If
 
-                    rtrnval = db.UpdateCashTrans(DataGridView.CurrentRow.Cells(7).Value, DataGridView.CurrentRow.Cells(8).Value, txtcashmemno.Text, dttodaysdate.Text, DataGridView.CurrentRow.Cells(13).Value, loced, dcreate, Val(txtamount.Text), txtnaration.Text, Val(txtUsrId.Text), dttodaysdate.Text)
+                    rtrnval = db.UpdateCashTrans(DataGridView.CurrentRow.Cells(7).Value, DataGridView.CurrentRow.Cells(8).Value, txtcashmemno.Text, dttodaysdate.Text, DataGridView.CurrentRow.Cells(13).Value, voucherledgerid, cashmode, Val(txtamount.Text), txtnaration.Text, Val(txtUsrId.Text), dttodaysdate.Text)
                     If rtrnval = 0 Then
                         MsgBox("Cash Updated Successfully", MsgBoxStyle.Information, "Trader")
                     Else
