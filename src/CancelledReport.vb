@@ -83,7 +83,7 @@ Public Class CancelledReport
         Dim totpdamt As Double
         Dim totbalamt As Double
         Dim slno As String
-        Dim veh() As String
+        Dim row() As String
         If db.GetPermission(txtUsrId.Text, Moduleid, 4) = -1 Then
             ' The pickers show dd/MM/yyyy. Day, month and year are cut from fixed positions and
             ' rejoined month-first for the #...# date literals, so this depends on the picker's
@@ -129,24 +129,24 @@ Public Class CancelledReport
                 slno = 0
 
                 For i = 0 To tb.Rows.Count - 1
-                    ReDim veh(10)
+                    ReDim row(10)
                     slno = slno + 1
-                    veh(0) = slno
-                    veh(1) = db.getcompname(tb.Rows(i).Item("OfficeID").ToString)
-                    veh(2) = tb.Rows(i).Item("Chall_Sale_No").ToString
-                    veh(3) = tb.Rows(i).Item("Chall_Sale_Date1").ToString
+                    row(0) = slno
+                    row(1) = db.getcompname(tb.Rows(i).Item("OfficeID").ToString)
+                    row(2) = tb.Rows(i).Item("Chall_Sale_No").ToString
+                    row(3) = tb.Rows(i).Item("Chall_Sale_Date1").ToString
                     ' Val gives 0 for empty or non-numeric text, so a missing amount adds nothing
                     ' to the totals.
-                    veh(4) = Format(Val(tb.Rows(i).Item("TotalAmount").ToString), "0.00")
+                    row(4) = Format(Val(tb.Rows(i).Item("TotalAmount").ToString), "0.00")
                     totbillamt = totbillamt + Val(tb.Rows(i).Item("TotalAmount").ToString)
-                    veh(5) = Format(Val(tb.Rows(i).Item("PaidAmount").ToString), "0.00")
+                    row(5) = Format(Val(tb.Rows(i).Item("PaidAmount").ToString), "0.00")
                     totpdamt = totpdamt + Val(tb.Rows(i).Item("PaidAmount").ToString)
-                    veh(6) = Format(Val(tb.Rows(i).Item("BalanceAmount").ToString), "0.00")
+                    row(6) = Format(Val(tb.Rows(i).Item("BalanceAmount").ToString), "0.00")
                     totbalamt = totbalamt + Val(tb.Rows(i).Item("BalanceAmount").ToString)
-                    veh(7) = tb.Rows(i).Item("CancelDate1").ToString
-                    veh(8) = tb.Rows(i).Item("CancelRemarks").ToString
-                    veh(9) = db.getloginname(tb.Rows(i).Item("CreatedBy").ToString)
-                    Me.DataGridView.Rows.Add(veh)
+                    row(7) = tb.Rows(i).Item("CancelDate1").ToString
+                    row(8) = tb.Rows(i).Item("CancelRemarks").ToString
+                    row(9) = db.getloginname(tb.Rows(i).Item("CreatedBy").ToString)
+                    Me.DataGridView.Rows.Add(row)
                 Next i
 
                 ' This must run after every row is added. Rows are ordered by CancelDate, not
@@ -168,15 +168,15 @@ Public Class CancelledReport
     Private Sub GenerateUniqueData()
         ' Rows(0) needs at least one row, which holds because this is only called when the query
         ' returned rows.
-        Dim prev_acc_name As String = DataGridView.Rows(0).Cells(1).Value
+        Dim prev_office_name As String = DataGridView.Rows(0).Cells(1).Value
 
         For r As Integer = 1 To DataGridView.Rows.Count - 1
             ' Each row is compared with the last name shown, so a run of one office keeps the name
             ' only on its first row.
-            If DataGridView.Rows(r).Cells(1).Value = prev_acc_name Then
+            If DataGridView.Rows(r).Cells(1).Value = prev_office_name Then
                 DataGridView.Rows(r).Cells(1).Value = String.Empty
             Else
-                prev_acc_name = DataGridView.Rows(r).Cells(1).Value
+                prev_office_name = DataGridView.Rows(r).Cells(1).Value
             End If
         Next
     End Sub

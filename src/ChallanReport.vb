@@ -172,8 +172,8 @@ Public Class ChallanReport
         Dim stdate As String
         Dim endate As String
         Dim dt As DataTable
-        Dim tamt, totbamt, totgamt, totvatamt As Double
-        Dim vatamt As Double
+        Dim totpdamt, totbamt, totgamt, totvatamt As Double
+        Dim unittotal As Double
         Dim autoid As String
 
         If db.GetPermission(txtUsrId.Text, Moduleid, 4) = -1 Then
@@ -301,7 +301,7 @@ Public Class ChallanReport
 
                 dt = cmn.load_datatable(str)
                 If dt.Rows.Count > 0 Then
-                    tamt = 0
+                    totpdamt = 0
                     totgamt = 0
                     totbamt = 0
                     totvatamt = 0
@@ -323,7 +323,7 @@ Public Class ChallanReport
                         totgamt = totgamt + Val(dt.Rows(i)("GrandtotalAmount").ToString)
 
                         arr(10) = Format(Val(dt.Rows(i)("PaidAmount").ToString), "0.00")
-                        tamt = tamt + Val(dt.Rows(i)("PaidAmount").ToString)
+                        totpdamt = totpdamt + Val(dt.Rows(i)("PaidAmount").ToString)
 
                         arr(11) = Format(Val(dt.Rows(i)("BalanceAmount").ToString), "0.00")
                         totbamt = totbamt + Val(dt.Rows(i)("BalanceAmount").ToString)
@@ -332,7 +332,7 @@ Public Class ChallanReport
 
                     GenerateUniqueData()
                     txttotamt.Text = Format(Val(totgamt), "0.00")
-                    txtpaidamt.Text = Format(Val(tamt), "0.00")
+                    txtpaidamt.Text = Format(Val(totpdamt), "0.00")
                     txtbalamt.Text = Format(Val(totbamt), "0.00")
                     txttotvatamt.Text = Format(Val(totvatamt), "0.00")
                 Else
@@ -462,7 +462,7 @@ Public Class ChallanReport
 
                 dt = cmn.load_datatable(str)
                 If dt.Rows.Count > 0 Then
-                    vatamt = 0
+                    unittotal = 0
                     For i As Integer = 0 To dt.Rows.Count - 1
                         Dim arr(15) As String
                         arr(0) = db.getcompname(dt.Rows(i)("CompanyID").ToString)
@@ -477,10 +477,10 @@ Public Class ChallanReport
                         arr(9) = db.getvatperc(dt.Rows(i)("VATID").ToString)
                         arr(10) = Format(Val(dt.Rows(i)("VatAmount").ToString), "0.00")
                         arr(11) = Format(Val(dt.Rows(i)("TotalSalePrice").ToString), "0.00")
-                        vatamt = vatamt + Val(dt.Rows(i)("TotalSalePrice").ToString)
+                        unittotal = unittotal + Val(dt.Rows(i)("TotalSalePrice").ToString)
                         Detailgrid.Rows.Add(arr)
                     Next
-                    txtunittotal.Text = Format(Val(vatamt), "0.00")
+                    txtunittotal.Text = Format(Val(unittotal), "0.00")
                     GenerateUniqueData()
                 Else
                     txtunittotal.Text = Format(0, "0.00")

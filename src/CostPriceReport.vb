@@ -206,7 +206,6 @@ Public Class CostPriceReport
     ''' </summary>
     Private Sub GenerateUniqueData()
         Dim str As String = ""
-        Dim val As String = ""
         str = DataGridView.Rows(0).Cells(1).Value
         For n As Integer = 1 To DataGridView.Rows.Count - 1
 

@@ -250,12 +250,12 @@ Public Class MainFrm
 
     Private Sub EnterInitialRateToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles EnterInitialRateToolStripMenuItem.Click
 
-        Dim BtchFrm As New GodownMaster
-        BtchFrm.PassedText = txtUsrId.Text
-        BtchFrm.PassedcompText = txtcompid.Text
+        Dim GodownFrm As New GodownMaster
+        GodownFrm.PassedText = txtUsrId.Text
+        GodownFrm.PassedcompText = txtcompid.Text
         Me.Hide()
-        BtchFrm.StartPosition = FormStartPosition.CenterScreen
-        BtchFrm.ShowDialog()
+        GodownFrm.StartPosition = FormStartPosition.CenterScreen
+        GodownFrm.ShowDialog()
     End Sub
 
 
@@ -407,12 +407,12 @@ Public Class MainFrm
     End Sub
 
     Private Sub RETURNToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles RETURNToolStripMenuItem.Click
-        Dim Sales_cancel As New Salereturn
-        Sales_cancel.PassedText = txtUsrId.Text
-        Sales_cancel.PassedcompText = txtcompid.Text
+        Dim SaleRtn As New Salereturn
+        SaleRtn.PassedText = txtUsrId.Text
+        SaleRtn.PassedcompText = txtcompid.Text
         Me.Hide()
-        Sales_cancel.StartPosition = FormStartPosition.CenterScreen
-        Sales_cancel.ShowDialog()
+        SaleRtn.StartPosition = FormStartPosition.CenterScreen
+        SaleRtn.ShowDialog()
     End Sub
 
     Private Sub RECEUTPSToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles RECEUTPSToolStripMenuItem.Click
@@ -441,20 +441,20 @@ Public Class MainFrm
         CSHMAIN.ShowDialog()
     End Sub
     Private Sub CASHTRANSACTIONToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles CASHTRANSACTIONToolStripMenuItem.Click
-        Dim CSHMAIN As New CashBookEntry
-        CSHMAIN.PassedText = txtUsrId.Text
-        CSHMAIN.PassedcompText = txtcompid.Text
+        Dim CshBkEntry As New CashBookEntry
+        CshBkEntry.PassedText = txtUsrId.Text
+        CshBkEntry.PassedcompText = txtcompid.Text
         Me.Hide()
-        CSHMAIN.StartPosition = FormStartPosition.CenterScreen
-        CSHMAIN.ShowDialog()
+        CshBkEntry.StartPosition = FormStartPosition.CenterScreen
+        CshBkEntry.ShowDialog()
     End Sub
     Private Sub SaleReprintToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles SaleReprintToolStripMenuItem.Click
-        Dim slrpt As New SaleReprint
-        slrpt.PassedText = txtUsrId.Text
-        slrpt.PassedcompText = txtcompid.Text
+        Dim slreprint As New SaleReprint
+        slreprint.PassedText = txtUsrId.Text
+        slreprint.PassedcompText = txtcompid.Text
         Me.Hide()
-        slrpt.StartPosition = FormStartPosition.CenterScreen
-        slrpt.ShowDialog()
+        slreprint.StartPosition = FormStartPosition.CenterScreen
+        slreprint.ShowDialog()
     End Sub
 
 
@@ -751,11 +751,11 @@ Public Class MainFrm
     End Sub
 
     Private Sub EnterOpeningStockToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles EnterOpeningStockToolStripMenuItem.Click
-        Dim stR As New OpeningStock
-        stR.PassedText = txtUsrId.Text
-        stR.PassedcompText = txtcompid.Text
+        Dim opstk As New OpeningStock
+        opstk.PassedText = txtUsrId.Text
+        opstk.PassedcompText = txtcompid.Text
         Me.Hide()
-        stR.StartPosition = FormStartPosition.CenterScreen
-        stR.ShowDialog()
+        opstk.StartPosition = FormStartPosition.CenterScreen
+        opstk.ShowDialog()
     End Sub
 End Class

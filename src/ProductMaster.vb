@@ -352,12 +352,12 @@ Public Class ProductMaster
             If chk = 2 Then Exit Sub
 
             '(2)
-            Dim dttableCOMP As DataTable
+            Dim dttablePROD As DataTable
             Dim strSQL As String
             strSQL = "Select distinct ProductID, ProductName from ProductMaster "
             strSQL = strSQL + " where GroupName='" + SqlText(cmbgroupid.Text) + "' and ProductCompanyName = '" + SqlText(cmbcompid.Text) + "' order by ProductName, ProductID"
-            dttableCOMP = cmn.load_datatable(strSQL)
-            Me.cmbprodid.DataSource = dttableCOMP
+            dttablePROD = cmn.load_datatable(strSQL)
+            Me.cmbprodid.DataSource = dttablePROD
             Me.cmbprodid.ValueMember = "ProductID"
             Me.cmbprodid.DisplayMember = "ProductName"
             Me.cmbprodid.Text = ""
@@ -373,12 +373,12 @@ Public Class ProductMaster
 
                     If chk = 1 Then
                         '(2)
-                        Dim dttableCOMP As DataTable
+                        Dim dttablePROD As DataTable
                         Dim strSQL As String
                         strSQL = "Select distinct ProductID, ProductName from ProductMaster "
                         strSQL = strSQL + " where GroupName='" + SqlText(cmbgroupid.Text) + "' and ProductCompanyName = '" + SqlText(cmbcompid.Text) + "' order by ProductName, ProductID"
-                        dttableCOMP = cmn.load_datatable(strSQL)
-                        Me.cmbprodid.DataSource = dttableCOMP
+                        dttablePROD = cmn.load_datatable(strSQL)
+                        Me.cmbprodid.DataSource = dttablePROD
                         Me.cmbprodid.ValueMember = "ProductID"
                         Me.cmbprodid.DisplayMember = "ProductName"
                         Me.cmbprodid.Text = ""
@@ -524,7 +524,7 @@ Public Class ProductMaster
     ''' </summary>
     Private Sub btnAdd_Click(sender As System.Object, e As System.EventArgs) Handles btnAdd.Click
         If verify() = 0 Then
-            Dim intSLNo As Integer
+            Dim intmainprodid As Integer
             Dim strsql As String
             Dim intgroupid As Integer
             Dim varRes As Integer
@@ -534,7 +534,7 @@ Public Class ProductMaster
             Dim intsl As Integer
             If chk = 1 Then
                 If db.GetPermission(txtUsrId.Text, Moduleid, 1) = -1 Then
-                    intSLNo = 0
+                    intmainprodid = 0
                     intgroupid = 0
                     intcompid = 0
                     intprodid = 0
@@ -542,7 +542,7 @@ Public Class ProductMaster
                     intsl = 0
                     ' On an empty table every id starts at 1.
                     If db.SelectData("Select count(*) from ProductMaster") = 0 Then
-                        intSLNo = 1
+                        intmainprodid = 1
                         intgroupid = 1
                         intcompid = 1
                         intprodid = 1
@@ -551,8 +551,8 @@ Public Class ProductMaster
                         If db.SelectData("Select count(*) from ProductMaster") > 0 Then
                             ' The new MainProductID is the current highest plus one, so a highest
                             ' of 41 gives 42.
-                            intSLNo = db.SelectData("Select max(MainProductID) as mid from ProductMaster")
-                            intSLNo = intSLNo + 1
+                            intmainprodid = db.SelectData("Select max(MainProductID) as mid from ProductMaster")
+                            intmainprodid = intmainprodid + 1
                         End If
 
 
@@ -630,7 +630,7 @@ Public Class ProductMaster
                         ' insrtProduct returning 0 means success. An exception is turned into -1
                         ' so the user still gets the error message. The active flag is stored as
                         ' -1 or 0 to match the YNActive = -1 filters in loadcombo.
-                        intsl = db.insrtProduct(intSLNo, intgroupid, intcompid, intprodid, intitemid, cmbgroupid.Text, cmbcompid.Text, cmbprodid.Text, cmbitemid.Text, CInt(txtbenchmark.Text), IIf(chkynactive.Checked, -1, 0), txtUsrId.Text, dttransdate.Text, txthsncode.Text, txtgstperc.Text)
+                        intsl = db.insrtProduct(intmainprodid, intgroupid, intcompid, intprodid, intitemid, cmbgroupid.Text, cmbcompid.Text, cmbprodid.Text, cmbitemid.Text, CInt(txtbenchmark.Text), IIf(chkynactive.Checked, -1, 0), txtUsrId.Text, dttransdate.Text, txthsncode.Text, txtgstperc.Text)
                     Catch ex As Exception
                         intsl = -1
                     End Try

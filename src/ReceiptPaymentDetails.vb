@@ -276,7 +276,7 @@ Public Class ReceiptPaymentDetails
     Private Sub btnshow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnshow.Click
         DataGridView.Rows.Clear()
         Dim dt As DataTable
-        Dim Qry As String = "", strarry() As String, freq As Integer
+        Dim Qry As String = "", strarry() As String, i As Integer
 
         ' User id 1 sees every office. Any other id is limited to CompanyID equal to txtofficeid.
         ' The two blocks exclude each other. Payments, Receipts and Search are one radio group, so
@@ -505,53 +505,53 @@ Public Class ReceiptPaymentDetails
         ' An empty result shows a message and puts the form back to Payments/All through
         ' btncancel_Click.
         If dt.Rows.Count > 0 Then
-            For freq = 0 To dt.Rows.Count - 1
+            For i = 0 To dt.Rows.Count - 1
                 ' A fresh array per row, so no value carries over from the previous row. Slots 0
                 ' to 11 fill the grid columns in designer order, Office through Desc. Reordering
                 ' those columns moves data under the wrong headers.
                 ReDim strarry(20)
-                strarry(0) = db.getcompname(dt.Rows(freq)("CompanyID").ToString())
+                strarry(0) = db.getcompname(dt.Rows(i)("CompanyID").ToString())
                 If rdbtnpayments.Checked = True Or rdbtnpaysearch.Checked = True Then
-                    strarry(1) = db.getPartyName(dt.Rows(freq)("PurchasePartyid").ToString(), 2)
-                    strarry(2) = dt.Rows(freq)("InvoiceNumber").ToString()
+                    strarry(1) = db.getPartyName(dt.Rows(i)("PurchasePartyid").ToString(), 2)
+                    strarry(2) = dt.Rows(i)("InvoiceNumber").ToString()
                     ' The payment date is read from PaymentTable by PaymentID, one extra query per
                     ' row. Receipt rows take ReceiptDate1 from the details query itself.
-                    strarry(3) = db.SelectData("Select format(PaymentDate,""dd/MM/yyyy"") as PaymentDate1 from PaymentTable where PaymentID= " & dt.Rows(freq)("PaymentID").ToString())
+                    strarry(3) = db.SelectData("Select format(PaymentDate,""dd/MM/yyyy"") as PaymentDate1 from PaymentTable where PaymentID= " & dt.Rows(i)("PaymentID").ToString())
                 End If
                 If rdbtnreceipts.Checked = True Or rdbtnsalesearch.Checked = True Then
-                    strarry(1) = db.getPartyName(dt.Rows(freq)("SellerPartyid").ToString(), 1)
-                    strarry(2) = dt.Rows(freq)("CashMemoNumb").ToString()
-                    strarry(3) = dt.Rows(freq)("ReceiptDate1").ToString()
+                    strarry(1) = db.getPartyName(dt.Rows(i)("SellerPartyid").ToString(), 1)
+                    strarry(2) = dt.Rows(i)("CashMemoNumb").ToString()
+                    strarry(3) = dt.Rows(i)("ReceiptDate1").ToString()
                 End If
 
-                strarry(4) = db.getmode(dt.Rows(freq)("ByWhat").ToString())
+                strarry(4) = db.getmode(dt.Rows(i)("ByWhat").ToString())
                 ' The amount always comes from the parent table by PaymentID or ReceiptID. Several
                 ' detail rows with the same id each show that id's full PaidAmount.
                 If rdbtnpayments.Checked = True Or rdbtnpaysearch.Checked = True Then
-                    strarry(5) = db.SelectData("Select PaidAmount from PaymentTable where PaymentID= " & dt.Rows(freq)("PaymentID").ToString())
+                    strarry(5) = db.SelectData("Select PaidAmount from PaymentTable where PaymentID= " & dt.Rows(i)("PaymentID").ToString())
                 Else
-                    strarry(5) = db.SelectData("Select PaidAmount from ReceiptTable where ReceiptID= " & dt.Rows(freq)("ReceiptID").ToString())
+                    strarry(5) = db.SelectData("Select PaidAmount from ReceiptTable where ReceiptID= " & dt.Rows(i)("ReceiptID").ToString())
                 End If
 
-                strarry(6) = dt.Rows(freq)("ChequeNo").ToString()
+                strarry(6) = dt.Rows(i)("ChequeNo").ToString()
                 ' A date of 01/01/1900 is shown as a blank cell. The test compares the dd/MM/yyyy
                 ' text built by the query, so the format string and this literal must change
                 ' together.
-                If dt.Rows(freq)("ChequeDate1").ToString() = "01/01/1900" Then
+                If dt.Rows(i)("ChequeDate1").ToString() = "01/01/1900" Then
                     strarry(7) = ""
                 Else
-                    strarry(7) = dt.Rows(freq)("ChequeDate1").ToString()
+                    strarry(7) = dt.Rows(i)("ChequeDate1").ToString()
                 End If
-                strarry(8) = dt.Rows(freq)("BankName").ToString()
-                strarry(9) = dt.Rows(freq)("RTGSNEFT_TransCd").ToString()
-                If dt.Rows(freq)("TransDate1").ToString() = "01/01/1900" Then
+                strarry(8) = dt.Rows(i)("BankName").ToString()
+                strarry(9) = dt.Rows(i)("RTGSNEFT_TransCd").ToString()
+                If dt.Rows(i)("TransDate1").ToString() = "01/01/1900" Then
                     strarry(10) = ""
                 Else
-                    strarry(10) = dt.Rows(freq)("TransDate1").ToString()
+                    strarry(10) = dt.Rows(i)("TransDate1").ToString()
                 End If
-                strarry(11) = dt.Rows(freq)("OtherDescrip").ToString()
+                strarry(11) = dt.Rows(i)("OtherDescrip").ToString()
 
-                DataGridView.Rows.Add(CType(strarry, Object()))
+                DataGridView.Rows.Add(strarry)
             Next
             generateUniqueData()
         Else

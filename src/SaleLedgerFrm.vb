@@ -152,7 +152,7 @@ Public Class SaleLedgerFrm
         Dim fromdate, Todate As String
         Dim Mydata As DataTable
         Dim query As String
-        Dim unique As String
+        Dim slno As String
         Dim tot, totdisc, totpaid, totdue As Double
         Dim INrow As Integer
         Dim Arow() As String
@@ -231,7 +231,7 @@ Public Class SaleLedgerFrm
             If Mydata.Rows.Count > 0 Then
                 ' The serial counts only the rows added, so numbering stays consecutive when rows
                 ' are skipped.
-                unique = 0
+                slno = 0
 
                 For INrow = 0 To Mydata.Rows.Count - 1
                     ' A fresh array for each row, since ReDim without Preserve clears it, so no
@@ -239,8 +239,8 @@ Public Class SaleLedgerFrm
                     ReDim Arow(10)
 
                     If CInt(txtUsrId.Text) = 1 Then
-                        unique = unique + 1
-                        Arow(0) = unique
+                        slno = slno + 1
+                        Arow(0) = slno
                         Arow(1) = db.getcompname(Mydata.Rows(INrow)("CompanyID").ToString)
                         Arow(2) = db.getPartyName(Mydata.Rows(INrow)("SellerPartyid").ToString, 1)
                         Arow(3) = Mydata.Rows(INrow)("CashMemoNumb").ToString
@@ -261,8 +261,8 @@ Public Class SaleLedgerFrm
                         query = "Select YNPermanent from SaleTableMain where CashMemoNumb='" & Mydata.Rows(INrow)("CashMemoNumb").ToString.Replace("'", "''") & "'"
                         chkPerm = Convert.ToBoolean(db.SelectData(query))
                         If chkPerm = -1 Then
-                            unique = unique + 1
-                            Arow(0) = unique
+                            slno = slno + 1
+                            Arow(0) = slno
                             Arow(1) = db.getcompname(Mydata.Rows(INrow)("CompanyID").ToString)
                             Arow(2) = db.getPartyName(Mydata.Rows(INrow)("SellerPartyid").ToString, 1)
                             Arow(3) = Mydata.Rows(INrow)("CashMemoNumb").ToString
@@ -344,15 +344,15 @@ Public Class SaleLedgerFrm
             ' An empty result leaves the grid cleared and shows a message. The totals boxes keep
             ' their previous text.
             If VcDataTable.Rows.Count > 0 Then
-                unique = 0
+                slno = 0
 
                 For INrow1 = 0 To VcDataTable.Rows.Count - 1
                     ReDim Arow1(10)
 
 
                     If CInt(txtUsrId.Text) = 1 Then
-                        unique = unique + 1
-                        Arow1(0) = unique
+                        slno = slno + 1
+                        Arow1(0) = slno
                         Arow1(1) = db.getcompname(VcDataTable.Rows(INrow1)("CompanyID").ToString)
                         Arow1(2) = db.getPartyName(VcDataTable.Rows(INrow1)("SellerPartyid").ToString, 1)
                         Arow1(3) = VcDataTable.Rows(INrow1)("CashMemoNumb").ToString
@@ -368,8 +368,8 @@ Public Class SaleLedgerFrm
                         query = "Select YNPermanent from SaleTableMain where CashMemoNumb='" & VcDataTable.Rows(INrow1)("CashMemoNumb").ToString.Replace("'", "''") & "'"
                         chkPerm = Convert.ToBoolean(db.SelectData(query))
                         If chkPerm = -1 Then
-                            unique = unique + 1
-                            Arow1(0) = unique
+                            slno = slno + 1
+                            Arow1(0) = slno
                             Arow1(1) = db.getcompname(VcDataTable.Rows(INrow1)("CompanyID").ToString)
                             Arow1(2) = db.getPartyName(VcDataTable.Rows(INrow1)("SellerPartyid").ToString, 1)
                             Arow1(3) = VcDataTable.Rows(INrow1)("CashMemoNumb").ToString
@@ -417,58 +417,58 @@ Public Class SaleLedgerFrm
     ''' no rows it does nothing.
     ''' </summary>
     Private Sub GenerateUniqueData()
-        Dim chk As String
+        Dim prevval As String
         Dim j, k, k1, q, i As Integer
         ' Visible is false whenever the parent group box is hidden. Callers set the group box
         ' visibility before calling, so only the grid on screen is processed.
         If Detailgrid.Visible = True AndAlso Detailgrid.Rows.Count > 0 Then
-            chk = Detailgrid.Rows(0).Cells(1).Value
+            prevval = Detailgrid.Rows(0).Cells(1).Value
             For k1 = 1 To Detailgrid.Rows.Count - 1
-                If Detailgrid.Rows(k1).Cells(1).Value = chk Then
+                If Detailgrid.Rows(k1).Cells(1).Value = prevval Then
                     Detailgrid.Rows(k1).Cells(1).Value = String.Empty
                 Else
-                    chk = Detailgrid.Rows(k1).Cells(1).Value
+                    prevval = Detailgrid.Rows(k1).Cells(1).Value
                 End If
             Next
 
             ' Cash memo number column. Blanked on repeats the same way as the office column.
-            chk = Detailgrid.Rows(0).Cells(3).Value
+            prevval = Detailgrid.Rows(0).Cells(3).Value
             For k = 1 To Detailgrid.Rows.Count - 1
-                If Detailgrid.Rows(k).Cells(3).Value = chk Then
+                If Detailgrid.Rows(k).Cells(3).Value = prevval Then
                     Detailgrid.Rows(k).Cells(3).Value = String.Empty
                 Else
-                    chk = Detailgrid.Rows(k).Cells(3).Value
+                    prevval = Detailgrid.Rows(k).Cells(3).Value
                 End If
             Next
             ' Cash memo date column, blanked on repeats independently of the memo number.
-            chk = Detailgrid.Rows(0).Cells(4).Value
+            prevval = Detailgrid.Rows(0).Cells(4).Value
             For j = 1 To Detailgrid.Rows.Count - 1
-                If Detailgrid.Rows(j).Cells(4).Value = chk Then
+                If Detailgrid.Rows(j).Cells(4).Value = prevval Then
                     Detailgrid.Rows(j).Cells(4).Value = String.Empty
                 Else
-                    chk = Detailgrid.Rows(j).Cells(4).Value
+                    prevval = Detailgrid.Rows(j).Cells(4).Value
                 End If
             Next
             ' Bill amount column, blanked where the memo number was blanked above. That is what
             ' makes the detail bill total count each memo once.
-            chk = Detailgrid.Rows(0).Cells(6).Value
+            prevval = Detailgrid.Rows(0).Cells(6).Value
             For q = 1 To Detailgrid.Rows.Count - 1
                 If Detailgrid.Rows(q).Cells(3).Value = String.Empty Then
                     Detailgrid.Rows(q).Cells(6).Value = String.Empty
                 Else
-                    chk = Detailgrid.Rows(q).Cells(6).Value
+                    prevval = Detailgrid.Rows(q).Cells(6).Value
                 End If
             Next
         End If
         ' The summary grid blanks only the repeated office names, since its rows are already one
         ' per memo.
         If SummaryGrid.Visible = True AndAlso SummaryGrid.Rows.Count > 0 Then
-            chk = SummaryGrid.Rows(0).Cells(1).Value
+            prevval = SummaryGrid.Rows(0).Cells(1).Value
             For i = 1 To SummaryGrid.Rows.Count - 1
-                If SummaryGrid.Rows(i).Cells(1).Value = chk Then
+                If SummaryGrid.Rows(i).Cells(1).Value = prevval Then
                     SummaryGrid.Rows(i).Cells(1).Value = String.Empty
                 Else
-                    chk = SummaryGrid.Rows(i).Cells(1).Value
+                    prevval = SummaryGrid.Rows(i).Cells(1).Value
                 End If
             Next
         End If

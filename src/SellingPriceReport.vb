@@ -138,41 +138,41 @@ Public Class SellingPriceReport
             DataGridView.Rows.Clear()
             sDate = dtfromdate.Text.Substring(3, 2) + "/" + dtfromdate.Text.Substring(0, 2) + "/" + dtfromdate.Text.Substring(6, 4)
             eDate = dttodate.Text.Substring(3, 2) + "/" + dttodate.Text.Substring(0, 2) + "/" + dttodate.Text.Substring(6, 4)
-            Dim dt As DataTable, Show As String
+            Dim dt As DataTable, SQLstr As String
             If rdbtnAll.Checked = True Then
                 If CInt(txtUsrId.Text) = 1 Then
-                    Show = "SELECT GroupID, ProductCompanyID, ProductID, ProductItemID, SellerPartyID, UnitPrice, format(CashMemoDate,""dd/MM/yyyy"") as CashMemoDate1, SaleTableMain.CompanyID"
-                    Show = Show + " FROM SaleTableMain INNER JOIN SaleTableDetail ON SaleTableMain.SaleID = SaleTableDetail.SaleID"
-                    Show = Show + " WHERE CashMemoDate >=#" & sDate & "# and CashMemoDate <=#" & eDate & "#  and Description <>""ZZZZZ"""
-                    Show = Show + " GROUP BY SaleTableMain.CompanyID, GroupID, ProductCompanyID, ProductID, ProductItemID, SellerPartyID, UnitPrice, CashMemoDate"
-                    Show = Show + " ORDER BY GroupID, ProductCompanyID, ProductID, ProductItemID;"
+                    SQLstr = "SELECT GroupID, ProductCompanyID, ProductID, ProductItemID, SellerPartyID, UnitPrice, format(CashMemoDate,""dd/MM/yyyy"") as CashMemoDate1, SaleTableMain.CompanyID"
+                    SQLstr = SQLstr + " FROM SaleTableMain INNER JOIN SaleTableDetail ON SaleTableMain.SaleID = SaleTableDetail.SaleID"
+                    SQLstr = SQLstr + " WHERE CashMemoDate >=#" & sDate & "# and CashMemoDate <=#" & eDate & "#  and Description <>""ZZZZZ"""
+                    SQLstr = SQLstr + " GROUP BY SaleTableMain.CompanyID, GroupID, ProductCompanyID, ProductID, ProductItemID, SellerPartyID, UnitPrice, CashMemoDate"
+                    SQLstr = SQLstr + " ORDER BY GroupID, ProductCompanyID, ProductID, ProductItemID;"
                 Else
-                    Show = "SELECT GroupID, ProductCompanyID, ProductID, ProductItemID, SellerPartyID, UnitPrice, format(CashMemoDate,""dd/MM/yyyy"") as CashMemoDate1, SaleTableMain.CompanyID"
-                    Show = Show + " FROM SaleTableMain INNER JOIN SaleTableDetail ON SaleTableMain.SaleID = SaleTableDetail.SaleID"
-                    Show = Show + " WHERE SaleTableMain.CompanyID=" & txtofficeid.Text & " and CashMemoDate >=#" & sDate & "# and CashMemoDate <=#" & eDate & "#  and Description <>""ZZZZZ"""
-                    Show = Show + " GROUP BY SaleTableMain.CompanyID, GroupID, ProductCompanyID, ProductID, ProductItemID, SellerPartyID, UnitPrice, CashMemoDate"
-                    Show = Show + " ORDER BY GroupID, ProductCompanyID, ProductID, ProductItemID;"
+                    SQLstr = "SELECT GroupID, ProductCompanyID, ProductID, ProductItemID, SellerPartyID, UnitPrice, format(CashMemoDate,""dd/MM/yyyy"") as CashMemoDate1, SaleTableMain.CompanyID"
+                    SQLstr = SQLstr + " FROM SaleTableMain INNER JOIN SaleTableDetail ON SaleTableMain.SaleID = SaleTableDetail.SaleID"
+                    SQLstr = SQLstr + " WHERE SaleTableMain.CompanyID=" & txtofficeid.Text & " and CashMemoDate >=#" & sDate & "# and CashMemoDate <=#" & eDate & "#  and Description <>""ZZZZZ"""
+                    SQLstr = SQLstr + " GROUP BY SaleTableMain.CompanyID, GroupID, ProductCompanyID, ProductID, ProductItemID, SellerPartyID, UnitPrice, CashMemoDate"
+                    SQLstr = SQLstr + " ORDER BY GroupID, ProductCompanyID, ProductID, ProductItemID;"
                 End If
             End If
             If rdbtnparticular.Checked = True Then
                 If CInt(txtUsrId.Text) = 1 Then
-                    Show = "SELECT GroupID, ProductCompanyID, ProductID, ProductItemID, SellerPartyID, UnitPrice, format(CashMemoDate,""dd/MM/yyyy"") as CashMemoDate1, SaleTableMain.CompanyID"
-                    Show = Show + " FROM SaleTableMain INNER JOIN SaleTableDetail ON SaleTableMain.SaleID = SaleTableDetail.SaleID"
-                    Show = Show + " WHERE CashMemoDate >=#" & sDate & "# and CashMemoDate <=#" & eDate & "# and Description <>""ZZZZZ"""
-                    Show = Show + " AND (GroupID=" & txtgroupid.Text & " and ProductCompanyID=" & txtcompid.Text & " and ProductID=" & txtproductid.Text & " and ProductItemID=" & txtproditmid.Text & ")"
-                    Show = Show + " GROUP BY SaleTableMain.CompanyID, GroupID, ProductCompanyID, ProductID, ProductItemID, SellerPartyID, UnitPrice, CashMemoDate"
-                    Show = Show + " ORDER BY SaleTableMain.CompanyID, GroupID, ProductCompanyID, ProductID, ProductItemID;"
+                    SQLstr = "SELECT GroupID, ProductCompanyID, ProductID, ProductItemID, SellerPartyID, UnitPrice, format(CashMemoDate,""dd/MM/yyyy"") as CashMemoDate1, SaleTableMain.CompanyID"
+                    SQLstr = SQLstr + " FROM SaleTableMain INNER JOIN SaleTableDetail ON SaleTableMain.SaleID = SaleTableDetail.SaleID"
+                    SQLstr = SQLstr + " WHERE CashMemoDate >=#" & sDate & "# and CashMemoDate <=#" & eDate & "# and Description <>""ZZZZZ"""
+                    SQLstr = SQLstr + " AND (GroupID=" & txtgroupid.Text & " and ProductCompanyID=" & txtcompid.Text & " and ProductID=" & txtproductid.Text & " and ProductItemID=" & txtproditmid.Text & ")"
+                    SQLstr = SQLstr + " GROUP BY SaleTableMain.CompanyID, GroupID, ProductCompanyID, ProductID, ProductItemID, SellerPartyID, UnitPrice, CashMemoDate"
+                    SQLstr = SQLstr + " ORDER BY SaleTableMain.CompanyID, GroupID, ProductCompanyID, ProductID, ProductItemID;"
                 Else
-                    Show = "SELECT GroupID, ProductCompanyID, ProductID, ProductItemID, SellerPartyID, UnitPrice, format(CashMemoDate,""dd/MM/yyyy"") as CashMemoDate1, SaleTableMain.CompanyID"
-                    Show = Show + " FROM SaleTableMain INNER JOIN SaleTableDetail ON SaleTableMain.SaleID = SaleTableDetail.SaleID"
-                    Show = Show + " WHERE CashMemoDate >=#" & sDate & "# and CashMemoDate <=#" & eDate & "# and Description <>""ZZZZZ"""
-                    Show = Show + " AND SaleTableMain.CompanyID=" & txtofficeid.Text
-                    Show = Show + " and (GroupID=" & txtgroupid.Text & " and ProductCompanyID=" & txtcompid.Text & " and ProductID=" & txtproductid.Text & " and ProductItemID=" & txtproditmid.Text & ")"
-                    Show = Show + " GROUP BY SaleTableMain.CompanyID, GroupID, ProductCompanyID, ProductID, ProductItemID, SellerPartyID, UnitPrice, CashMemoDate"
-                    Show = Show + " ORDER BY SaleTableMain.CompanyID, GroupID, ProductCompanyID, ProductID, ProductItemID;"
+                    SQLstr = "SELECT GroupID, ProductCompanyID, ProductID, ProductItemID, SellerPartyID, UnitPrice, format(CashMemoDate,""dd/MM/yyyy"") as CashMemoDate1, SaleTableMain.CompanyID"
+                    SQLstr = SQLstr + " FROM SaleTableMain INNER JOIN SaleTableDetail ON SaleTableMain.SaleID = SaleTableDetail.SaleID"
+                    SQLstr = SQLstr + " WHERE CashMemoDate >=#" & sDate & "# and CashMemoDate <=#" & eDate & "# and Description <>""ZZZZZ"""
+                    SQLstr = SQLstr + " AND SaleTableMain.CompanyID=" & txtofficeid.Text
+                    SQLstr = SQLstr + " and (GroupID=" & txtgroupid.Text & " and ProductCompanyID=" & txtcompid.Text & " and ProductID=" & txtproductid.Text & " and ProductItemID=" & txtproditmid.Text & ")"
+                    SQLstr = SQLstr + " GROUP BY SaleTableMain.CompanyID, GroupID, ProductCompanyID, ProductID, ProductItemID, SellerPartyID, UnitPrice, CashMemoDate"
+                    SQLstr = SQLstr + " ORDER BY SaleTableMain.CompanyID, GroupID, ProductCompanyID, ProductID, ProductItemID;"
                 End If
             End If
-            dt = cmn.load_datatable(Show)
+            dt = cmn.load_datatable(SQLstr)
             If dt.Rows.Count > 0 Then
                 Dim j As String = 0
                 For i As Integer = 0 To dt.Rows.Count - 1

@@ -49,7 +49,7 @@ Public Class UpdtReportgroup
     Private Sub UpdtReportgroup_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         chk = 1
-        Me.Text = CStr(db.getheader)
+        Me.Text = db.getheader
         Moduleid = 18
         ' PassedText must be set before Load, because CInt fails on an empty user id. Any one of
         ' the four rights for module 18 opens the screen.
