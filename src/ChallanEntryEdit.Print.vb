@@ -536,10 +536,9 @@ Partial Public Class ChallanEntryEdit
         CalibriFont.Dispose()
         RecordIndex = RecordIndex + 1
         ' A page that continues keeps the row counters. Otherwise, when the page just drawn was
-        ' headed ORIGINAL, another page is requested and the row
-        ' counters go back to zero. The next call then starts the item list again from row 0 and
-        ' heads it DUPLICATE. Setting isprinted to 0 keeps the start-of-job block from turning
-        ' fpage back to "O".
+        ' headed ORIGINAL, another page is requested and the row counters go back to zero. The
+        ' next call then starts the item list again from row 0 and heads it DUPLICATE. Setting
+        ' isprinted to 0 keeps the start-of-job block from turning fpage back to "O".
         If e.HasMorePages Then
             Exit Sub
         ElseIf fpage = "D" Then
