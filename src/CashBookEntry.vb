@@ -374,9 +374,9 @@ Public Class CashBookEntry
                                 End If
                             Catch ex As Exception
                                 db.SelectData("Delete from DailyCashTransaction where DailyCashTransid=" & dailytransid)
-                                closebal = Val(txtclosingbal.Text)
-                                closebal = closebal - Val(txtamount.Text)
+                                closebal = Cashamt
                                 db.updtcsh(dailycashid, dttodaysdate.Text, closebal)
+                                MsgBox("Error Generating Cash Voucher", MsgBoxStyle.Information, "Trader")
                             End Try
                         Else
                             MsgBox("Error Generating Cash Voucher", MsgBoxStyle.Information, "Trader")
@@ -385,6 +385,7 @@ Public Class CashBookEntry
                         If res = -1 And rtrnval1 = 0 Then
                             db.SelectData("Delete from DailyCashEntryMain where DailyCashID=" & dailycashid)
                         End If
+                        MsgBox("Error Generating Cash Voucher", MsgBoxStyle.Information, "Trader")
                     End Try
                     btncancel_Click(Nothing, e)
                     Exit Sub
@@ -515,7 +516,7 @@ Public Class CashBookEntry
                     If rtrnval = 0 Then
                         MsgBox("Cash Updated Successfully", MsgBoxStyle.Information, "Trader")
                     Else
-                        pCashamt = Cashamt - Val(txtamount.Text)
+                        pCashamt = Cashamt
                         db.updtcsh(dailycashid, dttodaysdate.Text, pCashamt)
                         MsgBox("Error Updating Cash", MsgBoxStyle.Information, "Trader")
                     End If

@@ -223,6 +223,12 @@ Public Class EntryFormsATests
         Assert.Equal(600.0, CDbl(TestUtil.Rows("Select CashinHand from DailyCashEntryMain").Rows(0)(0)))
         Assert.Equal(2, TestUtil.Rows("Select * from LedgerMaster").Rows.Count)
         Assert.Equal("3", db.getBillnumber(6).ToString())
+
+        ' A voucher that can't be written leaves the day's cash as it was, and says so.
+        db.SelectData("ALTER TABLE DailyCashTransaction RENAME TO DailyCashTransactionGone")
+        Voucher(f, False, "Rent", "100")
+        Assert.Contains("Error Generating Cash Voucher", TestUtil.Boxes)
+        Assert.Equal(600.0, CDbl(TestUtil.Rows("Select CashinHand from DailyCashEntryMain").Rows(0)(0)))
     End Sub
 
     <Fact>
@@ -247,6 +253,15 @@ Public Class EntryFormsATests
         Voucher(f, True, "Sales Counter", "50")
         Assert.Equal({900.0, 50.0}, TestUtil.Rows("Select Amount from DailyCashTransaction order by DailyCashTransid").Rows.Cast(Of DataRow).Select(Function(r) CDbl(r(0))))
         Assert.Equal(950.0, Val(f.txtclosingbal.Text))
+
+        ' An update that fails puts the day's cash back as it was.
+        db.SelectData("CREATE TRIGGER held BEFORE UPDATE ON DailyCashTransaction BEGIN SELECT RAISE(ABORT, 'held'); END")
+        f.DataGridView.CurrentCell = f.DataGridView.Rows(1).Cells(12)
+        Raise(f.DataGridView, "OnCellClick", New DataGridViewCellEventArgs(12, 1))
+        f.txtamount.Text = "70"
+        f.btnadd.PerformClick()
+        Assert.Contains("Error Updating Cash", TestUtil.Boxes)
+        Assert.Equal(950.0, CDbl(TestUtil.Rows("Select CashinHand from DailyCashEntryMain").Rows(0)(0)))
     End Sub
 
     ' Switching a voucher between receipt and payment moves the day's cash by the old and the new amount.
