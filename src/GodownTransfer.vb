@@ -499,7 +499,7 @@ Public Class GodownTransfer
 
                             result = insrtTrnsferRecords(CInt(DataGridView.Rows(ij).Cells(5).Value), CInt(DataGridView.Rows(ij).Cells(6).Value), CInt(DataGridView.Rows(ij).Cells(7).Value), _
                                                         CInt(DataGridView.Rows(ij).Cells(8).Value), CInt(DataGridView.Rows(ij).Cells(9).Value), CInt(DataGridView.Rows(ij).Cells(10).Value), _
-                                                        CInt(DataGridView.Rows(ij).Cells(11).Value), CInt(DataGridView.Rows(ij).Cells(4).Value))
+                                                        CInt(DataGridView.Rows(ij).Cells(11).Value), CInt(Val(DataGridView.Rows(ij).Cells(4).Value)))
 
                             If result = 0 Then
                                 successall = -1

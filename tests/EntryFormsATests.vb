@@ -168,6 +168,12 @@ Public Class EntryFormsATests
         f.btnsubmit.PerformClick()
         Assert.Equal("2", db.getBillnumber(10).ToString())
         Assert.Equal(1, TestUtil.Boxes.FindAll(Function(b) b = "Products Transfer Successfull").Count)
+
+        ' A ticked row whose quantity is blanked moves nothing, and is booked whole.
+        Transfer("")
+        Assert.Equal(9.0, Stock(1, 1))
+        Assert.Equal(1.0, Stock(2, 1))
+        Assert.Equal(2, TestUtil.Rows("Select * from TransferTableDetail").Rows.Count)
     End Sub
 
     <Fact>
