@@ -306,6 +306,7 @@ Public Class DamageItemAdd
                     Dim tmpquntty As Double = 0
                     Dim tmpstck As Double = 0
                     Dim tmptrancode As String = db.getTransactioncode(6)
+                    Dim firststkid As Double = Val(db.SelectData("Select max(StockTransactionID) from StockTransaction")) + 1
                     Try
                         If db.SelectData("Select count(DamageID) from DamageTableMain") = 0 Then
                             tmpdamgid = 1
@@ -405,6 +406,7 @@ errend:
                                 MsgBox("Damaged Items Inserted Successfully", vbInformation)
                             Else
                                 'error
+                                undostock(firststkid)
                                 MsgBox("Error while inserting Damage Entry. Try Again", vbInformation)
                             End If
                         Else
@@ -417,6 +419,7 @@ errend:
                         'delete records from detail table
                         db.SelectData("delete from DamageTableDetail where DamageID =" & tmpdamgid)
                         db.SelectData("delete from DamageTableMain where DamageID =" & tmpdamgid)
+                        undostock(firststkid)
                         MsgBox("Error ")
                     End Try
                     If ret = 0 Then
@@ -439,6 +442,17 @@ errend:
             End If
             btncancel_Click(Nothing, e)
         End If
+    End Sub
+    ''' <summary>
+    ''' Takes back the stock transactions an entry wrote from firstid on, the newest first, and sets
+    ''' each product's StockMain back to the opening stock of its transaction.
+    ''' </summary>
+    Private Sub undostock(ByVal firstid As Double)
+        Dim dt As DataTable = cmn.load_datatable("Select * from StockTransaction where StockTransactionID >= ? order by StockTransactionID desc", New List(Of Object) From {firstid})
+        For Each r As DataRow In dt.Rows
+            db.Updatestockmain_whenerror(r("CompanyID"), r("GodownID"), r("GroupID"), r("ProductCompanyID"), r("ProductID"), r("ProductItemID"), r("OpeningStock"))
+        Next
+        db.SelectDataParams("delete from StockTransaction where StockTransactionID >= ?", firstid)
     End Sub
     Private Sub cmbgodownid_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cmbgodownid.KeyDown
         Select Case e.KeyCode

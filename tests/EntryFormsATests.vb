@@ -101,6 +101,16 @@ Public Class EntryFormsATests
         Assert.Equal(3.0, Stock(1, 2))
         Assert.Equal(2, TestUtil.Rows("Select * from StockTransaction where TransactionTypeCode='DMG'").Rows.Count)
         Assert.Equal("2", db.getBillnumber(3).ToString())
+
+        ' When a later line can't be booked, the lines before it give their stock back.
+        db.SelectData("CREATE TRIGGER held BEFORE INSERT ON StockTransaction WHEN NEW.ProductID = 2 BEGIN SELECT RAISE(ABORT, 'held'); END")
+        DamageLine(f, "Salt - 1kg", "1")
+        DamageLine(f, "Tea - 250g", "1")
+        f.btnsubmit.PerformClick()
+        Assert.Contains("Error while inserting Damage Entry. Try Again", TestUtil.Boxes)
+        Assert.Equal(7.0, Stock(1, 1))
+        Assert.Equal(2, TestUtil.Rows("Select * from StockTransaction where TransactionTypeCode='DMG'").Rows.Count)
+        Assert.Equal(1, TestUtil.Rows("Select * from DamageTableMain").Rows.Count)
     End Sub
 
     <Fact>
