@@ -107,7 +107,7 @@ Partial Public Class ChallanEntryCreate
         Dim currst As Integer
 
         If cmbprodname.Text <> "" Then
-            strget = "SELECT count(MainProductID) From ProductMaster WHERE (ProductName +"" - ""+ ItemName +"" - ""+ ProductCompanyName +"" - ""+ GroupName) ='" & Replace(cmbprodname.Text, "'", "''") & "'"
+            strget = "SELECT count(MainProductID) From ProductMaster WHERE (ProductName +"" - ""+ ItemName +"" - ""+ ProductCompanyName +"" - ""+ GroupName) ='" & Replace(cmbprodname.Text, "'", "''") & "' and YNActive=-1"
             If db.SelectData(strget) > 0 Then
                 strget = "SELECT MainProductID, GroupName, ProductCompanyName, ProductName, ItemName, GroupID, ProductCompanyID, "
                 strget = strget & " ProductID, ProductItemID, YNActive, BenchMark"
@@ -167,7 +167,7 @@ Partial Public Class ChallanEntryCreate
             verify = -1
         End If
 
-        findstr = "SELECT count(MainProductID) From ProductMaster WHERE (ProductName +"" - ""+ ItemName +"" - ""+ ProductCompanyName +"" - ""+ GroupName) ='" & Replace(cmbprodname.Text, "'", "''") & "'"
+        findstr = "SELECT count(MainProductID) From ProductMaster WHERE (ProductName +"" - ""+ ItemName +"" - ""+ ProductCompanyName +"" - ""+ GroupName) ='" & Replace(cmbprodname.Text, "'", "''") & "' and YNActive=-1"
         If db.SelectData(findstr) = 0 Then
             MsgBox("Product has to be taken from List")
             verify = -1

@@ -76,7 +76,7 @@ Partial Public Class ChallanEntryCreate
             Case Keys.Enter, Keys.Tab
                 If cmbprodname.Text <> "" Then
                     Dim strProductSQL As String
-                    strProductSQL = "SELECT count(MainProductID) From ProductMaster WHERE (ProductName +" & Chr(34) & " - " & Chr(34) & "+ ItemName +" & Chr(34) & " - " & Chr(34) & "+ ProductCompanyName +" & Chr(34) & " - " & Chr(34) & "+ GroupName) ='" & cmbprodname.Text.Replace("'", "''") & "'"
+                    strProductSQL = "SELECT count(MainProductID) From ProductMaster WHERE (ProductName +" & Chr(34) & " - " & Chr(34) & "+ ItemName +" & Chr(34) & " - " & Chr(34) & "+ ProductCompanyName +" & Chr(34) & " - " & Chr(34) & "+ GroupName) ='" & cmbprodname.Text.Replace("'", "''") & "' and YNActive=-1"
                     If db.SelectData(strProductSQL) > 0 Then
                         strProductSQL = "SELECT MainProductID, GroupName, ProductCompanyName, ProductName, ItemName, GroupID, ProductCompanyID, "
                         strProductSQL = strProductSQL & " ProductID, ProductItemID, YNActive, BenchMark"

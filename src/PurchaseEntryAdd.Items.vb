@@ -58,7 +58,7 @@ Partial Public Class PurchaseEntryAdd
         End If
         ' The combo text must equal ProductName, ItemName, ProductCompanyName and GroupName joined
         ' with " - ". Quotes are doubled so names containing an apostrophe still match.
-        mainstrng = "SELECT count(MainProductID) From ProductMaster WHERE ((ProductName +" & Chr(34) & " - " & Chr(34) & "+ ItemName +" & Chr(34) & " - " & Chr(34) & "+ ProductCompanyName +" & Chr(34) & " - " & Chr(34) & "+ GroupName)) ='" & Replace(cmbprodname.Text, "'", "''") & "'"
+        mainstrng = "SELECT count(MainProductID) From ProductMaster WHERE ((ProductName +" & Chr(34) & " - " & Chr(34) & "+ ItemName +" & Chr(34) & " - " & Chr(34) & "+ ProductCompanyName +" & Chr(34) & " - " & Chr(34) & "+ GroupName)) ='" & Replace(cmbprodname.Text, "'", "''") & "' and YNActive=-1"
         If db.SelectData(mainstrng) = 0 Then
             MsgBox("Product has to be taken from List")
             chk = -1
@@ -183,7 +183,7 @@ Partial Public Class PurchaseEntryAdd
         If cmbprodname.Text <> "" Then
 
             Dim mainstrng As String
-            mainstrng = "SELECT count(MainProductID) From ProductMaster WHERE (ProductName +" & Chr(34) & " - " & Chr(34) & "+ ItemName +" & Chr(34) & " - " & Chr(34) & "+ ProductCompanyName +" & Chr(34) & " - " & Chr(34) & "+ GroupName) ='" & Replace(cmbprodname.Text, "'", "''") & "'"
+            mainstrng = "SELECT count(MainProductID) From ProductMaster WHERE (ProductName +" & Chr(34) & " - " & Chr(34) & "+ ItemName +" & Chr(34) & " - " & Chr(34) & "+ ProductCompanyName +" & Chr(34) & " - " & Chr(34) & "+ GroupName) ='" & Replace(cmbprodname.Text, "'", "''") & "' and YNActive=-1"
             If db.SelectData(mainstrng) = 0 Then
                 MsgBox("Product has to be taken from List")
             Else

@@ -351,7 +351,7 @@ Partial Public Class PurchaseEntryAdd
                 If cmbprodname.Text <> "" Then
                     ' The typed text must equal "Product - Item - Company - Group" exactly. The
                     ' details are then loaded by the combo's SelectedValue, not by the text.
-                    sql = "SELECT count(MainProductID) From ProductMaster WHERE (ProductName +"" - ""+ ItemName +"" - ""+ ProductCompanyName +"" - ""+ GroupName) ='" & Replace(cmbprodname.Text, "'", "''") & "'"
+                    sql = "SELECT count(MainProductID) From ProductMaster WHERE (ProductName +"" - ""+ ItemName +"" - ""+ ProductCompanyName +"" - ""+ GroupName) ='" & Replace(cmbprodname.Text, "'", "''") & "' and YNActive=-1"
                     If db.SelectData(sql) = 0 Then
                         MsgBox("Product has to be taken from List")
                     Else

@@ -44,7 +44,7 @@ Partial Public Class SaleEntryAdd
                     ' The typed text has to match the full "product - item - company - group"
                     ' string built in loadcombo exactly, so free text that is not a list entry is
                     ' rejected.
-                    sqlsr = "SELECT count(MainProductID) From ProductMaster WHERE (ProductName +"" - ""+ ItemName +"" - ""+ ProductCompanyName +"" - ""+ GroupName) ='" & Replace(cmbprodname.Text, "'", "''") & "'"
+                    sqlsr = "SELECT count(MainProductID) From ProductMaster WHERE (ProductName +"" - ""+ ItemName +"" - ""+ ProductCompanyName +"" - ""+ GroupName) ='" & Replace(cmbprodname.Text, "'", "''") & "' and YNActive=-1"
                     Dim Count As Double
                     Count = db.SelectData(sqlsr)
                     If Count > 0 Then
@@ -361,7 +361,7 @@ Partial Public Class SaleEntryAdd
         Dim sqlsr As String
         If cmbprodname.Text <> "" Then
 
-            sqlsr = "SELECT count(MainProductID) From ProductMaster WHERE (ProductName +"" - ""+ ItemName +"" - ""+ ProductCompanyName +"" - ""+ GroupName) ='" & Replace(cmbprodname.Text, "'", "''") & "'"
+            sqlsr = "SELECT count(MainProductID) From ProductMaster WHERE (ProductName +"" - ""+ ItemName +"" - ""+ ProductCompanyName +"" - ""+ GroupName) ='" & Replace(cmbprodname.Text, "'", "''") & "' and YNActive=-1"
             Dim Count As Double
             Count = db.SelectData(sqlsr)
             If Count > 0 Then
@@ -456,7 +456,7 @@ Partial Public Class SaleEntryAdd
             countErr = -1
         End If
 
-        sqlsr = "SELECT count(MainProductID) From ProductMaster WHERE (ProductName +"" - ""+ ItemName +"" - ""+ ProductCompanyName +"" - ""+ GroupName) ='" & Replace(cmbprodname.Text, "'", "''") & "'"
+        sqlsr = "SELECT count(MainProductID) From ProductMaster WHERE (ProductName +"" - ""+ ItemName +"" - ""+ ProductCompanyName +"" - ""+ GroupName) ='" & Replace(cmbprodname.Text, "'", "''") & "' and YNActive=-1"
         If db.SelectData(sqlsr) = 0 Then
             MsgBox("Product has to be taken from List")
             countErr = -1

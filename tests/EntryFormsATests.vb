@@ -61,6 +61,10 @@ Public Class EntryFormsATests
         Assert.Equal(10.0, Stock(1, 1))
         Assert.Equal(2, TestUtil.Rows("Select * from StockTransaction").Rows.Count)
         Assert.Equal("2", db.getBillnumber(2).ToString())
+
+        db.insrtProduct(3, 1, 1, 3, 1, "Grocery", "Tata", "Wax", "Tin", 5, 0, 1, "01-04-2026", "3405", 18)
+        TestUtil.Type(f.cmbprodname, "Wax - Tin - Tata - Grocery" & vbCr) ' no longer active
+        Assert.Contains("Product has to be taken from List", TestUtil.Boxes)
     End Sub
 
     <Fact>

@@ -123,9 +123,14 @@ Public Class EntryFormsBTests
 
     <Fact>
     Public Sub SaleAdd_LineOverStockAndBillWithoutParty_Refused()
+        db.insrtProduct(3, 1, 1, 3, 1, "HOME", "ACME", "WAX", "TIN", 0, 0, 1, "01-12-2026", "3405", 18)
         Dim f = TestUtil.Open(Of SaleEntryAdd)()
         SaleLine(f, Soap, "118", "11")
         Assert.Contains("Not Enough Stock to Add.", TestUtil.Boxes)
+        Assert.Equal(0, f.DataGridView.Rows.Count)
+        TestUtil.Boxes.Clear()
+        SaleLine(f, "WAX - TIN - ACME - HOME", "50", "1") ' a product no longer active
+        Assert.Contains("Product has to be taken from List", TestUtil.Boxes)
         Assert.Equal(0, f.DataGridView.Rows.Count)
         SaleLine(f, Soap, "118", "10")
         f.btnsubmit.PerformClick()
@@ -195,13 +200,17 @@ Public Class EntryFormsBTests
         Assert.DoesNotContain("You Do Not Have the Requisite Permission", TestUtil.Boxes)
         Assert.False(f.IsDisposed)
         Assert.Equal(0, TestUtil.Rows("Select * from ChallanTableMain").Rows.Count)
-        Challan("SURESH STORES")
+        f = Challan("SURESH STORES")
         Assert.Contains("Challan Entry Saved Successfully", TestUtil.Boxes)
         Assert.Equal(1, TestUtil.Rows("Select * from ChallanTableMain where YNSaleCreated=0").Rows.Count)
         Assert.Equal(2, TestUtil.Rows("Select * from ChallanTableDetail").Rows.Count)
         Assert.Equal(8.0, Stock(1))
         Assert.Equal(17.0, Stock(2))
         Assert.Equal("2", db.getBillnumber(8))
+
+        db.insrtProduct(3, 1, 1, 3, 1, "HOME", "ACME", "WAX", "TIN", 0, 0, 1, "01-12-2026", "3405", 18)
+        TestUtil.Type(f.cmbprodname, "WAX - TIN - ACME - HOME" & vbTab) ' no longer active
+        Assert.Contains("Product has to be taken from List", TestUtil.Boxes)
     End Sub
 
     ' LAMP of another company has SOAP's group, product and item ids.
