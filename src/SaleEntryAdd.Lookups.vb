@@ -69,7 +69,7 @@ Partial Public Class SaleEntryAdd
 
                         txthsncode.Text = dt.Rows(0)("HSNCode").ToString
                         txtmrp.Text = 0
-                        txtpregstrate.Text = Val(txtmrp.Text) - (Val(txtgstpercfull.Text) / (100 + Val(txtgstpercfull.Text)))
+                        txtpregstrate.Text = Val(txtmrp.Text) - Val(txtmrp.Text) * Val(txtgstpercfull.Text) / (100 + Val(txtgstpercfull.Text))
 
                         sqlsr = "Select count(StockID) from StockMain where Companyid=" & txtofficeid.Text & " and GodownID=" & cmbgodownid.SelectedValue & " and GroupID=" & txtgroupid.Text
                         sqlsr += " and ProductCompanyID=" & txtcompid.Text & " and ProductID=" & txtproductid.Text & " and ProductItemID=" & txtproditmid.Text
@@ -384,7 +384,7 @@ Partial Public Class SaleEntryAdd
 
                 txthsncode.Text = dt.Rows(0)("HSNCode").ToString
                 txtmrp.Text = 0
-                txtpregstrate.Text = Val(txtmrp.Text) - (Val(txtgstpercfull.Text) / (100 + Val(txtgstpercfull.Text)))
+                txtpregstrate.Text = Val(txtmrp.Text) - Val(txtmrp.Text) * Val(txtgstpercfull.Text) / (100 + Val(txtgstpercfull.Text))
 
                 sqlsr = "Select count(StockID) from StockMain where Companyid=" & txtofficeid.Text & " and GodownID=" & cmbgodownid.SelectedValue & " and GroupID=" & txtgroupid.Text
                 sqlsr += " and ProductCompanyID=" & txtcompid.Text & " and ProductID=" & txtproductid.Text & " and ProductItemID=" & txtproditmid.Text
