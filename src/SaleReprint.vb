@@ -261,7 +261,7 @@ Public Class SaleReprint
                 ' A null YNChallanAttached becomes an empty string, which Convert.ToBoolean
                 ' rejects with a FormatException.
                 If Convert.ToBoolean(dtshow.Rows(0)("YNChallanAttached").ToString) = True Then
-                    txtchallannumb.Text = db.SelectData("Select SaleMemoNumb from ChallanTableMain where SaleMemoNumb='" + Replace(CStr(cmbcashmemoid.SelectedValue), "'", "''") + "'")
+                    txtchallannumb.Text = db.SelectData("Select ChallanMemoNumb from ChallanTableMain where SaleMemoNumb='" + Replace(CStr(cmbcashmemoid.SelectedValue), "'", "''") + "'")
                     dtchallandate.Text = db.SelectData("Select format(SaleMemoDate,""dd/MM/yyyy"") as SaleMemoDate1 from ChallanTableMain where SaleMemoNumb='" + Replace(CStr(cmbcashmemoid.SelectedValue), "'", "''") + "'")
                 End If
 
