@@ -109,6 +109,9 @@ Public Class CreateUsers
                 MsgBox("Your Permissible Number of Users is Exhausted. Contact Product Manager", MsgBoxStyle.Information, "Trader")
                 Verify = -1
             End If
+        ElseIf db.SelectDataParams("Select count(*) from LoginTbl where LoginName = ? and Loginid <> ?", txtloginname.Text, editid) > 0 Then
+            MsgBox("Login Name Already Exists", MsgBoxStyle.Information, "Trader")
+            Verify = -1
         End If
     End Function
 
