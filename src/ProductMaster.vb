@@ -216,7 +216,7 @@ Public Class ProductMaster
         strSQL = "SELECT MainProductID, GroupName, ProductCompanyName, ProductName, ItemName, GroupID, ProductCompanyID, "
         strSQL = strSQL + " ProductID, ProductItemID, YNActive, BenchMark, HSNCode, GSTPerc"
         strSQL = strSQL + " From ProductMaster"
-        strSQL = strSQL + " WHERE MainProductID=" + CStr(Me.cmbfullproduct.SelectedValue)
+        strSQL = strSQL + " WHERE MainProductID=" + CStr(Val(Me.cmbfullproduct.SelectedValue))
         strSQL = strSQL + " ORDER BY GroupName, ProductCompanyName, ProductName, ItemName"
         dttbl = cmn.load_datatable(strSQL)
         If dttbl.Rows.Count > 0 Then
