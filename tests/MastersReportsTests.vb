@@ -62,6 +62,12 @@ Public Class MastersReportsTests
         Assert.Equal("Administrator", db.SelectData("Select EmpName from LoginTbl where Loginid=1"))
         Assert.Equal({"Please give a User Name to create new user", "Login Saved Successfully", "Do You want to Edit selected Record ?", "Login Updated Successfully"}, TestUtil.Boxes)
         Assert.Equal("Add", f.btnadd.Text)
+
+        ClickCell(f.DataGridView, 1, 1, "OnCellDoubleClick")
+        f.txtloginname.Text = "ADMIN" ' the other user's login name
+        f.btnadd.PerformClick()
+        Assert.Contains("Login Name Already Exists", TestUtil.Boxes)
+        Assert.Equal("clerk", db.SelectData("Select LoginName from LoginTbl where Loginid=2"))
     End Sub
 
     <Fact>
@@ -109,6 +115,11 @@ Public Class MastersReportsTests
         f.btnAdd.PerformClick()
         Assert.Equal({"1|CEILING DLX|48 INCH|12", "2|TABLE|16 INCH|18"}, TestUtil.Rows("Select MainProductID, ProductName, ItemName, GSTPerc from ProductMaster order by MainProductID").Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray)))
         Assert.Equal({"HSN Code Cannot be Blank", "Product Created Successfully", "Product Created Successfully", "Do you want to Edit this record", "Only Benchmark, Name of Product and YNActive can be changed", "Product Update Successfully"}, TestUtil.Boxes)
+
+        f.cmbfullproduct.SelectedIndex = -1 ' Search with no product chosen finds none
+        f.btnsearch.PerformClick()
+        Assert.Equal(6, TestUtil.Boxes.Count)
+        Assert.Equal(0, f.DataGridView.Rows.Count)
     End Sub
 
     ' Report data as the entry forms write it, through clsDB's own inserts: two products of one group
